@@ -1,0 +1,31 @@
+Imports Microsoft.WindowsAPICodePack.Shell
+Imports System.Data.SqlClient
+Imports System.Runtime.InteropServices
+Imports System.IO.Compression
+
+Namespace OblaLix
+Partial Public Class MainPage
+    Inherits System.Windows.Forms.Form
+
+    ''' <summary>
+    ''' Tree results are read before the output list, so when both have selections the tree entries
+    ''' come first, each followed by a comma.
+    ''' </summary>
+    Private Sub CopySelectedItems(ByVal sender As Object, ByVal e As EventArgs) Handles CopyToolStripMenuItem1.Click
+
+        If treeresultListView.SelectedItems.Count > 0 Then
+            _clipboardSecondary = ""
+            For Each item In treeresultListView.SelectedItems
+                _clipboardPrimary = _clipboardPrimary & item.SubItems & ","
+            Next
+        End If
+        If outputListView.SelectedItems.Count > 0 Then
+            _clipboardSecondary = ""
+            For Each item In outputListView.SelectedItems
+                _clipboardPrimary = _clipboardPrimary & item.SubItems & ","
+            Next
+        End If
+    End Sub
+
+End Class
+End Namespace
