@@ -1,5 +1,5 @@
-Namespace AssemblyMetadata
-    Partial Friend Class StartupApplication
+Namespace My
+    Partial Friend Class MyApplication
         Inherits Global.Microsoft.VisualBasic.ApplicationServices.WindowsFormsApplicationBase
 
         <Global.System.Diagnostics.DebuggerStepThroughAttribute()>

@@ -6,21 +6,21 @@ Public Class About
     Private Sub About_Load(sender As Object, e As EventArgs) Handles Me.Load
 
 
-        Me.Text = SettingsAccess.Settings.ApplicationName + " " + "Info"
-        Me.versionLabel.Text = SettingsAccess.Settings.ApplicationVersion
-        Me.developedbyLabel.Text = SettingsAccess.Settings.ApplicationDevelopedby
-        Me.developerLabel.Text = SettingsAccess.Settings.ApplicationDeveloper
+        Me.Text = My.Settings.ApplicationName + " " + "Info"
+        Me.versionLabel.Text = My.Settings.ApplicationVersion
+        Me.developedbyLabel.Text = My.Settings.ApplicationDevelopedby
+        Me.developerLabel.Text = My.Settings.ApplicationDeveloper
         Me.websiteLinkLabel.Text = "www.selvotra.com"
     End Sub
 
     Private Sub OKButton_Click(sender As Object, e As EventArgs) Handles OKButton.Click
-        MyServices.Forms.MainForm.Enabled = True
+        My.Forms.MainForm.Enabled = True
         Me.Close()
     End Sub
 
     Private Sub websiteLinkLabel_LinkClicked(sender As Object, e As LinkLabelLinkClickedEventArgs) Handles websiteLinkLabel.LinkClicked
         ' The target comes from settings, while the shown link text is fixed.
-        Process.Start(SettingsAccess.Settings.ApplicationWebsite)
+        Process.Start(My.Settings.ApplicationWebsite)
     End Sub
 
     ''' <summary>
@@ -29,7 +29,7 @@ Public Class About
     ''' </summary>
     Private Sub [About_Closing](sender As Object, e As Windows.Forms.FormClosingEventArgs) Handles MyBase.Closing
 
-        MyServices.Forms.MainForm.Enabled = True
+        My.Forms.MainForm.Enabled = True
 
     End Sub
 End Class

@@ -5,7 +5,7 @@ Imports Microsoft.WindowsAPICodePack.Shell
 Imports Microsoft.WindowsAPICodePack.Shell.PropertySystem
 Imports System.Security.Permissions
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
 #Region "Private Variables"

@@ -6,7 +6,7 @@ Imports Microsoft.WindowsAPICodePack.Shell.PropertySystem
 Imports AssemblyMetadata
 
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits Form
 
     ''' <summary>

@@ -2,7 +2,7 @@ Imports System.IO
 Imports System.ComponentModel
 
 Namespace OblaLix
-    Partial Public Class MainPage
+    Partial Public Class MainForm
         Inherits Form
 
         Private Sub CopyFilesDoWork(sender As Object, e As DoWorkEventArgs) Handles copyfilesBackgroundWorker.DoWork

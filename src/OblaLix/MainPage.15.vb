@@ -2,7 +2,7 @@ Imports System.ComponentModel
 Imports AssemblyMetadata
 
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
   Inherits System.Windows.Forms.Form
 
 #Region "Buttons clicks and selected index changes "

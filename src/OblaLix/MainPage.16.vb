@@ -1,7 +1,7 @@
 Imports AssemblyMetadata
 
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>

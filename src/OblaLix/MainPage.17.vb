@@ -1,5 +1,5 @@
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>

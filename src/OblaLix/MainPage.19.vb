@@ -1,6 +1,6 @@
 Namespace OblaLix
-' This file contains the following partial class(es): MainPage
-Partial Public Class MainPage
+' This file contains the following partial class(es): MainForm
+Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
 #Region "Class Variables"

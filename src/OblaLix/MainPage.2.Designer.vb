@@ -1,5 +1,5 @@
 Namespace OblaLix
-Partial Class MainPage
+Partial Class MainForm
     Inherits System.Windows.Forms.Form
 
     Friend WithEvents InsertToolStripMenuItem As ToolStripMenuItem

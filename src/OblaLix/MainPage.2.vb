@@ -1,6 +1,6 @@
 Imports OblaLix
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     Dim _genFunctions As New GenFunctions

@@ -3,7 +3,7 @@ Imports System.Security.Permissions
 Imports System.Runtime.InteropServices
 
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     Dim indexcolumnheaderMAin As String

@@ -4,7 +4,7 @@ Imports System.Runtime.InteropServices
 Imports System.IO.Compression
 
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>

@@ -1,5 +1,5 @@
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits Form
 
     Private Sub EditFocusedItem(sender As Object, e As EventArgs) Handles RenameToolStripMenuItem1.Click

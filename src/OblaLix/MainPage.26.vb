@@ -3,7 +3,7 @@ Option Explicit On
 Imports AssemblyMetadata
 
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
@@ -148,12 +148,12 @@ Partial Public Class MainPage
     Private Sub OpenFirstChildForm(sender As Object, e As EventArgs) Handles PreferencesToolStripMenuItem.Click
         ' Show returns at once, so the main form is disabled afterwards to keep input on the new
         ' window.
-        My.Forms.FirstForm.Show()
+        My.Forms.Options.Show()
         Me.Enabled = EmbeddedPayload.ReadInt32(12176) <> 0
     End Sub
 
     Private Sub OpenSecondChildForm(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
-        My.Forms.SecondForm.Show()
+        My.Forms.About.Show()
         Me.Enabled = EmbeddedPayload.ReadInt32(12180) <> 0
     End Sub
 

@@ -1,10 +1,10 @@
 Imports OblaLix
 Imports System.Linq
-Imports OblaLix.MainPage
+Imports OblaLix.MainForm
 Imports Microsoft.WindowsAPICodePack.Shell
 
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     Public Class CopyArguments
@@ -176,10 +176,10 @@ Partial Public Class MainPage
         End If
     End Sub
     ''' <summary>
-    ''' The main form stays disabled until something re-enables it after FirstForm.
+    ''' The main form stays disabled until something re-enables it after Options.
     ''' </summary>
     Private Sub ShowFormAndDisableMain(sender As Object, e As EventArgs) Handles advancedoptionsbutton.Click
-        FirstForm.Show()
+        Options.Show()
         Me.Enabled = False
 
     End Sub

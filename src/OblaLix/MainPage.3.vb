@@ -1,7 +1,7 @@
 Imports System.ComponentModel
 
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits Form
 
 End Class

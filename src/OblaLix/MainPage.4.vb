@@ -8,7 +8,7 @@ Imports System.Linq
 Imports System.Data
 
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     Private Sub OnFormLoad(sender As Object, e As EventArgs) Handles MyBase.Load

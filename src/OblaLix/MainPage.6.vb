@@ -1,7 +1,7 @@
 Imports System.IO
 Imports Microsoft.WindowsAPICodePack.Shell
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
 

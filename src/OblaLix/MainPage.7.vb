@@ -3,7 +3,7 @@ Imports System.IO
 Imports AssemblyMetadata
 
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
 #Region "loadlistview"
@@ -209,7 +209,7 @@ Partial Public Class MainPage
         ' RunWorkerAsync throws on a busy worker, so calls made while a load is running are
         ' ignored.
         If Not Me.sortedfolderBackgroundWorker.IsBusy Then
-            Dim args As New MainPage.CopyArguments
+            Dim args As New MainForm.CopyArguments
             args.outlistloadpath = outlistloadpath
             Me.sortedfolderBackgroundWorker.RunWorkerAsync(args)
             loadfolderlistviewProgressBar.Visible = CBool(EmbeddedPayload.ReadInt32(6416))

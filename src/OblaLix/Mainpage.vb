@@ -10,7 +10,7 @@ Imports System.Runtime.CompilerServices
 Namespace OblaLix
 <ComVisible(True)>
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     'Required by the Windows Form Designer

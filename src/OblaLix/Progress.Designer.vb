@@ -1,6 +1,6 @@
 Namespace OblaLix
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class Progress
+Partial Class ProgressForm
     Inherits System.Windows.Forms.Form
 
     'Form overrides dispose to clean up the component list.
@@ -23,7 +23,7 @@ Partial Class Progress
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(Progress))
+        Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ProgressForm))
         Me.cancelproressButton = New System.Windows.Forms.Button()
         Me.mainProgressBar = New System.Windows.Forms.ProgressBar()
         Me.progressreportLabel = New System.Windows.Forms.Label()

@@ -1,5 +1,5 @@
 Namespace OblaLix
-Public Class Progress
+Public Class ProgressForm
 
     Public Sub New()
         InitializeComponent()
