@@ -1,7 +1,7 @@
 Option Strict On
 Option Explicit On
 
-Namespace AssemblyMetadata
+Namespace My.Resources
     
     '''<summary>
     '''  A strongly-typed resource class, for looking up localized strings, etc.
@@ -10,7 +10,7 @@ Namespace AssemblyMetadata
      Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
      Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute(),  _
      Global.Microsoft.VisualBasic.HideModuleNameAttribute()>  _
-    Friend Module AppResources
+    Friend Module Resources
         
         Private resourceMan As Global.System.Resources.ResourceManager
         
@@ -23,7 +23,7 @@ Namespace AssemblyMetadata
         Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
             Get
                 If Object.ReferenceEquals(resourceMan, Nothing) Then
-                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("My.Resources.Resources", GetType(AppResources).Assembly)
+                    Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("My.Resources.Resources", GetType(Resources).Assembly)
                     resourceMan = temp
                 End If
                 Return resourceMan
@@ -201,6 +201,42 @@ Namespace AssemblyMetadata
             Get
                 Dim obj As Object = ResourceManager.GetObject("yellowUPArrow", resourceCulture)
                 Return CType(obj,System.Drawing.Bitmap)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property Str_Delete() As String
+            Get
+                Return ResourceManager.GetString("Str_Delete", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property str_Delete_confirmation() As String
+            Get
+                Return ResourceManager.GetString("str_Delete_confirmation", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property Str_Enter_Newname() As String
+            Get
+                Return ResourceManager.GetString("Str_Enter_Newname", resourceCulture)
+            End Get
+        End Property
+        
+        '''<summary>
+        '''  Looks up a localized string.
+        '''</summary>
+        Friend ReadOnly Property Str_Folder() As String
+            Get
+                Return ResourceManager.GetString("Str_Folder", resourceCulture)
             End Get
         End Property
     End Module

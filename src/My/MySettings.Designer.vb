@@ -45,7 +45,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("True")>
-        Public Property ScanJpg As Boolean
+        Public Property thjpg As Boolean
             Get
                 Return CType(Me("thjpg"), Boolean)
             End Get
@@ -56,7 +56,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("True")>
-        Public Property ScanGif As Boolean
+        Public Property thgif As Boolean
             Get
                 Return CType(Me("thgif"), Boolean)
             End Get
@@ -67,7 +67,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("True")>
-        Public Property ScanPng As Boolean
+        Public Property thpng As Boolean
             Get
                 Return CType(Me("thpng"), Boolean)
             End Get
@@ -78,7 +78,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("True")>
-        Public Property ScanBmp As Boolean
+        Public Property thbmp As Boolean
             Get
                 Return CType(Me("thbmp"), Boolean)
             End Get
@@ -89,7 +89,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("True")>
-        Public Property ScanPsd As Boolean
+        Public Property thpsd As Boolean
             Get
                 Return CType(Me("thpsd"), Boolean)
             End Get
@@ -122,7 +122,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("True")>
-        Public Property ScanMp4 As Boolean
+        Public Property thmp4 As Boolean
             Get
                 Return CType(Me("thmp4"), Boolean)
             End Get
@@ -155,7 +155,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("True")>
-        Public Property ScanWma As Boolean
+        Public Property thwma As Boolean
             Get
                 Return CType(Me("thwma"), Boolean)
             End Get
@@ -166,7 +166,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("True")>
-        Public Property ScanMp3 As Boolean
+        Public Property thmp3 As Boolean
             Get
                 Return CType(Me("thmp3"), Boolean)
             End Get
@@ -177,7 +177,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("True")>
-        Public Property ScanWav As Boolean
+        Public Property thwav As Boolean
             Get
                 Return CType(Me("thwav"), Boolean)
             End Get
@@ -188,7 +188,7 @@ Namespace My
 
         <Global.System.Configuration.UserScopedSettingAttribute(), Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
          Global.System.Configuration.DefaultSettingValueAttribute("True")>
-        Public Property ScanM4a As Boolean
+        Public Property thm4a As Boolean
             Get
                 Return CType(Me("thm4a"), Boolean)
             End Get
@@ -324,5 +324,26 @@ Namespace My
                 Me("selecteddirectories") = value
             End Set
         End Property
+
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(), Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+         Global.System.Configuration.DefaultSettingValueAttribute("HKEY_CURRENT_USER\Software\OblaLix")>
+        Public ReadOnly Property RegistrySequenceNumber As String
+            Get
+                Return CType(Me("RegistrySequenceNumber"), String)
+            End Get
+        End Property
     End Class
+
+    <Global.Microsoft.VisualBasic.HideModuleNameAttribute(),
+     Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),
+     Global.System.Runtime.CompilerServices.CompilerGeneratedAttribute()>
+    Friend Module MySettingsProperty
+
+        <Global.System.ComponentModel.Design.HelpKeywordAttribute("My.Settings")>
+        Friend ReadOnly Property Settings() As Global.My.MySettings
+            Get
+                Return Global.My.MySettings.Default
+            End Get
+        End Property
+    End Module
 End Namespace

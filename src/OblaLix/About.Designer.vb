@@ -41,7 +41,7 @@ Partial Class About
         '
         'PictureBox1
         '
-        Me.PictureBox1.Image = Global.AssemblyMetadata.AppResources.logoblue
+        Me.PictureBox1.Image = Global.My.Resources.logoblue
         Me.PictureBox1.Location = New System.Drawing.Point(0, 4)
         Me.PictureBox1.Name = "PictureBox1"
         Me.PictureBox1.Size = New System.Drawing.Size(61, 57)

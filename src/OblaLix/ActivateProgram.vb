@@ -1,7 +1,7 @@
 Imports System.Net
 Namespace OblaLix
 <System.Runtime.InteropServices.ComVisible(True)> _
-Public Class ActivateProgram
+Public Class FormHost
 
 #Region "General Variables"
     Dim objvb As New GenFunctions
@@ -40,7 +40,7 @@ Public Class ActivateProgram
 
 #Region "Class Functions"
     Public Sub ValidRegistration(thtext, thtext2)
-        My.Computer.Registry.SetValue(Settings.RegistrySequenceNumber, "Unlock", thtext)
+        My.Computer.Registry.SetValue(My.Settings.RegistrySequenceNumber, "Unlock", thtext)
         My.Settings.Myunlock = thtext2
         MainForm.ActivateToolStripMenuItem.Visible = True
         MainForm.buyoblalixButton.Visible = True
