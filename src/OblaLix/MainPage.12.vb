@@ -1,8 +1,18 @@
 Imports System.ComponentModel
 
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits Form
+
+    ' Parts of the Select filters below: level = 'value' ... And filename = 'file'.
+    Private Const filefull As String = "filename"
+    Private Const queryslash As String = "'"
+    Private Const EquStringStart As String = " = "
+    Private Const SpaceString As String = " "
+    Private Const EmptyString As String = ""
+    Private Const IntZero As Integer = 0
+    ' What CheckForDuplicate and Checkiffileexists return when the file is already there.
+    Private Const Duplicatetrue As String = "1"
 
 
     Private Sub FilterTextBoxChanged(sender As Object, e As EventArgs) Handles Button1.Click

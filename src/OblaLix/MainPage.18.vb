@@ -6,10 +6,25 @@ Imports System.Data.OleDb
 
 
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
 #Region "Node string declarations"
+    Private Const STR_Starter As String = ""
+    Private Const STR_ZeroCharacterString As String = ""
+    Private Const STR_FileSeparator As String = "."
+    Private Const STR_DoesFileExists2 As String = Duplicatetrue
+    Private Const STR_DoesFileExists3 As String = "exists"
+    Private Const STR_FileName As String = "FileName"
+    Private Const STR_FolderName As String = "FolderName"
+    Private Const STR_Remarks As String = "Remarks"
+    Private Const STR_Insertcolumntostring As String = "insertcolumn"
+    Private Const STR_Integer_Zero As Integer = 0
+    Private Const STR_Integer_One As Integer = 1
+    Private Const Message_Span_EditOperation As String = "A file with this name already exists here."
+    Private Const Message_Heading_EditOperation As String = "Rename"
+    Private Const Message_Span3 As String = "The folder, file and remarks columns already exist."
+    Private Const Message_Heading3 As String = "Insert column"
 
 #End Region
     Private Sub OnOutputListLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.LabelEditEventArgs) Handles outputListView.AfterLabelEdit
@@ -57,7 +72,7 @@ Partial Public Class MainPage
                 If e.Label IsNot Nothing Then
 
 
-                    Dim tempname As String = Right(outputListView.SelectedItems.Item(0).Name, Len(outputListView.SelectedItems.Item(0).Name) - outputListView.SelectedItems.Item(0).Name.IndexOf($"{STR_FileSeparator}"))
+                    Dim tempname As String = Strings.Right(outputListView.SelectedItems.Item(0).Name, Len(outputListView.SelectedItems.Item(0).Name) - outputListView.SelectedItems.Item(0).Name.IndexOf($"{STR_FileSeparator}"))
 
 
                     ' On a duplicate the edit is cancelled so the item keeps its old text; the
@@ -101,7 +116,7 @@ Partial Public Class MainPage
         ' with the separator at index 3 gives its last 4 characters; with no separator IndexOf is
         ' -1 and the whole name is kept. This suffix is added to the new label before the
         ' duplicate check.
-        Dim temnodename As String = Right(treeresultListView.Items(e.Item).Name, Len(treeresultListView.Items(e.Item).Name) - treeresultListView.Items.Item(e.Item).Name.IndexOf($"{STR_FileSeparator}"))
+        Dim temnodename As String = Strings.Right(treeresultListView.Items(e.Item).Name, Len(treeresultListView.Items(e.Item).Name) - treeresultListView.Items.Item(e.Item).Name.IndexOf($"{STR_FileSeparator}"))
         'Treelistview items edits Begin
         Dim mchstr As String = STR_Starter
         If patharray.Count = 1 Then

@@ -4,8 +4,11 @@ Imports System.Runtime.InteropServices
 Imports Microsoft.WindowsAPICodePack.Shell
 
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits Form
+
+    Private Const tobeothersentence As String = "Some files already exist in the target folder and were not pasted."
+    Private Const TheName As String = "Paste"
 
     Private Sub ImportSelectedRecords(ByVal sender As Object, ByVal e As EventArgs) Handles pasteToolStripMenuItem.Click
         Try

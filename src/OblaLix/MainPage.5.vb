@@ -4,7 +4,7 @@ Imports System.Drawing.Imaging
 Imports Microsoft.WindowsAPICodePack.Shell
 
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     'Bindings and lists for selected files and directories
@@ -135,12 +135,12 @@ Partial Public Class MainPage
 
 
             ' Walking backwards keeps RemoveAt from shifting items that have not been visited yet.
-            ' A True result from FileTypeCheck drops the file, as does a path already listed.
+            ' A file whose type FileTypeCheck rejects is dropped, as is a path already listed.
             For IDX = selectedfiles.Count - 1 To 0 Step -1
                 'Check for the right file type
 
 
-                If _genFunctions.FileTypeCheck(selectedfiles(IDX), theargs) = True Then
+                If _genFunctions.FileTypeCheck(selectedfiles(IDX), theargs) = False Then
                     selectedfiles.RemoveAt(IDX)
                 ElseIf _availableFilePaths.Contains(selectedfiles(IDX)) Then
                     selectedfiles.RemoveAt(IDX)

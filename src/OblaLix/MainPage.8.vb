@@ -1,8 +1,20 @@
 Imports AssemblyMetadata
 
 Namespace OblaLix
-Partial Public Class MainPage
+Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
+
+    ' Columns of _duplicatesTable; txtcol holds each entry's key and is taken from the result
+    ' row of the same name.
+    Private Const txtcol As String = "filenamecopy"
+    Private Const datecreated As String = "datecreated"
+    Private Const imgoriginalFilepath As String = "imgoriginalFilepath"
+    ' Image key shared by every folder entry.
+    Private Const txtsubitems As String = "subitems"
+    Private Const progressint As Integer = 1
+    Private Const txtEmpty As String = ""
+    ' _sortMode once both image lists are built.
+    Private Const txtctls As String = "controls"
 
     ''' <summary>
     ''' Fills _duplicatesTable and two image lists for the current grouping level. Above the deepest
@@ -39,9 +51,9 @@ Partial Public Class MainPage
 
         ' Every folder row shares this one image. Folder rows store the same txtsubitems key in
         ' their datecreated column.
-        _Imglist.Images.Add(txtsubitems, DriveHelper.CenteredImagetobitmap(AppResources.Folder, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
+        _Imglist.Images.Add(txtsubitems, _genFunctions.CenteredImagetobitmap(My.Resources.Folder, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
 
-        Folderimglist.Images.Add(txtsubitems, DriveHelper.CenteredImagetobitmap(AppResources.Folder, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
+        Folderimglist.Images.Add(txtsubitems, _genFunctions.CenteredImagetobitmap(My.Resources.Folder, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
 
 
 
@@ -70,11 +82,11 @@ Partial Public Class MainPage
 
                     Dim dr1 As DataRow = _duplicatesTable.NewRow()
 
-                    dr1(txtcol) = DriveHelper.SetFiletypes(_currentLevel, drw(_currentLevel)).ToString
+                    dr1(txtcol) = _genFunctions.SetFiletypes(_currentLevel, drw(_currentLevel)).ToString
                     dr1("filename") = ""
                     dr1("filepath") = drw(_currentLevel)
                     dr1(datecreated) = txtsubitems
-                    dr1(imgoriginalFilepath) = DriveHelper.SetFiletypes(_currentLevel, drw(_currentLevel))
+                    dr1(imgoriginalFilepath) = _genFunctions.SetFiletypes(_currentLevel, drw(_currentLevel))
 
                     _duplicatesTable.Rows.Add(dr1)
 
@@ -101,7 +113,7 @@ Partial Public Class MainPage
                         dr1("filename") = drw1("filename").ToString
                         dr1("filepath") = txtEmpty
                         dr1(datecreated) = drw1("datecreated")
-                        dr1(imgoriginalFilepath) = DriveHelper.SetFiletypes(_currentLevel, drw1(_currentLevel))
+                        dr1(imgoriginalFilepath) = _genFunctions.SetFiletypes(_currentLevel, drw1(_currentLevel))
 
 
                         ' The row's txtcol value is also the key of both thumbnails added below,
@@ -112,8 +124,8 @@ Partial Public Class MainPage
                         ' BackgroundWorker passes the exception to RunWorkerCompleted.
                         Using _sshell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
 
-                            _Imglist.Images.Add(drw1(txtcol).ToString, DriveHelper.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
-                            Folderimglist.Images.Add(drw1(txtcol).ToString, DriveHelper.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
+                            _Imglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
+                            Folderimglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
                         End Using
                     Next
 
@@ -142,7 +154,7 @@ Partial Public Class MainPage
 
                     Dim dr1 As DataRow = _duplicatesTable.NewRow()
 
-                    dr1(txtcol) = DriveHelper.SetFiletypes(_currentLevel, drw(_currentLevel)).ToString
+                    dr1(txtcol) = _genFunctions.SetFiletypes(_currentLevel, drw(_currentLevel)).ToString
                     dr1("filename") = ""
                     dr1("filepath") = drw(_currentLevel)
                     dr1(datecreated) = txtsubitems
@@ -170,8 +182,8 @@ Partial Public Class MainPage
 
                         Using _sshell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
 
-                            _Imglist.Images.Add(drw1(txtcol).ToString, DriveHelper.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
-                            Folderimglist.Images.Add(drw1(txtcol).ToString, DriveHelper.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
+                            _Imglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
+                            Folderimglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
 
 
                         End Using
@@ -206,8 +218,8 @@ Partial Public Class MainPage
 
                 Using _sshell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
 
-                    _Imglist.Images.Add(drw1(txtcol).ToString, DriveHelper.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
-                    Folderimglist.Images.Add(drw1(txtcol).ToString, DriveHelper.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
+                    _Imglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
+                    Folderimglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
 
                 End Using
             Next
@@ -243,7 +255,7 @@ Partial Public Class MainPage
 
                         Dim dr1 As DataRow = _duplicatesTable.NewRow()
 
-                        dr1(txtcol) = DriveHelper.SetFiletypes(_currentLevel, drw(_currentLevel)).ToString
+                        dr1(txtcol) = _genFunctions.SetFiletypes(_currentLevel, drw(_currentLevel)).ToString
                         dr1("filename") = ""
                         dr1("filepath") = drw(_currentLevel)
                         dr1(datecreated) = txtsubitems
@@ -272,8 +284,8 @@ Partial Public Class MainPage
 
                             Using _sshell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
 
-                                _Imglist.Images.Add(drw1(txtcol).ToString, DriveHelper.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
-                                Folderimglist.Images.Add(drw1(txtcol).ToString, DriveHelper.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
+                                _Imglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
+                                Folderimglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
 
 
                             End Using
@@ -309,8 +321,8 @@ Partial Public Class MainPage
 
                 Using _sshell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
 
-                    _Imglist.Images.Add(drw1(txtcol).ToString, DriveHelper.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
-                    Folderimglist.Images.Add(drw1(txtcol).ToString, DriveHelper.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
+                    _Imglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
+                    Folderimglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
 
 
                 End Using
@@ -345,8 +357,8 @@ Partial Public Class MainPage
 
                 Using _sshell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
 
-                    _Imglist.Images.Add(drw1(txtcol).ToString, DriveHelper.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
-                    Folderimglist.Images.Add(drw1(txtcol).ToString, DriveHelper.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
+                    _Imglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
+                    Folderimglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
 
                 End Using
             Next

@@ -1,0 +1,5 @@
+Namespace OblaLix
+Public Class DataGridViewCheckBoxHeaderCell
+    Inherits DataGridViewColumnHeaderCell
+End Class
+End Namespace
