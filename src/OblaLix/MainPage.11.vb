@@ -167,6 +167,24 @@ Partial Public Class MainForm
 
 
     ''' <summary>
+    ''' The folder and tree result lists show the same files as the table, so selecting one of them
+    ''' shows its preview and media details in the same way. An entry that is no file, such as a
+    ''' folder, leaves them as they are.
+    ''' </summary>
+    Private Sub ShowSelectedListFile(sender As Object, e As EventArgs) Handles outputListView.SelectedIndexChanged, treeresultListView.SelectedIndexChanged
+        Dim list As ListView = CType(sender, ListView)
+        If list.SelectedItems.Count <> 1 OrElse Not IO.File.Exists(list.SelectedItems(0).Name) Then Exit Sub
+        Dim filepath As String = list.SelectedItems(0).Name
+        Using file = ShellFile.FromFilePath(filepath)
+            mainPictureBox.Image = file.Thumbnail.LargeBitmap
+        End Using
+        mainPictureBox.Tag = filepath
+        mediadetailsDataGridView.DataSource = _genFunctions.File_Data(filepath)
+        mainPictureBox.Visible = True
+        mediadetailsDataGridView.Visible = True
+    End Sub
+
+    ''' <summary>
     ''' Fills a cell left empty by editing before the duplicate check runs, so the check never sees
     ''' DBNull. Errors from the check are ignored.
     ''' </summary>
