@@ -21,8 +21,8 @@ Partial Public Class MainForm
         _filesTable = New DataTable("thtempmediadetailsdatatable")
         Dim thdataColumn1 As DataColumn
         Dim thdatarow As DataRow
-        thdataColumn1 = _filesTable.Columns.Add("filename", GetType(String))
-        thdataColumn1 = _filesTable.Columns.Add("filepath", GetType(String))
+        thdataColumn1 = _filesTable.Columns.Add("Name", GetType(String))
+        thdataColumn1 = _filesTable.Columns.Add("Fullname", GetType(String))
         thdataColumn1 = _filesTable.Columns.Add("filetype", GetType(String))
         thdataColumn1 = _filesTable.Columns.Add("filesize", GetType(String))
         Try

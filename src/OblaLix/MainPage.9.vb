@@ -121,12 +121,12 @@ Partial Public Class MainForm
         ' Rows come from _resultTable, not from result, so that table must already hold the
         ' selected node's files when this runs.
         For Each arow In _resultTable.Rows
-            listviewrow = New ListViewItem(arow("mfilename").ToString, 0)
-            listviewrow.Tag = arow("mdirectory")
-            listviewrow.Name = arow("larr")
+            listviewrow = New ListViewItem(arow("icon").ToString, 0)
+            listviewrow.Tag = arow("Path")
+            listviewrow.Name = arow("Name")
             ' Setting ImageKey clears the image index given above, so each thumbnail is found by
             ' file name in the image list.
-            listviewrow.ImageKey = arow("mfilename")
+            listviewrow.ImageKey = arow("icon")
             treeresultListView.Items.Add(listviewrow)
         Next
     End Sub

@@ -12,7 +12,7 @@ Public Class ProgressForm
     Private Sub cancelproressButton_Click(sender As Object, e As EventArgs) Handles cancelproressButton.Click
         ' This text must match the value MainForm stores in thcurrentbackgroundprogress exactly,
         ' or no branch runs.
-        If MainForm.thcurrentbackgroundprogress = "compileFilesBackgroundWorker" Then
+        If MainForm.thcurrentbackgroundprogress = "compileimages" Then
             If MainForm.compileFilesBackgroundWorker.IsBusy Then
                 If MainForm.compileFilesBackgroundWorker.WorkerSupportsCancellation Then MainForm.compileFilesBackgroundWorker.CancelAsync()
             End If
