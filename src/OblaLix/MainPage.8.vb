@@ -42,7 +42,7 @@ Partial Public Class MainForm
         Dim dcLimit As DataColumn = _duplicatesTable.Columns.Add(datecreated, GetType(String))
         _duplicatesTable.Columns.Add(imgoriginalFilepath, GetType(String))
         _Imglist.ImageSize = New Size(200, 200)
-        Folderimglist.ImageSize = New Size(257, 200)
+        Folderimglist.ImageSize = New Size(256, 200)
 
         ' 32-bit depth keeps the alpha channel of the folder icon and the shell thumbnails.
         _Imglist.ColorDepth = ColorDepth.Depth32Bit
