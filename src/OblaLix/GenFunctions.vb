@@ -50,11 +50,12 @@ Public Class GenFunctions
     End Sub
 
     ''' <summary>
-    ''' Ends the program, as a licence that does not belong to this machine is refused.
+    ''' Ends the program at once, as a licence that does not belong to this machine is refused.
+    ''' The callers go on to use the window's controls, so it is not closed the usual way.
     ''' </summary>
     Public Sub close()
         MessageBox.Show("The stored licence is not valid on this computer.", My.Settings.ApplicationName, MessageBoxButtons.OK, MessageBoxIcon.Stop)
-        Application.Exit()
+        End
     End Sub
 
     ''' <summary>
