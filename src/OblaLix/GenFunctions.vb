@@ -145,17 +145,13 @@ Public Class GenFunctions
 
     ''' <summary>
     ''' A width by height bitmap with the image in its middle, scaled down to fit when it is
-    ''' larger; the rest stays transparent.
+    ''' larger; the rest stays transparent. Class1.AddCenteredImage draws it.
     ''' </summary>
     Public Function CenteredImagetobitmap(image As Image, width As Integer, height As Integer) As Bitmap
-        Dim bmp As New Bitmap(width, height)
-        Dim factor As Double = Math.Min(1, Math.Min(width / image.Width, height / image.Height))
-        Dim drawWidth As Integer = CInt(image.Width * factor)
-        Dim drawHeight As Integer = CInt(image.Height * factor)
-        Using gr As Graphics = Graphics.FromImage(bmp)
-            gr.DrawImage(image, (width - drawWidth) \ 2, (height - drawHeight) \ 2, drawWidth, drawHeight)
-        End Using
-        Return bmp
+        Dim list As New ImageList With {.ImageSize = New Size(width, height), .ColorDepth = ColorDepth.Depth32Bit}
+        Dim centring As New Class1
+        centring.AddCenteredImage(list, image)
+        Return CType(list.Images(0), Bitmap)
     End Function
 
     ''' <summary>
