@@ -27,7 +27,7 @@ Public Class About
     ''' Runs on every close, including the title-bar button, so the main window never stays disabled
     ''' after this dialog goes away.
     ''' </summary>
-    Private Sub [About_Closing](sender As Object, e As Windows.Forms.FormClosingEventArgs) Handles MyBase.Closing
+    Private Sub [About_Closing](sender As Object, e As Windows.Forms.FormClosingEventArgs) Handles MyBase.FormClosing
 
         My.Forms.MainForm.Enabled = True
 

@@ -55,7 +55,7 @@ Public Class FormHost
 #End Region
 
 #Region "CLOSING"
-    Private Sub ActivateProgram_Closing(sender As Object, e As FormClosingEventArgs) Handles MyBase.Closing
+    Private Sub ActivateProgram_Closing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         MainForm.Enabled = True
     End Sub
 #End Region

@@ -219,7 +219,7 @@ Partial Public Class MainForm
         _genFunctions.initiate()
     End Sub
 
-    Private Sub DisposeControls(sender As Object, e As FormClosingEventArgs) Handles Me.Closing
+    Private Sub DisposeControls(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
         _resultTable2.Dispose()
         mainDataGridView.Dispose()

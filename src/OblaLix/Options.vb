@@ -166,7 +166,7 @@ Public Class Options
         Me.Close()
     End Sub
 
-    Private Sub OptionsFormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.Closing
+    Private Sub OptionsFormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         ' This also runs when the window is closed from the title bar, so the main window is
         ' re-enabled on every path out.
         MainForm.Enabled = True
