@@ -62,9 +62,6 @@ Partial Public Class MainForm
         ' The value must match a row exactly, including the space after the colon in these
         ' entries.
         foldersizeComboBox.SelectedValue = "2: 0"
-        level1ComboBox.SelectedItem = "Complete Tree"
-        level2ComboBox.SelectedItem = "Selected Folder"
-        level3ComboBox.SelectedItem = "Sub 1 Folders"
         Dim sqThImageSizesTable As DataTable = New DataTable
         Dim name1Column As DataColumn = sqThImageSizesTable.Columns.Add("text", GetType(String))
         Dim value1Column As DataColumn = sqThImageSizesTable.Columns.Add("value", GetType(Short))
