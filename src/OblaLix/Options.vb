@@ -55,7 +55,7 @@ Public Class Options
                 And MainForm.analysefilesButton.Visible Then
                 MainForm.prompt2panel.Visible = True
             End If
-            If MainForm.mainGroupBox.Visible = True _
+            If MainForm.mainGroupBox.Visible = False _
                 And MainForm.mydirectoriesGroupBox.Visible _
                 And MainForm.analysefilesButton.Visible = True Then
                 MainForm.prompt3panel.Visible = True
