@@ -29,6 +29,7 @@ Public Class Class1
 
         'Draw the image centred in the bitmap
         gr.DrawImage(image, rect)
+        gr.Dispose()
 
         'Add the new image to the list
         list.Images.Add(bmp)

@@ -48,14 +48,14 @@ Public Class CustomTabControl
                 g.FillRectangle(solid, rect)
                 g.DrawRectangle(pnb, rect)
             End If
-            g.DrawString(Me.TabPages(i).Text, Me.Font, Brushes.Black, rect, New StringFormat With {
+            g.DrawString(Me.TabPages(i).Text, Me.Font, If(i = SelectedIndex, Brushes.White, Brushes.Black), rect, New StringFormat With {
                     .Alignment = StringAlignment.Center,
                     .LineAlignment = StringAlignment.Center
                 })
         Next
 
         ' This pass paints over unselected tabs, so the hover colour replaces the first pass; the
-        ' selected tab keeps its black fill.
+        ' selected tab keeps its black fill and its white label.
         For t As Integer = 0 To (TabCount - 1)
             Dim t_rect As Rectangle = Me.GetTabRect(t)
             Dim t_rectb As Rectangle = Me.GetTabRect(t)
@@ -70,16 +70,17 @@ Public Class CustomTabControl
                     g.DrawRectangle(pnb, t_rectb)
                 End If
             End If
-            g.DrawString(Me.TabPages(t).Text, Me.Font, Brushes.Black, t_rect, New StringFormat With {
+            g.DrawString(Me.TabPages(t).Text, Me.Font, If(SelectedIndex = t, Brushes.White, Brushes.Black), t_rect, New StringFormat With {
                     .Alignment = StringAlignment.Center,
                     .LineAlignment = StringAlignment.Center
                 })
         Next
         ' All drawing goes to an off-screen bitmap first and is copied to the screen in one call.
-        e.Graphics.DrawImage(bg.Clone(), 0, 0)
+        e.Graphics.DrawImage(bg, 0, 0)
         g.Dispose()
         bg.Dispose()
         pnb.Dispose()
+        solid.Dispose()
         MyBase.OnPaint(e)
     End Sub
 
