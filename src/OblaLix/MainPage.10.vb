@@ -107,7 +107,7 @@ Partial Public Class MainForm
                         ' Example: with 20 rows and thcounter at 10, this reports CInt(10 / 20 *
                         ' 100) = 50.
                         sortedtreeBackgroundWorker.ReportProgress(CInt((thcounter / thtreeview.Rows.Count) * 100))
-                        thcounter = thcounter + 10
+                        thcounter = thcounter + 1
 
 
                     End If

@@ -143,8 +143,8 @@ Partial Public Class MainForm
     ''' thumbnail and details.
     ''' </summary>
     Private Sub ShowFileDetails(sender As Object, e As DataGridViewCellEventArgs) Handles mainDataGridView.RowEnter
-        Using file = ShellFile.FromFilePath(mainDataGridView.Rows(e.RowIndex).Cells(ResourceStrings.ReadString(10198)).Value)
-            Try
+        Try
+            Using file = ShellFile.FromFilePath(mainDataGridView.Rows(e.RowIndex).Cells(ResourceStrings.ReadString(10198)).Value)
 
                 mainPictureBox.Image = file.Thumbnail.LargeBitmap
                 mainPictureBox.Tag = mainDataGridView.Rows(e.RowIndex).Cells(ResourceStrings.ReadString(10198)).Value
@@ -159,10 +159,10 @@ Partial Public Class MainForm
                     mediadetailsDataGridView.Columns(ResourceStrings.ReadString(11276)).Width = CInt(ResourceStrings.ReadString(11287))
                 End If
 
-            Catch
-                Exit Sub
-            End Try
-        End Using
+            End Using
+        Catch
+            Exit Sub
+        End Try
     End Sub
 
 

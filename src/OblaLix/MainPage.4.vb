@@ -140,10 +140,10 @@ Partial Public Class MainForm
                 ' nothing. Only top-level nodes are searched, so a subfolder of a loaded root can
                 ' still be added as its own root.
                 Dim nodeexist = mydirectoriesTreeView.Nodes.Find(FolderBrowserDialog1.SelectedPath, False)
-                If nodeexist.Count <= 0 Then
+                ' BackgroundWorker throws if RunWorkerAsync is called while a previous load is
+                ' still running, so a folder picked then is not loaded.
+                If nodeexist.Count <= 0 And Not directoriesBackgroundWorker.IsBusy Then
                     args.thtopdirectory = FolderBrowserDialog1.SelectedPath
-                    ' BackgroundWorker throws if RunWorkerAsync is called while a previous load is
-                    ' still running.
                     directoriesBackgroundWorker.RunWorkerAsync(args)
                     prompt1panel.Visible = False
                     mydirectoriesGroupBox.Visible = True

@@ -151,16 +151,16 @@ Partial Public Class MainForm
             If selectedfiles.Count > 0 Then _availableFilePaths.AddRange(selectedfiles)
         End If
         If Not thischeckedbit Then
-            ' Unticking removes every entry whose path begins with this folder's path, so files
-            ' and folders from its subfolders go as well.
+            ' Unticking removes this folder and every entry inside it, so files and folders from
+            ' its subfolders go as well, but a sibling whose name begins the same way stays.
             For IDX = _availableFilePaths.Count - 1 To 0 Step -1
-                If Microsoft.VisualBasic.Left(_availableFilePaths(IDX).ToString, Len(targetpath)) = targetpath Then
+                If Microsoft.VisualBasic.Left(_availableFilePaths(IDX).ToString & Path.DirectorySeparatorChar, Len(targetpath) + 1) = targetpath & Path.DirectorySeparatorChar Then
                     _availableFilePaths.RemoveAt(IDX)
                 End If
 
             Next
             For IDX = _fileList.Count - 1 To 0 Step -1
-                If Microsoft.VisualBasic.Left(_fileList(IDX).ToString, Len(targetpath)) = targetpath Then
+                If Microsoft.VisualBasic.Left(_fileList(IDX).ToString & Path.DirectorySeparatorChar, Len(targetpath) + 1) = targetpath & Path.DirectorySeparatorChar Then
                     _fileList.RemoveAt(IDX)
                 End If
             Next
@@ -182,8 +182,8 @@ Partial Public Class MainForm
 
 
         ' Checks set in code, as in SetNodesChecked, arrive with TreeViewAction.Unknown, so only
-        ' the user's own click starts a load and the cascade does not start a load per child.
-        If e.Action = TreeViewAction.ByMouse Then
+        ' the user's own click or key starts a load and the cascade does not start a load per child.
+        If e.Action = TreeViewAction.ByMouse Or e.Action = TreeViewAction.ByKeyboard Then
             Dim thargs As New CopyArguments
             thargs.selectednodechecked = e.Node.Checked
             thargs.selecteddirectory = e.Node.Name

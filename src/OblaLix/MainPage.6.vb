@@ -78,7 +78,7 @@ Partial Public Class MainForm
         Catch ex As Exception
             Dim dr As DialogResult
             dr = MessageBox.Show(ex.Message)
-
+            e.Cancel = True
         End Try
     End Sub
     Public Sub availablefilesListView_MouseDoubleClick(sender As Object, e As EventArgs) Handles availablefilesListView.MouseDoubleClick
@@ -170,7 +170,7 @@ Partial Public Class MainForm
             ' The cast holds because the column was generated from an Image-typed data column.
             CType(mainDataGridView.Columns.Item("Pictures"), DataGridViewImageColumn).ImageLayout = DataGridViewImageCellLayout.Zoom
 
-            mainDataGridView.Columns.Item("filename").HeaderText = "<filepath>"
+            mainDataGridView.Columns.Item("filepath").HeaderText = "<filepath>"
             mainDataGridView.Columns.Item("filetype").HeaderText = "<File type>"
             mainDataGridView.Columns.Item("filegroup").ReadOnly = True
 

@@ -93,8 +93,8 @@ Partial Public Class MainForm
             namepath = Microsoft.VisualBasic.Right(item.ToString, Len(item.ToString) - InStrRev(item.ToString, ResourceStrings.ReadString(10979), EmbeddedPayload.ReadInt32(6352), CType(EmbeddedPayload.ReadInt32(6356), CompareMethod)))
             thisyear = _genFunctions.ReturnFileType(item.ToString)
 
-            ' A failed read of the date taken is swallowed, so newFilename keeps whatever value it
-            ' already held.
+            ' A failed read of the date taken is swallowed, and newFilename stays empty.
+            newFilename = Nothing
             Try
                 If thisyear = ResourceStrings.ReadString(10982) Then
                     newFilename = _genFunctions.DateTime_GetDateTakenFromImage(item.ToString)
@@ -222,6 +222,8 @@ Partial Public Class MainForm
         'check the result
         If e.Error IsNot Nothing Then
             Dim mdResult As DialogResult = MessageBox.Show(e.Error.Message)
+            loadfolderlistviewProgressBar.Visible = False
+            folderloadinggifPictureBox.Visible = False
             Return
         ElseIf e.Cancelled Then
             loadfolderlistviewProgressBar.Visible = CBool(EmbeddedPayload.ReadInt32(6424))

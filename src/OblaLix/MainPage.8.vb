@@ -78,7 +78,7 @@ Partial Public Class MainForm
                 End If
 
 
-                If _currentLevel IsNot "" Then
+                If drw(_currentLevel) <> "" Then
 
                     Dim dr1 As DataRow = _duplicatesTable.NewRow()
 
@@ -92,7 +92,7 @@ Partial Public Class MainForm
 
                 End If
 
-                If _currentLevel = "" Then
+                If drw(_currentLevel) = "" Then
 
 
 
@@ -106,6 +106,8 @@ Partial Public Class MainForm
                             sortedfolderBackgroundWorker.ReportProgress(i / view.ToTable.Rows.Count * 99)
 
                         End If
+                        ' Only the files whose own value at this level is empty are listed here.
+                        If drw1(_currentLevel) <> "" Then Continue For
 
 
                         Dim dr1 As DataRow = _duplicatesTable.NewRow()
@@ -150,7 +152,7 @@ Partial Public Class MainForm
                     i += progressint
                     sortedfolderBackgroundWorker.ReportProgress(i / part1.Rows.Count * 99)
                 End If
-                If drw(_currentLevel) IsNot "" Then
+                If drw(_currentLevel) <> "" Then
 
                     Dim dr1 As DataRow = _duplicatesTable.NewRow()
 
@@ -172,6 +174,8 @@ Partial Public Class MainForm
                             i += progressint
                             sortedfolderBackgroundWorker.ReportProgress(i / view.ToTable.Rows.Count * 99)
                         End If
+                        ' Only the files whose own value at this level is empty are listed here.
+                        If drw1(_currentLevel) <> "" Then Continue For
 
                         Dim dr1 As DataRow = _duplicatesTable.NewRow()
                         dr1(txtcol) = drw1(txtcol).ToString
@@ -251,7 +255,7 @@ Partial Public Class MainForm
                         sortedfolderBackgroundWorker.ReportProgress(i / part1.Rows.Count * 99)
                     End If
 
-                    If drw(_currentLevel) IsNot "" Then
+                    If drw(_currentLevel) <> "" Then
 
                         Dim dr1 As DataRow = _duplicatesTable.NewRow()
 
@@ -273,6 +277,8 @@ Partial Public Class MainForm
                                 i = i + progressint
                                 sortedfolderBackgroundWorker.ReportProgress(i / view.ToTable.Rows.Count * 99)
                             End If
+                            ' Only the files whose own value at this level is empty are listed here.
+                            If drw1(_currentLevel) <> "" Then Continue For
 
                             Dim dr1 As DataRow = _duplicatesTable.NewRow()
                             dr1(txtcol) = drw1(txtcol).ToString

@@ -79,8 +79,8 @@ Partial Public Class MainForm
         If Not sortedtreeBackgroundWorker.IsBusy Then
             sortedtreeBackgroundWorker.RunWorkerAsync(argms)
         End If
-        loadtreeresultsProgressBar.Visible = False
-        treeloadingPictureBox.Visible = False
+        loadtreeresultsProgressBar.Visible = True
+        treeloadingPictureBox.Visible = True
     End Sub
 
 
@@ -105,7 +105,7 @@ Partial Public Class MainForm
             MessageBox.Show(e.Error.Message)
         ElseIf e.Cancelled = True Then
             loadtreeresultsProgressBar.Visible = False
-            folderloadinggifPictureBox.Visible = False
+            treeloadingPictureBox.Visible = False
         Else
             loadtreeresultsProgressBar.Visible = False
             treeloadingPictureBox.Visible = False
