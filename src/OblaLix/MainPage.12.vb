@@ -23,21 +23,21 @@ Partial Public Class MainForm
         For i As Integer = 0 To thsearchstrings.Count - 1
             ' Single quotes are doubled so each word stays inside its quoted literal in the
             ' DataView filter expression.
-            thgridsearchstring = thgridsearchstring & "(" & thsearchstrings(i).Replace("'", "''") & ")"
+            thgridsearchstring = thgridsearchstring & "("
             thgridsearchstring = thgridsearchstring & thlevel1 & " LIKE '%" & thsearchstrings(i).Replace("'", "''") & "%'"
             If thlevel2 IsNot "" Then
-                thgridsearchstring = thgridsearchstring & thlevel2 & " LIKE '%" & thsearchstrings(i).Replace("'", "''") & "%'"
+                thgridsearchstring = thgridsearchstring & " Or " & thlevel2 & " LIKE '%" & thsearchstrings(i).Replace("'", "''") & "%'"
             End If
             If thlevel3 IsNot "" Then
-                thgridsearchstring = thgridsearchstring & thlevel3 & " LIKE '%" & thsearchstrings(i).Replace("'", "''") & "%'"
+                thgridsearchstring = thgridsearchstring & " Or " & thlevel3 & " LIKE '%" & thsearchstrings(i).Replace("'", "''") & "%'"
             End If
             thgridsearchstring = thgridsearchstring & " Or tag LIKE '%" & thsearchstrings(i).Replace("'", "''") & "%'"
             ' The id column is converted to a string so a search word can match part of the id
             ' with LIKE.
-            thgridsearchstring = thgridsearchstring & " Or convert(thid, 'System.String') LIKE '%" & thsearchstrings(i).Replace("'", "''") & "%'"
+            thgridsearchstring = thgridsearchstring & " Or convert(thid, 'System.String') LIKE '%" & thsearchstrings(i).Replace("'", "''") & "%') AND "
         Next
 
-        If Microsoft.VisualBasic.Right(thgridsearchstring, 3) = " AND " Then
+        If Microsoft.VisualBasic.Right(thgridsearchstring, 5) = " AND " Then
             thgridsearchstring = Microsoft.VisualBasic.Left(thgridsearchstring, Len(thgridsearchstring) - 5)
         End If
         Dim thdv As DataView = _resultTable2.AsDataView()
@@ -59,12 +59,12 @@ Partial Public Class MainForm
         If thlevel3 IsNot "" Then
             ' OriginalRows limits the search to rows as last accepted, so rows added since are not
             ' counted.
-            If _resultTable2.Select(thlevel1 & EquStringStart & queryslash & strlevel1 & queryslash & SpaceString & thlevel2 & EquStringStart & queryslash & strlevel2 & queryslash & SpaceString & thlevel3 & EquStringStart & queryslash & strlevel3 & queryslash & SpaceString & "And" & SpaceString & filefull & EquStringStart & queryslash & thfile.Replace("'", "''") & queryslash & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
+            If _resultTable2.Select(thlevel1 & EquStringStart & queryslash & strlevel1 & queryslash & SpaceString & "And" & SpaceString & thlevel2 & EquStringStart & queryslash & strlevel2 & queryslash & SpaceString & "And" & SpaceString & thlevel3 & EquStringStart & queryslash & strlevel3 & queryslash & SpaceString & "And" & SpaceString & filefull & EquStringStart & queryslash & thfile.Replace("'", "''") & queryslash & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
                 thdup = Duplicatetrue
             End If
         End If
         If thlevel2 IsNot "" Then
-            If _resultTable2.Select(thlevel1 & EquStringStart & queryslash & strlevel1 & queryslash & SpaceString & thlevel2 & EquStringStart & queryslash & strlevel2 & queryslash & SpaceString & "And" & SpaceString & filefull & EquStringStart & queryslash & thfile.Replace("'", "''") & queryslash & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
+            If _resultTable2.Select(thlevel1 & EquStringStart & queryslash & strlevel1 & queryslash & SpaceString & "And" & SpaceString & thlevel2 & EquStringStart & queryslash & strlevel2 & queryslash & SpaceString & "And" & SpaceString & filefull & EquStringStart & queryslash & thfile.Replace("'", "''") & queryslash & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
                 thdup = Duplicatetrue
             End If
         End If
@@ -80,14 +80,14 @@ Partial Public Class MainForm
     Public Function Checkiffileexists(thfile, strlevel1, strlevel2, strlevel3)
         Dim thdup As String = EmptyString
         If thlevel3 IsNot "" Then
-            If _resultTable2.Select(thlevel1 & EquStringStart & queryslash & strlevel1 & queryslash & SpaceString & thlevel2 & EquStringStart & queryslash & strlevel2 & queryslash & SpaceString & thlevel3 & EquStringStart & queryslash & strlevel3 & queryslash & SpaceString & "And" & SpaceString & filefull & EquStringStart & queryslash & thfile.Replace("'", "''") & queryslash & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
+            If _resultTable2.Select(thlevel1 & EquStringStart & queryslash & strlevel1 & queryslash & SpaceString & "And" & SpaceString & thlevel2 & EquStringStart & queryslash & strlevel2 & queryslash & SpaceString & "And" & SpaceString & thlevel3 & EquStringStart & queryslash & strlevel3 & queryslash & SpaceString & "And" & SpaceString & filefull & EquStringStart & queryslash & thfile.Replace("'", "''") & queryslash & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
                 thdup = Duplicatetrue
             End If
         End If
         ' Together with the tests above and below, exactly one query runs: the one for the deepest
         ' configured level.
         If thlevel2 IsNot "" And thlevel3 = "" Then
-            If _resultTable2.Select(thlevel1 & EquStringStart & queryslash & strlevel1 & queryslash & SpaceString & thlevel2 & EquStringStart & queryslash & strlevel2 & queryslash & SpaceString & "And" & SpaceString & filefull & EquStringStart & queryslash & thfile.Replace("'", "''") & queryslash & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
+            If _resultTable2.Select(thlevel1 & EquStringStart & queryslash & strlevel1 & queryslash & SpaceString & "And" & SpaceString & thlevel2 & EquStringStart & queryslash & strlevel2 & queryslash & SpaceString & "And" & SpaceString & filefull & EquStringStart & queryslash & thfile.Replace("'", "''") & queryslash & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
                 thdup = Duplicatetrue
             End If
         End If
@@ -105,7 +105,12 @@ Partial Public Class MainForm
 #Region "Check duplicates"
 
     Private Sub OnRefreshCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles checkduplicatesBackgroundWorker.RunWorkerCompleted
-
+        ' A failed check builds no report; a refresh runs it again.
+        If e.Error IsNot Nothing Then
+            MessageBox.Show(e.Error.Message)
+            refreshingLabel.Visible = False
+            Exit Sub
+        End If
         ' The copy button is enabled again only after the duplicate check has finished.
         copyfilesButton.Enabled = True
         UpdateReport()

@@ -15,6 +15,7 @@ Partial Public Class MainForm
             _resultTable2.Rows(ri)("statuscolumn") = ""
             _resultTable2.Rows(ri).Item("sizecolumn") = _resultTable2.Rows(ri).Item("sizecolumn").ToString().Replace("bytes", "")
             _resultTable2.Rows(ri).Item("sourcecolumn") = _resultTable2.Rows(ri).Item("sourcecolumn").ToString().Replace("bytes", "")
+            _resultTable2.Rows(ri).Item(thlevel1) = _resultTable2.Rows(ri).Item(thlevel1).ToString().Replace("bytes", "")
         Next
         ' Commits the resets so all rows count as current rows for the Select calls below.
         _resultTable2.AcceptChanges()
@@ -24,7 +25,7 @@ Partial Public Class MainForm
                 ' A row is flagged when Select returns more than one row for the key built from
                 ' its level values, name and checksum, that is, the row itself plus at least one
                 ' other.
-                If _resultTable2.Select(thlevel1 & "\" & _resultTable2.Rows(ri).Item(thlevel1) & "\" & thlevel2 & "\" & _resultTable2.Rows(ri).Item(thlevel2) & "\" & thlevel3 & "\" & _resultTable2.Rows(ri).Item(thlevel3) & "\" & _resultTable2.Rows(ri).Item("namecolumn") & _resultTable2.Rows(ri).Item("checksumcolumn") & "\", "", DataViewRowState.CurrentRows).Count > 1 Then
+                If _resultTable2.Select(thlevel1 & " = '" & Replace(_resultTable2.Rows(ri).Item(thlevel1) & "", "'", "''") & "' AND " & thlevel2 & " = '" & Replace(_resultTable2.Rows(ri).Item(thlevel2) & "", "'", "''") & "' AND " & thlevel3 & " = '" & Replace(_resultTable2.Rows(ri).Item(thlevel3) & "", "'", "''") & "' AND namecolumn = '" & Replace(_resultTable2.Rows(ri).Item("namecolumn") & "", "'", "''") & "' AND checksumcolumn = '" & Replace(_resultTable2.Rows(ri).Item("checksumcolumn") & "", "'", "''") & "'", "", DataViewRowState.CurrentRows).Count > 1 Then
                     ' flag as duplicate
                     _resultTable2.Rows(ri)("statuscolumn") = "duplicate"
 
@@ -41,7 +42,7 @@ Partial Public Class MainForm
         ' if level3 empty but level2 filled
         If thlevel2 Is "" = False And thlevel3 = "" = True = True Then
             For ri = _resultTable2.Rows.Count - 1 To 0 Step -1
-                If _resultTable2.Select(thlevel1 & "\" & _resultTable2.Rows(ri).Item(thlevel1) & "\" & thlevel2 & "\" & _resultTable2.Rows(ri).Item(thlevel2) & "\" & _resultTable2.Rows(ri).Item("namecolumn") & _resultTable2.Rows(ri).Item("checksumcolumn") & "\", "", DataViewRowState.CurrentRows).Count > 1 Then
+                If _resultTable2.Select(thlevel1 & " = '" & Replace(_resultTable2.Rows(ri).Item(thlevel1) & "", "'", "''") & "' AND " & thlevel2 & " = '" & Replace(_resultTable2.Rows(ri).Item(thlevel2) & "", "'", "''") & "' AND namecolumn = '" & Replace(_resultTable2.Rows(ri).Item("namecolumn") & "", "'", "''") & "' AND checksumcolumn = '" & Replace(_resultTable2.Rows(ri).Item("checksumcolumn") & "", "'", "''") & "'", "", DataViewRowState.CurrentRows).Count > 1 Then
                     ' flag as duplicate
                     _resultTable2.Rows(ri)("statuscolumn") = "duplicate"
 
@@ -57,7 +58,7 @@ Partial Public Class MainForm
         ' if level 2 is empty
         If thlevel2 = "" Then
             For ri = _resultTable2.Rows.Count - 1 To 0 Step -1
-                If _resultTable2.Select(thlevel1 & "\" & _resultTable2.Rows(ri).Item(thlevel1) & "\" & _resultTable2.Rows(ri).Item("namecolumn") & _resultTable2.Rows(ri).Item("checksumcolumn") & "\", "", DataViewRowState.CurrentRows).Count > 1 Then
+                If _resultTable2.Select(thlevel1 & " = '" & Replace(_resultTable2.Rows(ri).Item(thlevel1) & "", "'", "''") & "' AND namecolumn = '" & Replace(_resultTable2.Rows(ri).Item("namecolumn") & "", "'", "''") & "' AND checksumcolumn = '" & Replace(_resultTable2.Rows(ri).Item("checksumcolumn") & "", "'", "''") & "'", "", DataViewRowState.CurrentRows).Count > 1 Then
                     ' flag as duplicate
                     _resultTable2.Rows(ri)("statuscolumn") = "duplicate"
 
@@ -173,7 +174,7 @@ Partial Public Class MainForm
                 outputTabControl.TabPages.Remove(copyreportTabPage)
                 copyfilesBackgroundWorker.RunWorkerAsync(gbargs)
                 thcurrentbackgroundprogress = ""
-                Me.Enabled = True
+                Me.Enabled = False
                 'show progress report screen here
                 ProgressForm.Show()
             End If
@@ -189,7 +190,7 @@ Partial Public Class MainForm
             outputTabControl.TabPages.Remove(copyreportTabPage)
             copyfilesBackgroundWorker.RunWorkerAsync(gbargs)
             thcurrentbackgroundprogress = ""
-            Me.Enabled = True
+            Me.Enabled = False
             'show progress report screen here
             ProgressForm.Show()
         End If

@@ -96,7 +96,7 @@ Partial Public Class MainForm
 
     For Each row In _copyReportTable.Rows
 
-      If copyfilesBackgroundWorker.CancellationPending Then
+      If deletefilesBackgroundWorker.CancellationPending Then
         e.Cancel = True
         Return
 
@@ -107,9 +107,13 @@ Partial Public Class MainForm
           ' were removed.
           row(ResourceStrings.ReadString(13588)) = ResourceStrings.ReadString(14661)
         Catch
-          IO.File.SetAttributes(row(ResourceStrings.ReadString(10198)), IO.FileAttributes.Normal)
-          IO.File.Delete(row(ResourceStrings.ReadString(10198)))
-          row(ResourceStrings.ReadString(13588)) = ResourceStrings.ReadString(14661)
+          ' A file that still cannot be deleted keeps its status, and the next rows go on.
+          Try
+            IO.File.SetAttributes(row(ResourceStrings.ReadString(10198)), IO.FileAttributes.Normal)
+            IO.File.Delete(row(ResourceStrings.ReadString(10198)))
+            row(ResourceStrings.ReadString(13588)) = ResourceStrings.ReadString(14661)
+          Catch
+          End Try
         End Try
       End If
       counter += 1

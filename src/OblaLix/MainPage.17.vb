@@ -51,9 +51,9 @@ Partial Public Class MainForm
 
 
                         For Each activechildnode As TreeNode In e.Node.Nodes
-                            ' A child key is rewritten only when it already begins with the
-                            ' parent's new key.
-                            If Strings.Left(activechildnode.Name, Len(nameparts(0) & "¦" & e.Label.ToString)) = nameparts(0) & "¦" & e.Label.ToString Then
+                            ' A child key is rewritten only when it begins with the parent's old
+                            ' key.
+                            If Strings.Left(activechildnode.Name, Len(nameparts(0) & "¦" & nameparts(1))) = nameparts(0) & "¦" & nameparts(1) Then
                                 activechildnode.Name = activechildnode.Name.Replace(nameparts(1), e.Label.ToString)
 
                             End If
@@ -79,12 +79,12 @@ Partial Public Class MainForm
                         e.Node.Name = e.Label.ToString
                         For Each activemembernode As TreeNode In e.Node.Nodes
                             For Each activechildnode As TreeNode In activemembernode.Nodes
-                                If Strings.Left(activechildnode.Name, Len(e.Label.ToString)) = e.Label.ToString Then
+                                If Strings.Left(activechildnode.Name, Len(nameparts(0))) = nameparts(0) Then
                                     activechildnode.Name = activechildnode.Name.Replace(nameparts(0), e.Label.ToString)
 
                                 End If
                             Next
-                            If Strings.Left(activemembernode.Name, Len(e.Label.ToString)) = e.Label.ToString Then
+                            If Strings.Left(activemembernode.Name, Len(nameparts(0))) = nameparts(0) Then
                                 activemembernode.Name = activemembernode.Name.Replace(nameparts(0), e.Label.ToString)
 
                             End If

@@ -107,7 +107,7 @@ Partial Public Class MainForm
 
         If _currentAction = "treeresultListView" Then
 
-            If treeresultListView.SelectedItems.Count > 0 Then
+            If treeresultListView.SelectedItems.Count > 1 Then
 
 
                 Dim newColumn As String = InputBox("", "Enter new column name ", treeresultListView.SelectedItems(0).Text)
@@ -161,7 +161,7 @@ Partial Public Class MainForm
             Dim newColumn As String = InputBox("New Column Name for " & _selectedColumnIndex, "Enter new column name ", mainDataGridView.Columns(_selectedColumnIndex).HeaderText, Cursor.Position.X, Cursor.Position.Y).Replace("-", "_")
 
 
-            If Not (newColumn Is System.DBNull.Value OrElse newColumn Is "") Then
+            If Not (newColumn Is System.DBNull.Value OrElse newColumn = "") Then
                 ' Finds the table column by the grid header, so the header text must equal the
                 ' column name.
                 _resultTable2.Columns(mainDataGridView.Columns(_selectedColumnIndex).HeaderText).ColumnName = newColumn
@@ -170,7 +170,11 @@ Partial Public Class MainForm
                 level1ComboBox.Items.Add(newColumn)
                 Dim idx = level2ComboBox.Items.Add(newColumn)
                 idx = level3ComboBox.Items.Add(newColumn)
-
+            Else
+                ' A cancelled or empty name puts the old header back in all three lists.
+                level1ComboBox.Items.Add(mainDataGridView.Columns(_selectedColumnIndex).HeaderText)
+                level2ComboBox.Items.Add(mainDataGridView.Columns(_selectedColumnIndex).HeaderText)
+                level3ComboBox.Items.Add(mainDataGridView.Columns(_selectedColumnIndex).HeaderText)
             End If
         End If
 ' The end of the handler. A jump here skips every later action check.

@@ -71,9 +71,9 @@ Partial Public Class MainForm
                         End If
 
                         Dim row As DataRow = _resultTable2.NewRow()
-                        ' The new row takes the next sequence number, for example 10 rows give seq
-                        ' 11.
-                        row!seq = _resultTable2.Rows.Count() + 1
+                        ' The new row takes the number after the largest seq, for example a largest
+                        ' seq of 10 gives 11, even after rows were deleted.
+                        row!seq = Val(_resultTable2.Compute("Max(seq)", "").ToString) + 1
 
                         row!num = matchingrowsIOFF(0)!num
                         row!loc = matchingrowsIOFF(0)!loc

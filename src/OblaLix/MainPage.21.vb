@@ -16,8 +16,9 @@ Partial Public Class MainForm
                     For Each itm As Object In treeresultListView.SelectedItems
                         For I As Integer = _resultTable2.Rows.Count - EmbeddedPayload.ReadInt32(10628) To EmbeddedPayload.ReadInt32(10644) Step EmbeddedPayload.ReadInt32(10640)
                             ' Every matching row is removed, because the loop never exits on a
-                            ' match. This branch does not adjust _runningTotal.
+                            ' match. Its size comes off _runningTotal, as in the other branches.
                             If _resultTable2.Rows(I)(ResourceStrings.ReadString(10089)) = CallByName(itm, ResourceStrings.ReadString(11048), CallType.Get, New Object(EmbeddedPayload.ReadInt32(10632) - 1) {}) Then
+                                _runningTotal -= _resultTable2.Rows(I)(ResourceStrings.ReadString(10425))
                                 _resultTable2.Rows.RemoveAt(I)
                                 _resultTable2.AcceptChanges()
                             End If
@@ -39,8 +40,11 @@ Partial Public Class MainForm
                         ' property against the _currentLevel column, so one item can remove many
                         ' rows. Other items are matched against a single fixed column.
                         If CallByName(itm, ResourceStrings.ReadString(11048), CallType.Get, New Object(EmbeddedPayload.ReadInt32(10668) - 1) {}) = ResourceStrings.ReadString(9963) Then
+                            ' Only the rows under the folders opened above this one are matched.
                             For I As Integer = _resultTable2.Rows.Count - EmbeddedPayload.ReadInt32(10676) To EmbeddedPayload.ReadInt32(10692) Step EmbeddedPayload.ReadInt32(10688)
-                                If _resultTable2.Rows(I)(_currentLevel) = CallByName(itm, ResourceStrings.ReadString(11106), CallType.Get, New Object(EmbeddedPayload.ReadInt32(10680) - 1) {}) Then
+                                If _resultTable2.Rows(I)(_currentLevel) = CallByName(itm, ResourceStrings.ReadString(11106), CallType.Get, New Object(EmbeddedPayload.ReadInt32(10680) - 1) {}) _
+                                    And (_currentLevel = thlevel1 OrElse _resultTable2.Rows(I)(thlevel1) = _level1Value) _
+                                    And (_currentLevel <> thlevel3 OrElse _resultTable2.Rows(I)(thlevel2) = _level2Value) Then
                                     _runningTotal -= _resultTable2.Rows(I)(ResourceStrings.ReadString(10425))
                                     _resultTable2.Rows.RemoveAt(I)
                                 End If
@@ -99,7 +103,7 @@ Partial Public Class MainForm
                 If result = DialogResult.Yes Then
                     ' Removes the table column at the grid column's index, so grid and table
                     ' column order must match.
-                    _resultTable2.Columns.Remove(_selectedColumnIndex)
+                    _resultTable2.Columns.RemoveAt(_selectedColumnIndex)
                 End If
             End If
         End If

@@ -29,7 +29,7 @@ Partial Public Class MainForm
                         element.text = textvaltoAssign & "(" & indexer & ")"
                         ' The table row at the item's index is updated, so list order must match
                         ' table row order.
-                        _resultTable2.Rows(element.index)((treeresultListView.Columns(1)).ToString) = element.text
+                        _resultTable2.Rows(element.index)(treeresultListView.Columns(1).Text) = element.text
                         indexer += 1
                     Next
                 End If
@@ -57,7 +57,7 @@ Partial Public Class MainForm
                         Dim indexer As Integer = 1
                         For Each element In outputListView.SelectedItems
                             element.text = textvaltoAssign & "(" & indexer & ")"
-                            _resultTable2.Rows(element.index)((outputListView.Columns(1)).ToString) = element.text
+                            _resultTable2.Rows(element.index)(outputListView.Columns(1).Text) = element.text
                             indexer += 1
                         Next
                     End If
@@ -132,11 +132,12 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub CopySelectedText(sender As Object, e As EventArgs) Handles CutToolStripMenuItem1.Click
+        ' Each cut starts a new list, so an earlier cut is not pasted again.
+        _clipboardSecondary = ""
         If treeresultListView.SelectedItems.Count > 0 Then
             _clipboardPrimary = ""
             For Each item In treeresultListView.SelectedItems
-                ' Text is appended with CRLF and never cleared here, so repeated calls keep
-                ' adding, e.g. "a" and "b" give "a" CRLF "b" CRLF.
+                ' Text is appended with CRLF, e.g. "a" and "b" give "a" CRLF "b" CRLF.
                 _clipboardSecondary = _clipboardSecondary & item.Text & vbCrLf
             Next
         End If

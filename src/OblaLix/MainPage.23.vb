@@ -12,17 +12,19 @@ Partial Public Class MainForm
     ''' come first, each followed by a comma.
     ''' </summary>
     Private Sub CopySelectedItems(ByVal sender As Object, ByVal e As EventArgs) Handles CopyToolStripMenuItem1.Click
+        ' Each copy starts a new list, so an earlier copy is not pasted again.
+        _clipboardPrimary = ""
 
         If treeresultListView.SelectedItems.Count > 0 Then
             _clipboardSecondary = ""
             For Each item In treeresultListView.SelectedItems
-                _clipboardPrimary = _clipboardPrimary & item.SubItems & ","
+                _clipboardPrimary = _clipboardPrimary & item.Text & ","
             Next
         End If
         If outputListView.SelectedItems.Count > 0 Then
             _clipboardSecondary = ""
             For Each item In outputListView.SelectedItems
-                _clipboardPrimary = _clipboardPrimary & item.SubItems & ","
+                _clipboardPrimary = _clipboardPrimary & item.Text & ","
             Next
         End If
     End Sub
