@@ -19,9 +19,11 @@ Partial Public Class MainForm
                         ' Each item gets a numbered suffix so names stay distinct. For example,
                         ' "Photo" on three items gives Photo(0), Photo(1) and Photo(2).
                         treeitem.Text = newName & "(" & runningnumber & ")"
-                        ' The item's list position is used as the table row index, so the list
-                        ' must show rows in table order.
-                        _resultTable2.Rows(treeitem.Index).Item(3) = treeitem.Text
+                        ' The item's row is found by its Tag, as in DeleteSelectedItems, because the
+                        ' list may show only part of the table.
+                        For Each namedrow As DataRow In _resultTable2.Rows
+                            If namedrow.Item(3) = treeitem.Tag Then namedrow.Item(3) = treeitem.Text
+                        Next
                         runningnumber += 1
                     Next
                 End If
@@ -32,20 +34,22 @@ Partial Public Class MainForm
 
         If outputListView.Focused Then
             If outputListView.SelectedItems.Count > 1 Then
-                If outputListView.SelectedItems(0).Tag IsNot My.Resources.Str_Folder Then
+                If outputListView.SelectedItems(0).Tag <> My.Resources.Str_Folder Then
                     Dim newName As String = InputBox("", My.Resources.Str_Enter_Newname, outputListView.SelectedItems(0).Text)
                     If newName = "" Then Exit Sub
                     If newName = outputListView.SelectedItems(0).Text = False Then
                         Dim runningnumber As Integer = 0
                         For Each fileitem In outputListView.SelectedItems
                             fileitem.Text = newName & "(" & runningnumber & ")"
-                            _resultTable2.Rows(fileitem.Index).Item(3) = fileitem.Text
+                            For Each namedrow As DataRow In _resultTable2.Rows
+                                If namedrow.Item(3) = fileitem.Tag Then namedrow.Item(3) = fileitem.Text
+                            Next
                             runningnumber += 1
                         Next
                     End If
-                ElseIf outputListView.SelectedItems.Count = 1 Then
-                    outputListView.SelectedItems(0).BeginEdit()
                 End If
+            ElseIf outputListView.SelectedItems.Count = 1 Then
+                outputListView.SelectedItems(0).BeginEdit()
             End If
         End If
 
@@ -62,7 +66,7 @@ Partial Public Class MainForm
 
     Private Sub DeleteSelectedItems(sender As Object, e As EventArgs) Handles DeleteToolStripMenuItem1.Click
         If treeresultListView.Focused Then
-            If treeresultListView.SelectedItems.Count > 1 Then
+            If treeresultListView.SelectedItems.Count > 0 Then
                 Dim Msgresult = MessageBox.Show(My.Resources.str_Delete_confirmation, My.Resources.Str_Delete, MessageBoxButtons.YesNo)
                 If Msgresult = DialogResult.Yes Then
                     For Each treeitem In treeresultListView.SelectedItems
@@ -84,7 +88,7 @@ Partial Public Class MainForm
         End If
 
         If outputListView.Focused Then
-            If outputListView.SelectedItems.Count > 1 Then
+            If outputListView.SelectedItems.Count > 0 Then
                 Dim Msgresult = MessageBox.Show(My.Resources.str_Delete_confirmation, My.Resources.Str_Delete, MessageBoxButtons.YesNo)
                 If Msgresult = DialogResult.Yes Then
                     For Each fileitem In outputListView.SelectedItems
@@ -113,7 +117,7 @@ Partial Public Class MainForm
         End If
 
         If mainDataGridView.Focused Then
-            If mainDataGridView.SelectedRows.Count > 1 Then
+            If mainDataGridView.SelectedRows.Count > 0 Then
                 Dim Msgresult = MessageBox.Show(My.Resources.str_Delete_confirmation, My.Resources.Str_Delete, MessageBoxButtons.YesNo)
                 If Msgresult = DialogResult.Yes Then
                     For Each treeitem In mainDataGridView.SelectedRows

@@ -195,11 +195,15 @@ Partial Public Class MainForm
                 ' DataSet.Tables.Add rejects a duplicate table name.
                 NewSave.Tables.Add(resultCopy)
                 NewSave.Tables.Add(levelTable)
-                NewSave.WriteXml(saveDialog.FileName, CType(EmbeddedPayload.ReadInt32(12212), Data.XmlWriteMode))
-                ' Both tables are removed again so the next export can add tables with the same
-                ' names.
-                NewSave.Tables.Clear()
+                Try
+                    NewSave.WriteXml(saveDialog.FileName, CType(EmbeddedPayload.ReadInt32(12212), Data.XmlWriteMode))
+                Finally
+                    ' Both tables are removed again, even when writing fails, so the next export
+                    ' can add tables with the same names.
+                    NewSave.Tables.Clear()
+                End Try
             End If
+            saveDialog.Dispose()
         End If
     End Sub
 

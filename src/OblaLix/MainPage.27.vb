@@ -69,12 +69,12 @@ Partial Public Class MainForm
                         Me.level1ComboBox.Text = currentTable(0)("currentLevel1").ToString
                     End If
 
-                    If currentTable(0)("urrentlevel2") IsNot DBNull.Value Then
-                        level2ComboBox.Text = currentTable(0)("urrentlevel2").ToString
+                    If currentTable(0)("currentlevel2") IsNot DBNull.Value Then
+                        level2ComboBox.Text = currentTable(0)("currentlevel2").ToString
                     End If
 
                     If currentTable(0)("currentlevel2") IsNot DBNull.Value Then
-                        level2ComboBox.Text = currentTable(0)("urrentlevel2").ToString
+                        level2ComboBox.Text = currentTable(0)("currentlevel2").ToString
                     End If
 
                 End If
@@ -102,9 +102,10 @@ Partial Public Class MainForm
                         imagecolumn.SetOrdinal(11)
                     End If
                     For Each row In _resultTable2.Rows
+                        ' A listed file that was moved or deleted since the save is left out of
+                        ' the files to copy, so FileLen and the thumbnail never read it.
+                        If Not IO.File.Exists(CStr(row("FilePath"))) Then Continue For
                         _availableFilePaths.Add(CStr(row("FilePath")))
-                        ' FileLen throws if a saved path no longer exists on disk, so every stored
-                        ' path must still be present.
                         _runningTotal += FileLen(CType(row("FilePath"), String))
                         ' Populate the ImageColumn With thumbnail images
                         Using f As ShellFile = ShellFile.FromFilePath(row("FilePath"))
@@ -162,7 +163,7 @@ Partial Public Class MainForm
             level3ComboBox.Text = ""
             level3ComboBox.Enabled = False
         End If
-        If level2ComboBox.Text IsNot "" Then
+        If level2ComboBox.Text <> "" Then
             level3ComboBox.Enabled = True
         End If
     End Sub

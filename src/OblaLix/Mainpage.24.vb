@@ -43,15 +43,15 @@ Partial Public Class MainForm
             End If
 
             If _activeListView Is outputListView = True Then
-                thpaste(3) = _level1Value
-                thpaste(5) = _level2Value
-                thpaste(7) = _level3Value
+                thpaste(1) = _level1Value
+                thpaste(3) = _level2Value
+                thpaste(5) = _level3Value
             End If
 
             Dim pasteStatus = "FALSE"
 
             If _clipboardPrimary Is "" = False Then
-                Dim myArray As String() = _clipboardPrimary.Split(CChar(vbNewLine))
+                Dim myArray As String() = Split(_clipboardPrimary, vbNewLine)
                 For Each item In myArray
                     If item Is "" = False Then
                         ' Single quotes are doubled so that a name containing an apostrophe does
@@ -143,14 +143,14 @@ Partial Public Class MainForm
                 Next
             End If
             If _clipboardSecondary Is "" = False Then
-                Dim myArray As String() = _clipboardSecondary.Split(CChar(vbNewLine))
+                Dim myArray As String() = Split(_clipboardSecondary, vbNewLine)
                 For Each item In myArray
                     If item Is "" = False Then
                         For Each row As Object In _resultTable2.Rows
 
                             If row("ID") = item Then
 
-                                If Checkiffileexists(row("info") & row("mtime"), thpaste(0), thpaste(2), thpaste(4)) <> "Awaiting Permission" Then
+                                If Checkiffileexists(row("info") & row("mtime"), thpaste(1), thpaste(3), thpaste(5)) <> "Awaiting Permission" Then
                                     pasteStatus = "CUT"
                                 Else
 
@@ -194,8 +194,10 @@ Partial Public Class MainForm
             End If
             UpdateReport()
 
-        Catch
-
+        Catch ex As Exception
+            ' A paste that stops part-way is undone, so no rows stay half added or moved.
+            _resultTable2.RejectChanges()
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 End Class
