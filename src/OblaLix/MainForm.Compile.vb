@@ -97,7 +97,7 @@ Partial Public Class MainForm
     ''' Every branch closes the progress form and re-enables the form, undoing the disable in
     ''' Run_Compiler. Only a successful run applies its result.
     ''' </summary>
-    Private Sub OnScanCompleted(sender As Object, e As ComponentModel.RunWorkerCompletedEventArgs) Handles compileFilesBackgroundWorker.RunWorkerCompleted
+    Private Sub OnCompileCompleted(sender As Object, e As ComponentModel.RunWorkerCompletedEventArgs) Handles compileFilesBackgroundWorker.RunWorkerCompleted
 
 
         If (e.Error IsNot Nothing) Then
@@ -115,7 +115,7 @@ Partial Public Class MainForm
             Focus()
         Else
 
-            ApplyScanResult(e.Result, "compileimages")
+            ApplyCompileResult(e.Result, "compileimages")
 
             My.Forms.ProgressForm.Close()
 
@@ -130,7 +130,7 @@ Partial Public Class MainForm
     ''' The parameter hides the public field of the same name, so the test below uses the value
     ''' passed in.
     ''' </summary>
-    Private Sub ApplyScanResult(ByVal ticurrentresults As Object, ByVal thcurrentbackgroundprogress As Object)
+    Private Sub ApplyCompileResult(ByVal ticurrentresults As Object, ByVal thcurrentbackgroundprogress As Object)
         If (thcurrentbackgroundprogress = "compileimages") Then
             'this is where datagrid results are listed
             If (ticurrentresults.Rows.Count > 0) Then

@@ -29,10 +29,10 @@ Partial Public Class MainForm
         _selectedColumnIndex = EmbeddedPayload.ReadInt32(8956)
     End Sub
 
-    Private Sub MainDataGridCellMouseUp(sender As Object, e As DataGridViewCellMouseEventArgs) Handles mainDataGridView.ColumnHeaderMouseClick
+    Private Sub MainDataGridColumnHeaderMouseClick(sender As Object, e As DataGridViewCellMouseEventArgs) Handles mainDataGridView.ColumnHeaderMouseClick
     End Sub
 
-    Private Sub MainDataGridMouseUp(sender As Object, e As MouseEventArgs) Handles mainDataGridView.MouseClick
+    Private Sub MainDataGridMouseClick(sender As Object, e As MouseEventArgs) Handles mainDataGridView.MouseClick
         If e.Button = MouseButtons.Right Then
             ' HitTest gives RowIndex -1 for the header and for empty space below the rows, so no
             ' menu opens there.
@@ -60,7 +60,7 @@ Partial Public Class MainForm
         End If
 
     End Sub
-    Private Sub DuplicatesDataGridMouseUp(sender As Object, e As MouseEventArgs) Handles duplicatesDataGridView.MouseClick
+    Private Sub DuplicatesDataGridMouseClick(sender As Object, e As MouseEventArgs) Handles duplicatesDataGridView.MouseClick
         If e.Button = MouseButtons.Right Then
             Dim rowindex As Integer = duplicatesDataGridView.HitTest(e.Location.X, e.Location.Y).RowIndex
             If rowindex > -1 Then

@@ -55,7 +55,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub ApplyEditAction(sender As Object, e As EventArgs) Handles renameToolStripMenuItem.Click
+    Private Sub RenameFromContextMenu(sender As Object, e As EventArgs) Handles renameToolStripMenuItem.Click
         ' context menu rename for subfolder or files
 
         If _currentAction = "treeView1" Then

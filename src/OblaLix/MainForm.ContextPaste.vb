@@ -10,7 +10,7 @@ Partial Public Class MainForm
     Private Const tobeothersentence As String = "Some files already exist in the target folder and were not pasted."
     Private Const TheName As String = "Paste"
 
-    Private Sub ImportSelectedRecords(ByVal sender As Object, ByVal e As EventArgs) Handles pasteToolStripMenuItem.Click
+    Private Sub PasteFromContextMenu(ByVal sender As Object, ByVal e As EventArgs) Handles pasteToolStripMenuItem.Click
         Try
             Dim levelValues() As String
             ' ReDim with an upper bound of 2 gives three slots, so Count is 3 unless the tree

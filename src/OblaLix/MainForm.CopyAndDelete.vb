@@ -91,7 +91,7 @@ Partial Public Class MainForm
     End If
   End Sub
 
-  Private Sub CopyFilesWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles deletefilesBackgroundWorker.DoWork
+  Private Sub DeleteFilesDoWork(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles deletefilesBackgroundWorker.DoWork
     Dim counter As Integer = 0
 
     For Each row In _copyReportTable.Rows
@@ -126,7 +126,7 @@ Partial Public Class MainForm
     Next
   End Sub
 
-  Private Sub ReportCopyProgress(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles deletefilesBackgroundWorker.ProgressChanged
+  Private Sub DeleteFilesProgressChanged(sender As Object, e As System.ComponentModel.ProgressChangedEventArgs) Handles deletefilesBackgroundWorker.ProgressChanged
 
     ProgressForm.Text = My.Settings.ApplicationName & ResourceStrings.ReadString(683) & e.ProgressPercentage & ResourceStrings.ReadString(10944)
     ' counter never exceeds Rows.Count, so the reported value stays between 0 and 100.

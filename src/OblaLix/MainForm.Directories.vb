@@ -74,7 +74,7 @@ Partial Public Class MainForm
         Dim subnode As TreeNode
         For Each subnode In thnode.Nodes
             ' Setting Checked here raises AfterCheck again for each descendant;
-            ' OnDirectoryTreeAfterSelect ignores these because they are not mouse actions.
+            ' OnDirectoryTreeAfterCheck ignores these because they are not mouse actions.
             subnode.Checked = selectchild
 
             If subnode.Nodes.Count > 0 Then
@@ -82,7 +82,7 @@ Partial Public Class MainForm
             End If
         Next
     End Sub
-    Private Sub OnDirectoryLoadCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles getfilesBackgroundWorker.RunWorkerCompleted
+    Private Sub OnGetFilesWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles getfilesBackgroundWorker.RunWorkerCompleted
         ' The cascade runs only after the worker has updated the lists, and only for the clicked
         ' node that DoWork passed back as its result.
         If e.Result.Nodes.Count > 0 Then
@@ -166,16 +166,16 @@ Partial Public Class MainForm
             Next
 
         End If
-        ' Handed to OnDirectoryLoadCompleted so the clicked node's check state can be copied to
+        ' Handed to OnGetFilesWorkerCompleted so the clicked node's check state can be copied to
         ' its children there.
         e.Result = thischeckednode
 
     End Sub
 
 
-    Private Sub OnDirectoryTreeAfterSelect(sender As Object,
+    Private Sub OnDirectoryTreeAfterCheck(sender As Object,
                                              e As TreeViewEventArgs) Handles mydirectoriesTreeView.AfterCheck
-        ' Stays disabled until OnDirectoryLoadCompleted enables it again, so no second check can
+        ' Stays disabled until OnGetFilesWorkerCompleted enables it again, so no second check can
         ' start getfilesBackgroundWorker while it is still busy.
         mydirectoriesTreeView.Enabled = False
         Dim selectednodes As New List(Of String)

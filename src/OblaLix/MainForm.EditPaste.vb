@@ -6,7 +6,7 @@ Partial Public Class MainForm
     ''' Pastes both clipboards into the selected level. Names in the primary clipboard are copied as
     ''' new rows, and row IDs in the secondary clipboard are moved by rewriting their level columns.
     ''' </summary>
-    Private Sub CopySelectedRows(sender As Object, e As EventArgs) Handles PasteToolStripMenuItem1.Click
+    Private Sub PasteFromEditMenu(sender As Object, e As EventArgs) Handles PasteToolStripMenuItem1.Click
 
         Try
             Dim thpaste(11183) As String

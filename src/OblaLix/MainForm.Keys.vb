@@ -131,7 +131,7 @@ Partial Public Class MainForm
         Me.Close()
     End Sub
 
-    Private Sub CopySelectedText(sender As Object, e As EventArgs) Handles CutToolStripMenuItem1.Click
+    Private Sub CutSelectedItems(sender As Object, e As EventArgs) Handles CutToolStripMenuItem1.Click
         ' Each cut starts a new list, so an earlier cut is not pasted again.
         _clipboardSecondary = ""
         If treeresultListView.SelectedItems.Count > 0 Then

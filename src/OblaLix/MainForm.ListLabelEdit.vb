@@ -101,7 +101,7 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OnOutputTreeLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.LabelEditEventArgs) Handles treeresultListView.AfterLabelEdit
+    Private Sub OnTreeResultLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.LabelEditEventArgs) Handles treeresultListView.AfterLabelEdit
 
         ' A cancelled edit gives a Nothing label, so stop before anything is checked or written.
         If e.Label Is Nothing Then Return
@@ -163,7 +163,7 @@ Partial Public Class MainForm
 
     End Sub
 
-    Private Sub EnsureLevelColumns(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertToolStripMenuItem.Click
+    Private Sub InsertColumnClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles InsertToolStripMenuItem.Click
 
         ' Columns are added in a fixed order: folder, then file, then remarks. The final Else runs
         ' only when the folder column is missing.

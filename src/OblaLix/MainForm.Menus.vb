@@ -10,7 +10,7 @@ Partial Public Class MainForm
     ''' Visibility and default enabled states are set first; the focus-specific blocks below run
     ''' afterwards and overwrite them, so the last assignment to an item wins.
     ''' </summary>
-    Private Sub UpdateContextMenuState(sender As Object, e As EventArgs) Handles EditToolStripMenuItem.MouseHover
+    Private Sub UpdateEditMenuState(sender As Object, e As EventArgs) Handles EditToolStripMenuItem.MouseHover
         ViewInFolderViewToolStripMenuItem1.Visible = EmbeddedPayload.ReadInt32(11884) <> 0
         ViewInTreeViewToolStripMenuItem1.Visible = EmbeddedPayload.ReadInt32(11888) <> 0
         PasteToolStripMenuItem1.Visible = EmbeddedPayload.ReadInt32(11892) <> 0
@@ -145,19 +145,19 @@ Partial Public Class MainForm
         End If
     End Sub
 
-    Private Sub OpenFirstChildForm(sender As Object, e As EventArgs) Handles PreferencesToolStripMenuItem.Click
+    Private Sub OpenPreferences(sender As Object, e As EventArgs) Handles PreferencesToolStripMenuItem.Click
         ' Show returns at once, so the main form is disabled afterwards to keep input on the new
         ' window.
         My.Forms.Options.Show()
         Me.Enabled = EmbeddedPayload.ReadInt32(12176) <> 0
     End Sub
 
-    Private Sub OpenSecondChildForm(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
+    Private Sub OpenAbout(sender As Object, e As EventArgs) Handles AboutToolStripMenuItem.Click
         My.Forms.About.Show()
         Me.Enabled = EmbeddedPayload.ReadInt32(12180) <> 0
     End Sub
 
-    Private Sub OpenMyFormPage(sender As Object, e As EventArgs) Handles FeedbackToolStripMenuItem.Click
+    Private Sub OpenFeedbackPage(sender As Object, e As EventArgs) Handles FeedbackToolStripMenuItem.Click
         ' myform is assigned before Show so the form already has the value when its Load handlers
         ' run on first display.
         My.Forms.FormHost.myform = ResourceStrings.ReadString(892)

@@ -123,13 +123,13 @@ Partial Public Class MainForm
     ''' <summary>
     ''' Only a double-click in this one column starts the file named in the row's path column.
     ''' </summary>
-    Private Sub MainGridCellClick(sender As [Object], e As DataGridViewCellMouseEventArgs) Handles mainDataGridView.CellMouseDoubleClick
+    Private Sub MainGridCellDoubleClick(sender As [Object], e As DataGridViewCellMouseEventArgs) Handles mainDataGridView.CellMouseDoubleClick
         If e.ColumnIndex = EmbeddedPayload.ReadInt32(7744) Then
             Process.Start(mainDataGridView.Rows(e.RowIndex).Cells(ResourceStrings.ReadString(10198)).Value)
 
         End If
     End Sub
-    Private Sub CopyReportCellClick(sender As [Object], e As DataGridViewCellMouseEventArgs) Handles copyreportDataGridView.CellMouseDoubleClick
+    Private Sub CopyReportCellDoubleClick(sender As [Object], e As DataGridViewCellMouseEventArgs) Handles copyreportDataGridView.CellMouseDoubleClick
 
         If e.ColumnIndex = EmbeddedPayload.ReadInt32(7780) Then
             Process.Start(copyreportDataGridView.Rows(e.RowIndex).Cells(ResourceStrings.ReadString(10198)).Value)
@@ -188,7 +188,7 @@ Partial Public Class MainForm
     ''' Fills a cell left empty by editing before the duplicate check runs, so the check never sees
     ''' DBNull. Errors from the check are ignored.
     ''' </summary>
-    Private Sub MainGridCellValueChanged(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles mainDataGridView.CellEndEdit
+    Private Sub MainGridCellEndEdit(sender As Object, e As System.Windows.Forms.DataGridViewCellEventArgs) Handles mainDataGridView.CellEndEdit
         If mainDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex).Value Is DBNull.Value Then
             mainDataGridView.Rows(e.RowIndex).Cells(e.ColumnIndex).Value = ResourceStrings.ReadString(4065)
         End If

@@ -113,7 +113,7 @@ Partial Public Class MainForm
                         End Using
 
                     Next
-                    ApplyScanResult(_resultTable2, "duplicates = @Stay")
+                    ApplyCompileResult(_resultTable2, "duplicates = @Stay")
                     prompt1panel.Visible = True
                 End If
                 ' Removing the tables from NewSave does not free them; _resultTable2 still refers

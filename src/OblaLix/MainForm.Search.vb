@@ -15,7 +15,7 @@ Partial Public Class MainForm
     Private Const Duplicatetrue As String = "1"
 
 
-    Private Sub FilterTextBoxChanged(sender As Object, e As EventArgs) Handles Button1.Click
+    Private Sub SearchButtonClick(sender As Object, e As EventArgs) Handles Button1.Click
         ' Consecutive spaces produce empty words, and an empty word gives LIKE '%%', which matches
         ' every non-null value.
         Dim thsearchstrings As String() = filesearchTextBox.Text.Split(" ")
@@ -104,7 +104,7 @@ Partial Public Class MainForm
 
 #Region "Check duplicates"
 
-    Private Sub OnRefreshCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles checkduplicatesBackgroundWorker.RunWorkerCompleted
+    Private Sub OnDuplicateCheckCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles checkduplicatesBackgroundWorker.RunWorkerCompleted
         ' A failed check builds no report; a refresh runs it again.
         If e.Error IsNot Nothing Then
             MessageBox.Show(e.Error.Message)

@@ -84,7 +84,7 @@ Partial Public Class MainForm
     End Sub
 
 
-    Private Sub OnOutputTreeMouseLeave(sender As Object, e As MouseEventArgs) Handles outputTabControl.MouseClick
+    Private Sub OnOutputTabControlMouseClick(sender As Object, e As MouseEventArgs) Handles outputTabControl.MouseClick
         treeviewpromptpanel.Visible = False
         mainPictureBox.Visible = False
         mediadetailsDataGridView.Visible = False
