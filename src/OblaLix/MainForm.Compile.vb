@@ -146,13 +146,13 @@ Partial Public Class MainForm
         ' only on the first compile. Later compiles just merge rows into the bound table.
         If (_checkedItems.Count < 1) Then
             'to be used as the source for the filecopy listbox
-            _duplicatesBindingSource.DataSource = _resultTable2
+            _resultBindingSource.DataSource = _resultTable2
             ' Columns are cleared before binding so that they are regenerated from the table's
             ' schema.
             mainDataGridView.Columns.Clear()
             mainDataGridView.Rows.Clear()
 
-            mainDataGridView.DataSource = _duplicatesBindingSource
+            mainDataGridView.DataSource = _resultBindingSource
 
             ' This is turned off after binding, so the generated columns stay and are not rebuilt.
             mainDataGridView.AutoGenerateColumns = False

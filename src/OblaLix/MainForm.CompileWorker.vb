@@ -160,8 +160,8 @@ Partial Public Class MainForm
     ''' non-numeric values throw InvalidCastException.
     ''' </summary>
     Private Sub ThumbnailSizeChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles thumbnailsizeComboBox.SelectionChangeCommitted
-        _configIntOne = thumbnailsizeComboBox.SelectedValue
-        _configIntTwo = thumbnailsizeComboBox.SelectedValue
+        _thumbnailWidth = thumbnailsizeComboBox.SelectedValue
+        _thumbnailHeight = thumbnailsizeComboBox.SelectedValue
         ' With no selection the top visible node is sorted instead; it is Nothing when the tree is
         ' empty.
         If outputTreeView.SelectedNode Is Nothing Then
@@ -239,9 +239,9 @@ Partial Public Class MainForm
 
             outputListView.LargeImageList = aliasicons
 
-            ' Items come from _duplicatesTable, not from e.Result, so ImageKey values must match
+            ' Items come from _folderViewTable, not from e.Result, so ImageKey values must match
             ' keys in that image list.
-            For Each row In _duplicatesTable.Rows
+            For Each row In _folderViewTable.Rows
                 Dim listitm As ListViewItem = Nothing
 
                 listitm = New ListViewItem(row(ResourceStrings.ReadString(9906)).ToString, EmbeddedPayload.ReadInt32(6456))

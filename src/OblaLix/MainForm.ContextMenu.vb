@@ -141,8 +141,8 @@ Partial Public Class MainForm
             propertiesToolStripMenuItem.Enabled = True
             propertiesToolStripMenuItem.Visible = True
 
-            ' Paste is enabled only when at least one clipboard field holds text.
-            If (_clipboardSecondary + _clipboardPrimary) IsNot "" Then
+            ' Paste is enabled only when the copy or the cut buffer holds text.
+            If (_cutBuffer + _copyBuffer) IsNot "" Then
                 pasteToolStripMenuItem.Enabled = True
             End If
             cutToolStripMenuItem.Enabled = True
@@ -165,7 +165,7 @@ Partial Public Class MainForm
             If (treeresultListView.SelectedItems.Count > 1) Then
                 propertiesToolStripMenuItem.Enabled = False
             End If
-            If (_clipboardSecondary + _clipboardPrimary) IsNot "" Then
+            If (_cutBuffer + _copyBuffer) IsNot "" Then
                 pasteToolStripMenuItem.Enabled = True
             End If
             rightclickContextMenuStrip.Show(treeresultListView, e.Location)
@@ -179,7 +179,7 @@ Partial Public Class MainForm
             UpdateMenuState()
 
             ' Items whose name matches this resource string get the full menu. In that case paste
-            ' depends on the clipboard, and properties needs a single selection.
+            ' depends on the copy and cut buffers, and properties needs a single selection.
             If outputListView.SelectedItems.Count > 0 Then
                 If outputListView.SelectedItems(0).Name = ResourceStrings.ReadString(10055) Then
                     propertiesToolStripMenuItem.Visible = True
@@ -193,7 +193,7 @@ Partial Public Class MainForm
                     deleteToolStripMenuItem.Enabled = True
                     renameToolStripMenuItem.Visible = True
                     renameToolStripMenuItem.Enabled = True
-                    If (_clipboardSecondary + _clipboardPrimary) IsNot "" Then
+                    If (_cutBuffer + _copyBuffer) IsNot "" Then
                         pasteToolStripMenuItem.Enabled = True
                     End If
                     If (outputListView.SelectedItems.Count > 1) Then
@@ -218,7 +218,7 @@ Partial Public Class MainForm
                 propertiesToolStripMenuItem.Enabled = True
                 propertiesToolStripMenuItem.Visible = True
                 pasteToolStripMenuItem.Visible = True
-                If (_clipboardSecondary + _clipboardPrimary) IsNot "" Then
+                If (_cutBuffer + _copyBuffer) IsNot "" Then
                     pasteToolStripMenuItem.Enabled = True
                 End If
                 cutToolStripMenuItem.Enabled = True

@@ -28,11 +28,11 @@ Partial Public Class MainForm
         If _activeListView.SelectedItems.Count > 0 Then
             ' Cut clears both buffers and stores the Tags, each followed by "|". For example, Tags
             ' 3 and 7 give "3|7|".
-            _clipboardPrimary = ""
-            _clipboardSecondary = ""
+            _copyBuffer = ""
+            _cutBuffer = ""
             Dim item As ListViewItem
             For Each item In _activeListView.SelectedItems
-                _clipboardSecondary = _clipboardSecondary & item.Tag & "|"
+                _cutBuffer = _cutBuffer & item.Tag & "|"
             Next
 
         End If
@@ -44,11 +44,11 @@ Partial Public Class MainForm
         If _activeListView.SelectedItems.Count > 0 Then
             ' Copy clears the cut buffer so only one buffer holds data. It stores item Text, not
             ' Tags.
-            _clipboardSecondary = ""
-            _clipboardPrimary = ""
+            _cutBuffer = ""
+            _copyBuffer = ""
             Dim item
             For Each item In _activeListView.SelectedItems
-                _clipboardPrimary = _clipboardPrimary & item.Text & "|"
+                _copyBuffer = _copyBuffer & item.Text & "|"
             Next
 
         End If

@@ -29,8 +29,8 @@ Partial Public Class MainForm
 
             Dim xx As String = "File"
 
-            If Not _clipboardPrimary Is "" Then
-                Dim tobecopiedpath() As String = _clipboardPrimary _
+            If Not _copyBuffer Is "" Then
+                Dim tobecopiedpath() As String = _copyBuffer _
                     .Split(CChar(vbTab))
 
                 'tobecopiedpath holds the files to be pasted plus an empty string.
@@ -124,8 +124,8 @@ Partial Public Class MainForm
 
             ' These entries are seq numbers of existing rows, which are moved by changing their
             ' levels rather than by adding rows, so the running total is left unchanged.
-            If Not _clipboardSecondary Is "" Then
-                Dim foldertoBecopiedArray() As String = _clipboardSecondary.Split(CChar(vbTab))
+            If Not _cutBuffer Is "" Then
+                Dim foldertoBecopiedArray() As String = _cutBuffer.Split(CChar(vbTab))
 
                 For Each f As String In foldertoBecopiedArray
                     If Not f = "" Then
@@ -187,7 +187,7 @@ Partial Public Class MainForm
             _resultTable2.AcceptChanges()
             ' Only the move list is cleared, so copied files can be pasted again but moved rows
             ' are not moved twice.
-            _clipboardSecondary = ""
+            _cutBuffer = ""
             LoadFolderListView("paste")
             If _activeListView Is treeresultListView Then _
                 StartNodeSort(outputTreeView.SelectedNode)

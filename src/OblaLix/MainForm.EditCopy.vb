@@ -13,18 +13,18 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub CopySelectedItems(ByVal sender As Object, ByVal e As EventArgs) Handles CopyToolStripMenuItem1.Click
         ' Each copy starts a new list, so an earlier copy is not pasted again.
-        _clipboardPrimary = ""
+        _copyBuffer = ""
 
         If treeresultListView.SelectedItems.Count > 0 Then
-            _clipboardSecondary = ""
+            _cutBuffer = ""
             For Each item In treeresultListView.SelectedItems
-                _clipboardPrimary = _clipboardPrimary & item.Text & ","
+                _copyBuffer = _copyBuffer & item.Text & ","
             Next
         End If
         If outputListView.SelectedItems.Count > 0 Then
-            _clipboardSecondary = ""
+            _cutBuffer = ""
             For Each item In outputListView.SelectedItems
-                _clipboardPrimary = _clipboardPrimary & item.Text & ","
+                _copyBuffer = _copyBuffer & item.Text & ","
             Next
         End If
     End Sub

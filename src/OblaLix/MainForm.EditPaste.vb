@@ -3,8 +3,8 @@ Partial Public Class MainForm
     Inherits Form
 
     ''' <summary>
-    ''' Pastes both clipboards into the selected level. Names in the primary clipboard are copied as
-    ''' new rows, and row IDs in the secondary clipboard are moved by rewriting their level columns.
+    ''' Pastes both buffers into the selected level. Names in the copy buffer are copied as
+    ''' new rows, and row IDs in the cut buffer are moved by rewriting their level columns.
     ''' </summary>
     Private Sub PasteFromEditMenu(sender As Object, e As EventArgs) Handles PasteToolStripMenuItem1.Click
 
@@ -50,8 +50,8 @@ Partial Public Class MainForm
 
             Dim pasteStatus = "FALSE"
 
-            If _clipboardPrimary Is "" = False Then
-                Dim myArray As String() = Split(_clipboardPrimary, vbNewLine)
+            If _copyBuffer Is "" = False Then
+                Dim myArray As String() = Split(_copyBuffer, vbNewLine)
                 For Each item In myArray
                     If item Is "" = False Then
                         ' Single quotes are doubled so that a name containing an apostrophe does
@@ -142,8 +142,8 @@ Partial Public Class MainForm
 
                 Next
             End If
-            If _clipboardSecondary Is "" = False Then
-                Dim myArray As String() = Split(_clipboardSecondary, vbNewLine)
+            If _cutBuffer Is "" = False Then
+                Dim myArray As String() = Split(_cutBuffer, vbNewLine)
                 For Each item In myArray
                     If item Is "" = False Then
                         For Each row As Object In _resultTable2.Rows
@@ -185,7 +185,7 @@ Partial Public Class MainForm
             _resultTable2.AcceptChanges()
             ' The cut list is cleared so that a second paste cannot move the same rows again. The
             ' copy list is kept, so it can be pasted repeatedly.
-            _clipboardSecondary = ""
+            _cutBuffer = ""
 
             LoadFolderListView("output")
 

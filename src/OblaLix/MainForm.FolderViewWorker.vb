@@ -4,7 +4,7 @@ Namespace OblaLix
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    ' Columns of _duplicatesTable; txtcol holds each entry's key and is taken from the result
+    ' Columns of _folderViewTable; txtcol holds each entry's key and is taken from the result
     ' row of the same name.
     Private Const txtcol As String = "filenamecopy"
     Private Const datecreated As String = "datecreated"
@@ -17,7 +17,7 @@ Partial Public Class MainForm
     Private Const txtctls As String = "controls"
 
     ''' <summary>
-    ''' Fills _duplicatesTable and two image lists for the current grouping level. Above the deepest
+    ''' Fills _folderViewTable and two image lists for the current grouping level. Above the deepest
     ''' level, each distinct group value becomes a folder row. At a level with no further grouping,
     ''' or once every level value is chosen, each matching file becomes a row. The small list goes
     ''' out with the final progress report and the large list as e.Result.
@@ -35,12 +35,12 @@ Partial Public Class MainForm
         ' Cancellation does not skip that final step.
         _sortMode = ""
         ' The table is rebuilt on every run, so no rows from an earlier level carry over.
-        _duplicatesTable = New DataTable("files")
-        _duplicatesTable.Columns.Add(txtcol, GetType(String))
-        Dim dcResult As DataColumn = _duplicatesTable.Columns.Add("filename", GetType(String))
-        Dim dccol1 As DataColumn = _duplicatesTable.Columns.Add("filepath", GetType(String))
-        Dim dcLimit As DataColumn = _duplicatesTable.Columns.Add(datecreated, GetType(String))
-        _duplicatesTable.Columns.Add(imgoriginalFilepath, GetType(String))
+        _folderViewTable = New DataTable("files")
+        _folderViewTable.Columns.Add(txtcol, GetType(String))
+        Dim dcResult As DataColumn = _folderViewTable.Columns.Add("filename", GetType(String))
+        Dim dccol1 As DataColumn = _folderViewTable.Columns.Add("filepath", GetType(String))
+        Dim dcLimit As DataColumn = _folderViewTable.Columns.Add(datecreated, GetType(String))
+        _folderViewTable.Columns.Add(imgoriginalFilepath, GetType(String))
         _Imglist.ImageSize = New Size(200, 200)
         Folderimglist.ImageSize = New Size(256, 200)
 
@@ -80,7 +80,7 @@ Partial Public Class MainForm
 
                 If drw(_currentLevel) <> "" Then
 
-                    Dim dr1 As DataRow = _duplicatesTable.NewRow()
+                    Dim dr1 As DataRow = _folderViewTable.NewRow()
 
                     dr1(txtcol) = _genFunctions.SetFiletypes(_currentLevel, drw(_currentLevel)).ToString
                     dr1("filename") = ""
@@ -88,7 +88,7 @@ Partial Public Class MainForm
                     dr1(datecreated) = txtsubitems
                     dr1(imgoriginalFilepath) = _genFunctions.SetFiletypes(_currentLevel, drw(_currentLevel))
 
-                    _duplicatesTable.Rows.Add(dr1)
+                    _folderViewTable.Rows.Add(dr1)
 
                 End If
 
@@ -110,7 +110,7 @@ Partial Public Class MainForm
                         If drw1(_currentLevel) <> "" Then Continue For
 
 
-                        Dim dr1 As DataRow = _duplicatesTable.NewRow()
+                        Dim dr1 As DataRow = _folderViewTable.NewRow()
                         dr1(txtcol) = drw1(txtcol).ToString
                         dr1("filename") = drw1("filename").ToString
                         dr1("filepath") = txtEmpty
@@ -120,7 +120,7 @@ Partial Public Class MainForm
 
                         ' The row's txtcol value is also the key of both thumbnails added below,
                         ' which links the row to its images.
-                        _duplicatesTable.Rows.Add(dr1)
+                        _folderViewTable.Rows.Add(dr1)
                         ' Thumbnails are read inside the Using block because the ShellFile is
                         ' disposed when it ends. If FromFilePath throws, DoWork ends, and the
                         ' BackgroundWorker passes the exception to RunWorkerCompleted.
@@ -154,13 +154,13 @@ Partial Public Class MainForm
                 End If
                 If drw(_currentLevel) <> "" Then
 
-                    Dim dr1 As DataRow = _duplicatesTable.NewRow()
+                    Dim dr1 As DataRow = _folderViewTable.NewRow()
 
                     dr1(txtcol) = _genFunctions.SetFiletypes(_currentLevel, drw(_currentLevel)).ToString
                     dr1("filename") = ""
                     dr1("filepath") = drw(_currentLevel)
                     dr1(datecreated) = txtsubitems
-                    _duplicatesTable.Rows.Add(dr1)
+                    _folderViewTable.Rows.Add(dr1)
                 End If
 
 
@@ -177,12 +177,12 @@ Partial Public Class MainForm
                         ' Only the files whose own value at this level is empty are listed here.
                         If drw1(_currentLevel) <> "" Then Continue For
 
-                        Dim dr1 As DataRow = _duplicatesTable.NewRow()
+                        Dim dr1 As DataRow = _folderViewTable.NewRow()
                         dr1(txtcol) = drw1(txtcol).ToString
                         dr1("filename") = drw1("filename").ToString
                         dr1("filepath") = txtEmpty
                         dr1(datecreated) = drw1("datecreated")
-                        _duplicatesTable.Rows.Add(dr1)
+                        _folderViewTable.Rows.Add(dr1)
 
                         Using _sshell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
 
@@ -213,12 +213,12 @@ Partial Public Class MainForm
                     sortedfolderBackgroundWorker.ReportProgress(i / view.ToTable.Rows.Count * 99)
                 End If
 
-                Dim dr1 As DataRow = _duplicatesTable.NewRow()
+                Dim dr1 As DataRow = _folderViewTable.NewRow()
                 dr1(txtcol) = drw1(txtcol).ToString
                 dr1("filename") = drw1("filename").ToString
                 dr1("filepath") = txtEmpty
                 dr1(datecreated) = drw1("datecreated")
-                _duplicatesTable.Rows.Add(dr1)
+                _folderViewTable.Rows.Add(dr1)
 
                 Using _sshell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
 
@@ -257,13 +257,13 @@ Partial Public Class MainForm
 
                     If drw(_currentLevel) <> "" Then
 
-                        Dim dr1 As DataRow = _duplicatesTable.NewRow()
+                        Dim dr1 As DataRow = _folderViewTable.NewRow()
 
                         dr1(txtcol) = _genFunctions.SetFiletypes(_currentLevel, drw(_currentLevel)).ToString
                         dr1("filename") = ""
                         dr1("filepath") = drw(_currentLevel)
                         dr1(datecreated) = txtsubitems
-                        _duplicatesTable.Rows.Add(dr1)
+                        _folderViewTable.Rows.Add(dr1)
 
                     End If
 
@@ -280,12 +280,12 @@ Partial Public Class MainForm
                             ' Only the files whose own value at this level is empty are listed here.
                             If drw1(_currentLevel) <> "" Then Continue For
 
-                            Dim dr1 As DataRow = _duplicatesTable.NewRow()
+                            Dim dr1 As DataRow = _folderViewTable.NewRow()
                             dr1(txtcol) = drw1(txtcol).ToString
                             dr1("filename") = drw1("filename").ToString
                             dr1("filepath") = txtEmpty
                             dr1(datecreated) = drw1("datecreated")
-                            _duplicatesTable.Rows.Add(dr1)
+                            _folderViewTable.Rows.Add(dr1)
 
 
                             Using _sshell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
@@ -318,12 +318,12 @@ Partial Public Class MainForm
                     sortedfolderBackgroundWorker.ReportProgress(i / view.ToTable.Rows.Count * 99)
                 End If
 
-                Dim dr1 As DataRow = _duplicatesTable.NewRow()
+                Dim dr1 As DataRow = _folderViewTable.NewRow()
                 dr1(txtcol) = drw1(txtcol).ToString
                 dr1("filename") = drw1("filename").ToString
                 dr1("filepath") = txtEmpty
                 dr1(datecreated) = drw1("datecreated")
-                _duplicatesTable.Rows.Add(dr1)
+                _folderViewTable.Rows.Add(dr1)
 
                 Using _sshell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
 
@@ -354,12 +354,12 @@ Partial Public Class MainForm
                     sortedfolderBackgroundWorker.ReportProgress(i / view.ToTable.Rows.Count * 99)
                 End If
 
-                Dim dr1 As DataRow = _duplicatesTable.NewRow()
+                Dim dr1 As DataRow = _folderViewTable.NewRow()
                 dr1(txtcol) = drw1(txtcol).ToString
                 dr1("filename") = drw1("filename").ToString
                 dr1("filepath") = txtEmpty
                 dr1(datecreated) = drw1("datecreated")
-                _duplicatesTable.Rows.Add(dr1)
+                _folderViewTable.Rows.Add(dr1)
 
                 Using _sshell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
 

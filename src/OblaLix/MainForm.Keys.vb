@@ -133,18 +133,18 @@ Partial Public Class MainForm
 
     Private Sub CutSelectedItems(sender As Object, e As EventArgs) Handles CutToolStripMenuItem1.Click
         ' Each cut starts a new list, so an earlier cut is not pasted again.
-        _clipboardSecondary = ""
+        _cutBuffer = ""
         If treeresultListView.SelectedItems.Count > 0 Then
-            _clipboardPrimary = ""
+            _copyBuffer = ""
             For Each item In treeresultListView.SelectedItems
                 ' Text is appended with CRLF, e.g. "a" and "b" give "a" CRLF "b" CRLF.
-                _clipboardSecondary = _clipboardSecondary & item.Text & vbCrLf
+                _cutBuffer = _cutBuffer & item.Text & vbCrLf
             Next
         End If
         If outputListView.SelectedItems.Count > 0 Then
-            _clipboardPrimary = ""
+            _copyBuffer = ""
             For Each item In outputListView.SelectedItems
-                _clipboardSecondary = _clipboardSecondary & item.Text & vbCrLf
+                _cutBuffer = _cutBuffer & item.Text & vbCrLf
             Next
         End If
     End Sub

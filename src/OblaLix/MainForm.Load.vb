@@ -73,7 +73,7 @@ Partial Public Class MainForm
         thumbnailsizeComboBox.DisplayMember = "text"
         thumbnailsizeComboBox.ValueMember = "value"
         ' This must equal one of 100, 200, 400 or 800 to select a size.
-        thumbnailsizeComboBox.SelectedValue = _configIntOne
+        thumbnailsizeComboBox.SelectedValue = _thumbnailWidth
         If My.Settings.thprompts Then
             prompt1panel.Visible = True
         Else
@@ -81,8 +81,8 @@ Partial Public Class MainForm
         End If
         ' Clears every table, list and view so the form starts with no folders loaded.
         _filesTable.Clear()
-        _resultTable.Clear()
-        _duplicatesTable.Clear()
+        _treeResultTable.Clear()
+        _folderViewTable.Clear()
         outputListView.Clear()
         outputTreeView.Nodes.Clear()
         _availableFilePaths.Clear()

@@ -20,7 +20,7 @@ Partial Public Class MainForm
         DeleteToolStripMenuItem1.Visible = EmbeddedPayload.ReadInt32(11908) <> 0
         ViewInFolderViewToolStripMenuItem1.Enabled = EmbeddedPayload.ReadInt32(11912) <> 0
         ViewInTreeViewToolStripMenuItem1.Enabled = EmbeddedPayload.ReadInt32(11916) <> 0
-        If (If(_clipboardPrimary Is "", 1, 0) = EmbeddedPayload.ReadInt32(11920)) And (If(_clipboardSecondary Is "", 1, 0) = EmbeddedPayload.ReadInt32(11924)) Then
+        If (If(_copyBuffer Is "", 1, 0) = EmbeddedPayload.ReadInt32(11920)) And (If(_cutBuffer Is "", 1, 0) = EmbeddedPayload.ReadInt32(11924)) Then
             PasteToolStripMenuItem1.Enabled = EmbeddedPayload.ReadInt32(11928) <> 0
         End If
         CutToolStripMenuItem1.Enabled = EmbeddedPayload.ReadInt32(11932) <> 0
@@ -70,7 +70,7 @@ Partial Public Class MainForm
             If isThirdLevel And thirdNodeName.Split(thirdSeparators).Count() = EmbeddedPayload.ReadInt32(12032) Then
                 canPaste = EmbeddedPayload.ReadInt32(12036) <> 0
             End If
-            If (If((_clipboardPrimary & _clipboardSecondary) Is "", 1, 0) = EmbeddedPayload.ReadInt32(12040)) And canPaste Then
+            If (If((_copyBuffer & _cutBuffer) Is "", 1, 0) = EmbeddedPayload.ReadInt32(12040)) And canPaste Then
                 PasteToolStripMenuItem1.Enabled = EmbeddedPayload.ReadInt32(12044) <> 0
             End If
             ' When pasting is ruled out, paste, cut and copy are all set together.
@@ -97,7 +97,7 @@ Partial Public Class MainForm
         If outputListView.Focused Then
             ' Paste for the list view is set here only when the current level matches this
             ' resource string; the next block covers the other case.
-            If (If((_clipboardPrimary & _clipboardSecondary) Is "", 1, 0) = EmbeddedPayload.ReadInt32(12084)) And (_currentLevel = ResourceStrings.ReadString(10055)) Then
+            If (If((_copyBuffer & _cutBuffer) Is "", 1, 0) = EmbeddedPayload.ReadInt32(12084)) And (_currentLevel = ResourceStrings.ReadString(10055)) Then
                 PasteToolStripMenuItem1.Enabled = EmbeddedPayload.ReadInt32(12096) <> 0
             End If
             If _currentLevel IsNot ResourceStrings.ReadString(10055) Then

@@ -21,7 +21,7 @@ Partial Public Class MainForm
             If _currentLevel = thlevel1 Then
                 If outputListView.SelectedItems(0).Tag = ResourceStrings.ReadString(9963) Then
                     _currentLevel = thlevel2
-                    _copyDestinationPath = thlevel1
+                    _previousLevel = thlevel1
                     _level1Value = outputListView.SelectedItems(0).Name
                     Call LoadFolderListView(ResourceStrings.ReadString(11204))
                     ' The level checks are separate If blocks, not ElseIf, so without this Exit
@@ -36,7 +36,7 @@ Partial Public Class MainForm
             If _currentLevel = thlevel2 Then
                 If outputListView.SelectedItems(0).Tag = ResourceStrings.ReadString(9963) Then
                     If thlevel2 IsNot "" Then _currentLevel = thlevel3
-                    _copyDestinationPath = thlevel2
+                    _previousLevel = thlevel2
                     _level2Value = outputListView.SelectedItems(0).Name
                     Call LoadFolderListView(ResourceStrings.ReadString(11224))
                     Exit Sub
@@ -48,7 +48,7 @@ Partial Public Class MainForm
             If _currentLevel = thlevel3 Then
                 If outputListView.SelectedItems(0).Tag = ResourceStrings.ReadString(9963) Then
                     _currentLevel = ResourceStrings.ReadString(10055)
-                    _copyDestinationPath = thlevel3
+                    _previousLevel = thlevel3
                     _level3Value = outputListView.SelectedItems(0).Name
                     Call LoadFolderListView(ResourceStrings.ReadString(11237))
                     Exit Sub
@@ -62,7 +62,7 @@ Partial Public Class MainForm
             If _currentLevel = thlevel4 Then
                 If outputListView.SelectedItems(0).Tag = ResourceStrings.ReadString(9963) Then
                     _currentLevel = thlevel5
-                    _copyDestinationPath = thlevel4
+                    _previousLevel = thlevel4
                     Call LoadFolderListView(outputListView.SelectedItems(0).Name)
                     Exit Sub
                 Else
@@ -106,9 +106,9 @@ Partial Public Class MainForm
     ''' as it is.
     ''' </summary>
     Private Sub GoBackLevel(ByVal sender As Object, ByVal e As EventArgs) Handles upfolderButton.Click
-        If _currentLevel = thlevel2 Then _currentLevel = thlevel1 : _copyDestinationPath = thlevel2 : Call LoadFolderListView(ResourceStrings.ReadString(11224)) : Exit Sub
-        If _currentLevel = thlevel3 Then _currentLevel = thlevel2 : _copyDestinationPath = thlevel3 : Call LoadFolderListView(ResourceStrings.ReadString(11237)) : Exit Sub
-        If _currentLevel = ResourceStrings.ReadString(10055) Then _currentLevel = thlevel3 : _copyDestinationPath = ResourceStrings.ReadString(10055) : Call LoadFolderListView(ResourceStrings.ReadString(11237)) : Exit Sub
+        If _currentLevel = thlevel2 Then _currentLevel = thlevel1 : _previousLevel = thlevel2 : Call LoadFolderListView(ResourceStrings.ReadString(11224)) : Exit Sub
+        If _currentLevel = thlevel3 Then _currentLevel = thlevel2 : _previousLevel = thlevel3 : Call LoadFolderListView(ResourceStrings.ReadString(11237)) : Exit Sub
+        If _currentLevel = ResourceStrings.ReadString(10055) Then _currentLevel = thlevel3 : _previousLevel = ResourceStrings.ReadString(10055) : Call LoadFolderListView(ResourceStrings.ReadString(11237)) : Exit Sub
 
     End Sub
 

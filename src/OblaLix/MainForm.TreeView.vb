@@ -110,7 +110,7 @@ Partial Public Class MainForm
             loadtreeresultsProgressBar.Visible = False
             treeloadingPictureBox.Visible = False
             loadtreeresult(e.Result)
-            _configFlagTwo = True
+            _treeResultLoaded = True
         End If
     End Sub
 
@@ -118,9 +118,9 @@ Partial Public Class MainForm
         treeresultListView.Items.Clear()
         treeresultListView.LargeImageList = result
         Dim listviewrow As ListViewItem = Nothing
-        ' Rows come from _resultTable, not from result, so that table must already hold the
+        ' Rows come from _treeResultTable, not from result, so that table must already hold the
         ' selected node's files when this runs.
-        For Each arow In _resultTable.Rows
+        For Each arow In _treeResultTable.Rows
             listviewrow = New ListViewItem(arow("icon").ToString, 0)
             listviewrow.Tag = arow("Path")
             listviewrow.Name = arow("Name")

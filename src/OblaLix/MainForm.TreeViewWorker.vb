@@ -15,7 +15,7 @@ Partial Public Class MainForm
 #Region "Methods"
 
     ''' <summary>
-    ''' Runs on the worker thread. It fills _resultTable and an ImageList for the selected node and
+    ''' Runs on the worker thread. It fills _treeResultTable and an ImageList for the selected node and
     ''' returns the list as the result.
     ''' </summary>
     Private Sub BuildSortedTree(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles sortedtreeBackgroundWorker.DoWork
@@ -24,12 +24,12 @@ Partial Public Class MainForm
         Dim thcounter As Integer = 0
 
         ' Create a DataTable to hold sItems
-        _resultTable = New DataTable("Directory")
-        _resultTable.Columns.Add("icon", GetType(String))
-        Dim colindex As DataColumn = _resultTable.Columns.Add("Name", GetType(String))
-        Dim colname As DataColumn = _resultTable.Columns.Add("Path", GetType(String))
+        _treeResultTable = New DataTable("Directory")
+        _treeResultTable.Columns.Add("icon", GetType(String))
+        Dim colindex As DataColumn = _treeResultTable.Columns.Add("Name", GetType(String))
+        Dim colname As DataColumn = _treeResultTable.Columns.Add("Path", GetType(String))
 
-        thimagelist.ImageSize = New Size(_configIntOne, _configIntTwo)
+        thimagelist.ImageSize = New Size(_thumbnailWidth, _thumbnailHeight)
 
         thimagelist.ColorDepth = Windows.Forms.ColorDepth.Depth24Bit
         thimagelist.Images.Add("Folder", My.Resources.Folder)
@@ -82,7 +82,7 @@ Partial Public Class MainForm
 
                 For Each row In thtreeview.Rows
                     ' Cancellation is checked once per row. Rows already added stay in
-                    ' _resultTable.
+                    ' _treeResultTable.
                     If sortedtreeBackgroundWorker.CancellationPending Then
                         e.Cancel = True
                         Exit For
@@ -97,12 +97,12 @@ Partial Public Class MainForm
                         End Using
 
                         Dim cbtreeRow As DataRow
-                        cbtreeRow = _resultTable.NewRow()
+                        cbtreeRow = _treeResultTable.NewRow()
                         cbtreeRow("icon") = CStr(row("icon").ToString())
 
                         cbtreeRow("Name") = row("Name").ToString()
                         cbtreeRow("Path") = row("Path")
-                        _resultTable.Rows.Add(cbtreeRow)
+                        _treeResultTable.Rows.Add(cbtreeRow)
 
                         ' Example: with 20 rows and thcounter at 10, this reports CInt(10 / 20 *
                         ' 100) = 50.
@@ -130,8 +130,8 @@ Partial Public Class MainForm
             refreshingLabel.Visible = True
             UpdateMenuState()
             ' Clearing both fields drops the current selection.
-            _clipboardPrimary = ""
-            _clipboardSecondary = ""
+            _copyBuffer = ""
+            _cutBuffer = ""
             ResetFilterState()
             checkforDuplicates()
             _currentLevel = "downloadImportFilelists.aspx"

@@ -7,8 +7,8 @@ Partial Public Class MainForm
     Dim _options As New Options
     Dim _folderImageList As New ImageList
     Dim _smallImageList As New ImageList
-    Dim _configIntOne As Integer = 32
-    Dim _configIntTwo As Integer = 32
+    Dim _thumbnailWidth As Integer = 32
+    Dim _thumbnailHeight As Integer = 32
     Dim _fileBindingSource As New BindingSource
     Dim _fileList As New List(Of String)
     Dim _directoryBindingSource As New BindingSource
@@ -17,7 +17,7 @@ Partial Public Class MainForm
 
     Public NewSave As New DataSet("Stats")
     Private _resultTable2 As New DataTable
-    Private _duplicatesBindingSource As New BindingSource
+    Private _resultBindingSource As New BindingSource
     Private _copyReportTable As New DataTable
     Public thlevel1 As String = ""
     Public thlevel2 As String = ""
@@ -30,19 +30,19 @@ Partial Public Class MainForm
     Private _inputPath As String = ""
     Private _backupPath As String = ""
     Private _currentLevel As String = "reg3"
-    Private _copyDestinationPath As String = ""
+    Private _previousLevel As String = ""
     Public _configFlag As Boolean = 0
     Private _errorMessage As String = ""
     Private _availableFilesStatus As String = "savepassword"
     Private _activeFolderPath As String = "strLimitSP"
     Private _filesTable As New DataTable
-    Private _resultTable As New DataTable
-    Private _duplicatesTable As New DataTable
+    Private _treeResultTable As New DataTable
+    Private _folderViewTable As New DataTable
     Private _selectedColumnIndex As Integer = 32
     Private _currentAction As String = ""
-    Private _clipboardPrimary As String = ""
-    Private _clipboardSecondary As String = ""
-    Private _configFlagTwo As Boolean = 0
+    Private _copyBuffer As String = ""
+    Private _cutBuffer As String = ""
+    Private _treeResultLoaded As Boolean = 0
     Public thmydrivecapacity As Int64 = 0
     Public thmydrivetype As String = ""
     Public thfilelimit As Long = 0
