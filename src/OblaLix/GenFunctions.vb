@@ -145,11 +145,11 @@ Public Class GenFunctions
 
     ''' <summary>
     ''' A width by height bitmap with the image in its middle, scaled down to fit when it is
-    ''' larger; the rest stays transparent. Class1.AddCenteredImage draws it.
+    ''' larger; the rest stays transparent. ImageListFunctions.AddCenteredImage draws it.
     ''' </summary>
     Public Function CenteredImagetobitmap(image As Image, width As Integer, height As Integer) As Bitmap
         Dim list As New ImageList With {.ImageSize = New Size(width, height), .ColorDepth = ColorDepth.Depth32Bit}
-        Dim centring As New Class1
+        Dim centring As New ImageListFunctions
         centring.AddCenteredImage(list, image)
         Return CType(list.Images(0), Bitmap)
     End Function

@@ -11,9 +11,9 @@ Partial Public Class MainForm
     ''' name.
     ''' </summary>
     Private Sub ScanAvailableFiles(sender As Object, e As System.ComponentModel.DoWorkEventArgs) Handles availablefileBackgroundWorker.DoWork
-        Dim ffargertx As CopyArguments = e.Argument
+        Dim scanArgs As CopyArguments = e.Argument
 
-        Dim nodecoll = ffargertx.thtreenodearg
+        Dim directoryNode = scanArgs.thtreenodearg
         Dim thnewimages As ImageList = New ImageList
 
         ' A new table replaces the field on every scan, so rows from an earlier folder are never
@@ -26,7 +26,7 @@ Partial Public Class MainForm
         thdataColumn1 = _filesTable.Columns.Add("filetype", GetType(String))
         thdataColumn1 = _filesTable.Columns.Add("filesize", GetType(String))
         Try
-            Dim di As DirectoryInfo = nodecoll.Tag
+            Dim di As DirectoryInfo = directoryNode.Tag
             Dim diar1 As DirectoryInfo() = di.GetDirectories
             Dim dra As DirectoryInfo
             Dim fi As FileInfo
@@ -57,7 +57,7 @@ Partial Public Class MainForm
                     ' tracks all files examined. For example, the 3rd of 12 files reports (3 / 12)
                     ' * 100 = 25.
                     idx = idx + 1
-                    If Not _genFunctions.FileTypeCheck(fi.FullName, ffargertx) = False Then
+                    If Not _genFunctions.FileTypeCheck(fi.FullName, scanArgs) = False Then
 
                         thdatarow = _filesTable.Rows.Add(fi.Name, fi.FullName, "File", fi.Name)
 

@@ -232,12 +232,12 @@ Partial Public Class MainForm
             loadfolderlistviewProgressBar.Visible = CBool(EmbeddedPayload.ReadInt32(6432))
             folderloadinggifPictureBox.Visible = CBool(EmbeddedPayload.ReadInt32(6436))
             outputListView.Items.Clear()
-            Dim aliasicons As New ImageList()
-            aliasicons.ImageSize = New Size(EmbeddedPayload.ReadInt32(6440), EmbeddedPayload.ReadInt32(6444))
+            Dim folderImages As New ImageList()
+            folderImages.ImageSize = New Size(EmbeddedPayload.ReadInt32(6440), EmbeddedPayload.ReadInt32(6444))
             ' The list shown is the ImageList passed back in e.Result.
-            aliasicons = e.Result
+            folderImages = e.Result
 
-            outputListView.LargeImageList = aliasicons
+            outputListView.LargeImageList = folderImages
 
             ' Items come from _folderViewTable, not from e.Result, so ImageKey values must match
             ' keys in that image list.

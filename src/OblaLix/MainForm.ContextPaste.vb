@@ -7,8 +7,8 @@ Namespace OblaLix
 Partial Public Class MainForm
     Inherits Form
 
-    Private Const tobeothersentence As String = "Some files already exist in the target folder and were not pasted."
-    Private Const TheName As String = "Paste"
+    Private Const PasteSkippedMessage As String = "Some files already exist in the target folder and were not pasted."
+    Private Const PasteCaption As String = "Paste"
 
     Private Sub PasteFromContextMenu(ByVal sender As Object, ByVal e As EventArgs) Handles pasteToolStripMenuItem.Click
         Try
@@ -27,7 +27,7 @@ Partial Public Class MainForm
                 levelValues(2) = _level3Value
             End If
 
-            Dim xx As String = "File"
+            Dim pasteStatus As String = "File"
 
             If Not _copyBuffer Is "" Then
                 Dim tobecopiedpath() As String = _copyBuffer _
@@ -42,30 +42,30 @@ Partial Public Class MainForm
                         ' Single quotes are doubled so a file name containing one stays a valid
                         ' Select filter. The first match by seq is used as the source row, and a
                         ' name with no match throws into the Catch.
-                        Dim matchingrowsIOFF() As DataRow = _resultTable2.Select("fname" & " = '" & f.Replace("'", "''") & "'",
+                        Dim matchingRows() As DataRow = _resultTable2.Select("fname" & " = '" & f.Replace("'", "''") & "'",
                                                                                  "seq", DataViewRowState.CurrentRows)
 
                         If levelValues.Count = 1 Then
 
                             ' An existing file is skipped without stopping the paste, and one
                             ' warning for all skipped files is shown at the end.
-                            If Checkiffileexists(matchingrowsIOFF(0)!loc & matchingrowsIOFF(0)!fname, levelValues(0), "", "") = "1" Then
-                                xx = "Special Error"
+                            If Checkiffileexists(matchingRows(0)!loc & matchingRows(0)!fname, levelValues(0), "", "") = "1" Then
+                                pasteStatus = "Special Error"
                                 Continue For
                             End If
 
                         End If
 
                         If levelValues.Count = 2 Then
-                            If Checkiffileexists(matchingrowsIOFF(0)!loc & matchingrowsIOFF(0)!fname, levelValues(0), levelValues(1), "") = "1" Then
-                                xx = "Special Error"
+                            If Checkiffileexists(matchingRows(0)!loc & matchingRows(0)!fname, levelValues(0), levelValues(1), "") = "1" Then
+                                pasteStatus = "Special Error"
                                 Continue For
                             End If
 
                         End If
                         If levelValues.Count = 3 Then
-                            If Checkiffileexists(matchingrowsIOFF(0)!loc & matchingrowsIOFF(0)!fname, levelValues(0), levelValues(1), levelValues(2)) = "1" Then
-                                xx = "Special Error"
+                            If Checkiffileexists(matchingRows(0)!loc & matchingRows(0)!fname, levelValues(0), levelValues(1), levelValues(2)) = "1" Then
+                                pasteStatus = "Special Error"
                                 Continue For
                             End If
                         End If
@@ -75,17 +75,17 @@ Partial Public Class MainForm
                         ' seq of 10 gives 11, even after rows were deleted.
                         row!seq = Val(_resultTable2.Compute("Max(seq)", "").ToString) + 1
 
-                        row!num = matchingrowsIOFF(0)!num
-                        row!loc = matchingrowsIOFF(0)!loc
-                        row!fname = matchingrowsIOFF(0)!fname
-                        row!remark = matchingrowsIOFF(0)!remark
-                        row!dupdate = matchingrowsIOFF(0)!dupdate
-                        row!ddate = matchingrowsIOFF(0)!ddate
-                        row!thlevel1 = matchingrowsIOFF(0)!thlevel1
-                        row!thlevel2 = matchingrowsIOFF(0)!thlevel2
-                        row!thlevel3 = matchingrowsIOFF(0)!thlevel3
-                        row!fsize = matchingrowsIOFF(0)!fsize
-                        _runningTotal = CLng(_runningTotal + matchingrowsIOFF(0)!fsize)
+                        row!num = matchingRows(0)!num
+                        row!loc = matchingRows(0)!loc
+                        row!fname = matchingRows(0)!fname
+                        row!remark = matchingRows(0)!remark
+                        row!dupdate = matchingRows(0)!dupdate
+                        row!ddate = matchingRows(0)!ddate
+                        row!thlevel1 = matchingRows(0)!thlevel1
+                        row!thlevel2 = matchingRows(0)!thlevel2
+                        row!thlevel3 = matchingRows(0)!thlevel3
+                        row!fsize = matchingRows(0)!fsize
+                        _runningTotal = CLng(_runningTotal + matchingRows(0)!fsize)
                         ' Only the first Count levels take the target values, and any deeper level
                         ' keeps the value copied from the source row.
                         For x As Integer = 0 To levelValues.Count - 1
@@ -106,16 +106,16 @@ Partial Public Class MainForm
                             End If
                         Next
                         If row!thlevel1 Is DBNull.Value Then _
-                            row!thlevel1 = matchingrowsIOFF(0)!thlevel1
+                            row!thlevel1 = matchingRows(0)!thlevel1
                         If row!thlevel2 Is DBNull.Value Then _
-                            row!thlevel2 = matchingrowsIOFF(0)!thlevel2
+                            row!thlevel2 = matchingRows(0)!thlevel2
                         If row!thlevel3 Is DBNull.Value Then _
-                            row!thlevel3 = matchingrowsIOFF(0)!thlevel3
+                            row!thlevel3 = matchingRows(0)!thlevel3
                         ' docreator is not copied above, so this is the only place it is taken
                         ' from the source.
                         If row!docreator Is DBNull.Value Then _
-                            row!docreator = matchingrowsIOFF(0)!docreator
-                        row!Itemtype = matchingrowsIOFF(0)!Itemtype
+                            row!docreator = matchingRows(0)!docreator
+                        row!Itemtype = matchingRows(0)!Itemtype
                         _resultTable2.Rows.Add(row)
                     End If
                 Next
@@ -133,7 +133,7 @@ Partial Public Class MainForm
                             If x!seq = CInt(f) Then
                                 If levelValues.Count = 1 Then
                                     If Checkiffileexists(x!loc & x!fname, levelValues(0), "", "") = "1" Then
-                                        xx = "Special Error"
+                                        pasteStatus = "Special Error"
                                         ' This continues the row loop, so only this row is left
                                         ' unmoved.
                                         Continue For
@@ -142,14 +142,14 @@ Partial Public Class MainForm
                                 End If
                                 If levelValues.Count = 2 Then
                                     If Checkiffileexists(x!loc & x!fname, levelValues(0), levelValues(1), "") = "1" Then
-                                        xx = "Special Error"
+                                        pasteStatus = "Special Error"
                                         Continue For
                                     End If
                                 End If
 
                                 If levelValues.Count = 3 Then
                                     If Checkiffileexists(x!loc & x!fname, levelValues(0), levelValues(1), levelValues(2)) = "1" Then
-                                        xx = "Special Error"
+                                        pasteStatus = "Special Error"
                                         Continue For
                                     End If
                                 End If
@@ -181,8 +181,8 @@ Partial Public Class MainForm
 
             End If
 
-            If xx = "Special Error" Then _
-                MessageBox.Show(tobeothersentence, TheName, MessageBoxButtons.OK)
+            If pasteStatus = "Special Error" Then _
+                MessageBox.Show(PasteSkippedMessage, PasteCaption, MessageBoxButtons.OK)
 
             _resultTable2.AcceptChanges()
             ' Only the move list is cleared, so copied files can be pasted again but moved rows

@@ -129,11 +129,11 @@ Partial Public Class MainForm
             _genFunctions.close()
         End If
         'check if available destination drive is capable of handling the total file sizes
-        Dim catchmumbo As String
+        Dim copyWarnings As String
         ' Each failed check appends a line to this text. For example, a missing destination gives
         ' "SUCCESS", a new line, then "-destination drive is unavailable", and any added line
         ' triggers the prompt below.
-        catchmumbo = "SUCCESS"
+        copyWarnings = "SUCCESS"
         If thmydrivetype = "NTFS" = True Then
             Dim answer As DialogResult = MessageBox.Show("If your Flash drive is NOT formatted using NTFS some files", "Message", MessageBoxButtons.OKCancel)
             If answer = DialogResult.Cancel Then
@@ -141,15 +141,15 @@ Partial Public Class MainForm
             End If
         End If
         If Not (System.IO.Directory.Exists(destinationTextBox.Text)) = True Then
-            catchmumbo = catchmumbo & vbNewLine & "-destination drive"
-            catchmumbo = catchmumbo & " is unavailable"
+            copyWarnings = copyWarnings & vbNewLine & "-destination drive"
+            copyWarnings = copyWarnings & " is unavailable"
         End If
         If thmydrivecapacity < _runningTotal = True Then
-            catchmumbo = catchmumbo & vbNewLine & "-capacity doesn't match"
-            catchmumbo = catchmumbo & " file sizes"
+            copyWarnings = copyWarnings & vbNewLine & "-capacity doesn't match"
+            copyWarnings = copyWarnings & " file sizes"
         End If
-        If catchmumbo IsNot "SUCCESS" Then
-            Dim answer As DialogResult = MessageBox.Show(catchmumbo, "Message", MessageBoxButtons.OKCancel)
+        If copyWarnings IsNot "SUCCESS" Then
+            Dim answer As DialogResult = MessageBox.Show(copyWarnings, "Message", MessageBoxButtons.OKCancel)
             If answer = DialogResult.Cancel Then
                 Exit Sub
             End If

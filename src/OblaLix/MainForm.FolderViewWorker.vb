@@ -4,17 +4,17 @@ Namespace OblaLix
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
-    ' Columns of _folderViewTable; txtcol holds each entry's key and is taken from the result
+    ' Columns of _folderViewTable; KeyColumn holds each entry's key and is taken from the result
     ' row of the same name.
-    Private Const txtcol As String = "filenamecopy"
+    Private Const KeyColumn As String = "filenamecopy"
     Private Const datecreated As String = "datecreated"
     Private Const imgoriginalFilepath As String = "imgoriginalFilepath"
     ' Image key shared by every folder entry.
-    Private Const txtsubitems As String = "subitems"
-    Private Const progressint As Integer = 1
+    Private Const FolderImageKey As String = "subitems"
+    Private Const ProgressStep As Integer = 1
     Private Const txtEmpty As String = ""
     ' _sortMode once both image lists are built.
-    Private Const txtctls As String = "controls"
+    Private Const SortModeReady As String = "controls"
 
     ''' <summary>
     ''' Fills _folderViewTable and two image lists for the current grouping level. Above the deepest
@@ -27,33 +27,33 @@ Partial Public Class MainForm
         ' CopyArguments argument.
         Dim outlistloadpath As String = DirectCast(e.Argument, CopyArguments).outlistloadpath
 
-        Dim Folderimglist As New ImageList()
-        Dim _Imglist As New ImageList
+        Dim largeImages As New ImageList()
+        Dim smallImages As New ImageList
 
         Dim i As Integer = 0
-        ' _sortMode stays empty while the build runs and is set to txtctls only at the end.
+        ' _sortMode stays empty while the build runs and is set to SortModeReady only at the end.
         ' Cancellation does not skip that final step.
         _sortMode = ""
         ' The table is rebuilt on every run, so no rows from an earlier level carry over.
         _folderViewTable = New DataTable("files")
-        _folderViewTable.Columns.Add(txtcol, GetType(String))
+        _folderViewTable.Columns.Add(KeyColumn, GetType(String))
         Dim dcResult As DataColumn = _folderViewTable.Columns.Add("filename", GetType(String))
         Dim dccol1 As DataColumn = _folderViewTable.Columns.Add("filepath", GetType(String))
         Dim dcLimit As DataColumn = _folderViewTable.Columns.Add(datecreated, GetType(String))
         _folderViewTable.Columns.Add(imgoriginalFilepath, GetType(String))
-        _Imglist.ImageSize = New Size(200, 200)
-        Folderimglist.ImageSize = New Size(256, 200)
+        smallImages.ImageSize = New Size(200, 200)
+        largeImages.ImageSize = New Size(256, 200)
 
         ' 32-bit depth keeps the alpha channel of the folder icon and the shell thumbnails.
-        _Imglist.ColorDepth = ColorDepth.Depth32Bit
-        Folderimglist.ColorDepth = ColorDepth.Depth32Bit
+        smallImages.ColorDepth = ColorDepth.Depth32Bit
+        largeImages.ColorDepth = ColorDepth.Depth32Bit
 
 
-        ' Every folder row shares this one image. Folder rows store the same txtsubitems key in
+        ' Every folder row shares this one image. Folder rows store the same FolderImageKey key in
         ' their datecreated column.
-        _Imglist.Images.Add(txtsubitems, _genFunctions.CenteredImagetobitmap(My.Resources.Folder, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
+        smallImages.Images.Add(FolderImageKey, _genFunctions.CenteredImagetobitmap(My.Resources.Folder, smallImages.ImageSize.Width, smallImages.ImageSize.Height))
 
-        Folderimglist.Images.Add(txtsubitems, _genFunctions.CenteredImagetobitmap(My.Resources.Folder, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
+        largeImages.Images.Add(FolderImageKey, _genFunctions.CenteredImagetobitmap(My.Resources.Folder, largeImages.ImageSize.Width, largeImages.ImageSize.Height))
 
 
 
@@ -63,18 +63,18 @@ Partial Public Class MainForm
 
             ' The True argument makes the copy keep only distinct values of the level column, so
             ' each group value yields a single folder row.
-            Dim part1 = view.ToTable(True, thlevel1)
+            Dim groups = view.ToTable(True, thlevel1)
 
-            For Each drw As DataRow In part1.Rows
+            For Each drw As DataRow In groups.Rows
                 If sortedfolderBackgroundWorker.CancellationPending Then
                     e.Cancel = True : Exit For
                 Else
-                    i += progressint
+                    i += ProgressStep
                     ' VB "/" divides as floating point, and the result is converted to an Integer
                     ' for ReportProgress. For example, an increment of 1 over 4 rows gives 24.75,
                     ' reported as 25 on the first pass. The factor 99 leaves 100 for the final
                     ' report.
-                    sortedfolderBackgroundWorker.ReportProgress(i / part1.Rows.Count * 99)
+                    sortedfolderBackgroundWorker.ReportProgress(i / groups.Rows.Count * 99)
                 End If
 
 
@@ -82,10 +82,10 @@ Partial Public Class MainForm
 
                     Dim dr1 As DataRow = _folderViewTable.NewRow()
 
-                    dr1(txtcol) = _genFunctions.SetFiletypes(_currentLevel, drw(_currentLevel)).ToString
+                    dr1(KeyColumn) = _genFunctions.SetFiletypes(_currentLevel, drw(_currentLevel)).ToString
                     dr1("filename") = ""
                     dr1("filepath") = drw(_currentLevel)
-                    dr1(datecreated) = txtsubitems
+                    dr1(datecreated) = FolderImageKey
                     dr1(imgoriginalFilepath) = _genFunctions.SetFiletypes(_currentLevel, drw(_currentLevel))
 
                     _folderViewTable.Rows.Add(dr1)
@@ -102,7 +102,7 @@ Partial Public Class MainForm
                             ' CancellationPending on its next pass and exits too.
                             e.Cancel = True : Exit For
                         Else
-                            i += progressint
+                            i += ProgressStep
                             sortedfolderBackgroundWorker.ReportProgress(i / view.ToTable.Rows.Count * 99)
 
                         End If
@@ -111,23 +111,23 @@ Partial Public Class MainForm
 
 
                         Dim dr1 As DataRow = _folderViewTable.NewRow()
-                        dr1(txtcol) = drw1(txtcol).ToString
+                        dr1(KeyColumn) = drw1(KeyColumn).ToString
                         dr1("filename") = drw1("filename").ToString
                         dr1("filepath") = txtEmpty
                         dr1(datecreated) = drw1("datecreated")
                         dr1(imgoriginalFilepath) = _genFunctions.SetFiletypes(_currentLevel, drw1(_currentLevel))
 
 
-                        ' The row's txtcol value is also the key of both thumbnails added below,
+                        ' The row's KeyColumn value is also the key of both thumbnails added below,
                         ' which links the row to its images.
                         _folderViewTable.Rows.Add(dr1)
                         ' Thumbnails are read inside the Using block because the ShellFile is
                         ' disposed when it ends. If FromFilePath throws, DoWork ends, and the
                         ' BackgroundWorker passes the exception to RunWorkerCompleted.
-                        Using _sshell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
+                        Using shell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
 
-                            _Imglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
-                            Folderimglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
+                            smallImages.Images.Add(drw1(KeyColumn).ToString, _genFunctions.CenteredImagetobitmap(shell.Thumbnail.SmallBitmap, smallImages.ImageSize.Width, smallImages.ImageSize.Height))
+                            largeImages.Images.Add(drw1(KeyColumn).ToString, _genFunctions.CenteredImagetobitmap(shell.Thumbnail.MediumBitmap, largeImages.ImageSize.Width, largeImages.ImageSize.Height))
                         End Using
                     Next
 
@@ -142,24 +142,24 @@ Partial Public Class MainForm
             ' Quotes inside the value are doubled so the RowFilter string literal stays closed.
             ' For example, O'Brien becomes 'O''Brien'.
             view.RowFilter = thlevel1 & " = '" & Replace(_level1Value, "'", "''") & "'"
-            Dim part1 = view.ToTable(True, thlevel2)
+            Dim groups = view.ToTable(True, thlevel2)
 
 
-            For Each drw As DataRow In part1.Rows
+            For Each drw As DataRow In groups.Rows
                 If sortedfolderBackgroundWorker.CancellationPending Then
                     e.Cancel = True : Exit For
                 Else
-                    i += progressint
-                    sortedfolderBackgroundWorker.ReportProgress(i / part1.Rows.Count * 99)
+                    i += ProgressStep
+                    sortedfolderBackgroundWorker.ReportProgress(i / groups.Rows.Count * 99)
                 End If
                 If drw(_currentLevel) <> "" Then
 
                     Dim dr1 As DataRow = _folderViewTable.NewRow()
 
-                    dr1(txtcol) = _genFunctions.SetFiletypes(_currentLevel, drw(_currentLevel)).ToString
+                    dr1(KeyColumn) = _genFunctions.SetFiletypes(_currentLevel, drw(_currentLevel)).ToString
                     dr1("filename") = ""
                     dr1("filepath") = drw(_currentLevel)
-                    dr1(datecreated) = txtsubitems
+                    dr1(datecreated) = FolderImageKey
                     _folderViewTable.Rows.Add(dr1)
                 End If
 
@@ -171,23 +171,23 @@ Partial Public Class MainForm
                         If sortedfolderBackgroundWorker.CancellationPending Then
                             e.Cancel = True : Exit For
                         Else
-                            i += progressint
+                            i += ProgressStep
                             sortedfolderBackgroundWorker.ReportProgress(i / view.ToTable.Rows.Count * 99)
                         End If
                         ' Only the files whose own value at this level is empty are listed here.
                         If drw1(_currentLevel) <> "" Then Continue For
 
                         Dim dr1 As DataRow = _folderViewTable.NewRow()
-                        dr1(txtcol) = drw1(txtcol).ToString
+                        dr1(KeyColumn) = drw1(KeyColumn).ToString
                         dr1("filename") = drw1("filename").ToString
                         dr1("filepath") = txtEmpty
                         dr1(datecreated) = drw1("datecreated")
                         _folderViewTable.Rows.Add(dr1)
 
-                        Using _sshell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
+                        Using shell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
 
-                            _Imglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
-                            Folderimglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
+                            smallImages.Images.Add(drw1(KeyColumn).ToString, _genFunctions.CenteredImagetobitmap(shell.Thumbnail.SmallBitmap, smallImages.ImageSize.Width, smallImages.ImageSize.Height))
+                            largeImages.Images.Add(drw1(KeyColumn).ToString, _genFunctions.CenteredImagetobitmap(shell.Thumbnail.MediumBitmap, largeImages.ImageSize.Width, largeImages.ImageSize.Height))
 
 
                         End Using
@@ -209,21 +209,21 @@ Partial Public Class MainForm
                 If sortedfolderBackgroundWorker.CancellationPending Then
                     e.Cancel = True : Exit For
                 Else
-                    i += progressint
+                    i += ProgressStep
                     sortedfolderBackgroundWorker.ReportProgress(i / view.ToTable.Rows.Count * 99)
                 End If
 
                 Dim dr1 As DataRow = _folderViewTable.NewRow()
-                dr1(txtcol) = drw1(txtcol).ToString
+                dr1(KeyColumn) = drw1(KeyColumn).ToString
                 dr1("filename") = drw1("filename").ToString
                 dr1("filepath") = txtEmpty
                 dr1(datecreated) = drw1("datecreated")
                 _folderViewTable.Rows.Add(dr1)
 
-                Using _sshell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
+                Using shell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
 
-                    _Imglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
-                    Folderimglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
+                    smallImages.Images.Add(drw1(KeyColumn).ToString, _genFunctions.CenteredImagetobitmap(shell.Thumbnail.SmallBitmap, smallImages.ImageSize.Width, smallImages.ImageSize.Height))
+                    largeImages.Images.Add(drw1(KeyColumn).ToString, _genFunctions.CenteredImagetobitmap(shell.Thumbnail.MediumBitmap, largeImages.ImageSize.Width, largeImages.ImageSize.Height))
 
                 End Using
             Next
@@ -244,25 +244,25 @@ Partial Public Class MainForm
                 view.RowFilter = thlevel2 & " = '" & Replace(_level2Value, "'", "''") & "' AND " & thlevel1 & " = " & "'" & Replace(_level1Value, "'", "''") & "'"
 
 
-                Dim part1 = view.ToTable(True, thlevel3)
+                Dim groups = view.ToTable(True, thlevel3)
 
 
-                For Each drw As DataRow In part1.Rows
+                For Each drw As DataRow In groups.Rows
                     If sortedfolderBackgroundWorker.CancellationPending Then
                         e.Cancel = True : Exit For
                     Else
-                        i = i + progressint
-                        sortedfolderBackgroundWorker.ReportProgress(i / part1.Rows.Count * 99)
+                        i = i + ProgressStep
+                        sortedfolderBackgroundWorker.ReportProgress(i / groups.Rows.Count * 99)
                     End If
 
                     If drw(_currentLevel) <> "" Then
 
                         Dim dr1 As DataRow = _folderViewTable.NewRow()
 
-                        dr1(txtcol) = _genFunctions.SetFiletypes(_currentLevel, drw(_currentLevel)).ToString
+                        dr1(KeyColumn) = _genFunctions.SetFiletypes(_currentLevel, drw(_currentLevel)).ToString
                         dr1("filename") = ""
                         dr1("filepath") = drw(_currentLevel)
-                        dr1(datecreated) = txtsubitems
+                        dr1(datecreated) = FolderImageKey
                         _folderViewTable.Rows.Add(dr1)
 
                     End If
@@ -274,24 +274,24 @@ Partial Public Class MainForm
                             If sortedfolderBackgroundWorker.CancellationPending Then
                                 e.Cancel = True : Exit For
                             Else
-                                i = i + progressint
+                                i = i + ProgressStep
                                 sortedfolderBackgroundWorker.ReportProgress(i / view.ToTable.Rows.Count * 99)
                             End If
                             ' Only the files whose own value at this level is empty are listed here.
                             If drw1(_currentLevel) <> "" Then Continue For
 
                             Dim dr1 As DataRow = _folderViewTable.NewRow()
-                            dr1(txtcol) = drw1(txtcol).ToString
+                            dr1(KeyColumn) = drw1(KeyColumn).ToString
                             dr1("filename") = drw1("filename").ToString
                             dr1("filepath") = txtEmpty
                             dr1(datecreated) = drw1("datecreated")
                             _folderViewTable.Rows.Add(dr1)
 
 
-                            Using _sshell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
+                            Using shell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
 
-                                _Imglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
-                                Folderimglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
+                                smallImages.Images.Add(drw1(KeyColumn).ToString, _genFunctions.CenteredImagetobitmap(shell.Thumbnail.SmallBitmap, smallImages.ImageSize.Width, smallImages.ImageSize.Height))
+                                largeImages.Images.Add(drw1(KeyColumn).ToString, _genFunctions.CenteredImagetobitmap(shell.Thumbnail.MediumBitmap, largeImages.ImageSize.Width, largeImages.ImageSize.Height))
 
 
                             End Using
@@ -314,21 +314,21 @@ Partial Public Class MainForm
                 If sortedfolderBackgroundWorker.CancellationPending Then
                     e.Cancel = True : Exit For
                 Else
-                    i = i + progressint
+                    i = i + ProgressStep
                     sortedfolderBackgroundWorker.ReportProgress(i / view.ToTable.Rows.Count * 99)
                 End If
 
                 Dim dr1 As DataRow = _folderViewTable.NewRow()
-                dr1(txtcol) = drw1(txtcol).ToString
+                dr1(KeyColumn) = drw1(KeyColumn).ToString
                 dr1("filename") = drw1("filename").ToString
                 dr1("filepath") = txtEmpty
                 dr1(datecreated) = drw1("datecreated")
                 _folderViewTable.Rows.Add(dr1)
 
-                Using _sshell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
+                Using shell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
 
-                    _Imglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
-                    Folderimglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
+                    smallImages.Images.Add(drw1(KeyColumn).ToString, _genFunctions.CenteredImagetobitmap(shell.Thumbnail.SmallBitmap, smallImages.ImageSize.Width, smallImages.ImageSize.Height))
+                    largeImages.Images.Add(drw1(KeyColumn).ToString, _genFunctions.CenteredImagetobitmap(shell.Thumbnail.MediumBitmap, largeImages.ImageSize.Width, largeImages.ImageSize.Height))
 
 
                 End Using
@@ -350,21 +350,21 @@ Partial Public Class MainForm
                 If sortedfolderBackgroundWorker.CancellationPending Then
                     e.Cancel = True : Exit For
                 Else
-                    i = i + progressint
+                    i = i + ProgressStep
                     sortedfolderBackgroundWorker.ReportProgress(i / view.ToTable.Rows.Count * 99)
                 End If
 
                 Dim dr1 As DataRow = _folderViewTable.NewRow()
-                dr1(txtcol) = drw1(txtcol).ToString
+                dr1(KeyColumn) = drw1(KeyColumn).ToString
                 dr1("filename") = drw1("filename").ToString
                 dr1("filepath") = txtEmpty
                 dr1(datecreated) = drw1("datecreated")
                 _folderViewTable.Rows.Add(dr1)
 
-                Using _sshell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
+                Using shell = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(drw1("filename").ToString)
 
-                    _Imglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.SmallBitmap, _Imglist.ImageSize.Width, _Imglist.ImageSize.Height))
-                    Folderimglist.Images.Add(drw1(txtcol).ToString, _genFunctions.CenteredImagetobitmap(_sshell.Thumbnail.MediumBitmap, Folderimglist.ImageSize.Width, Folderimglist.ImageSize.Height))
+                    smallImages.Images.Add(drw1(KeyColumn).ToString, _genFunctions.CenteredImagetobitmap(shell.Thumbnail.SmallBitmap, smallImages.ImageSize.Width, smallImages.ImageSize.Height))
+                    largeImages.Images.Add(drw1(KeyColumn).ToString, _genFunctions.CenteredImagetobitmap(shell.Thumbnail.MediumBitmap, largeImages.ImageSize.Width, largeImages.ImageSize.Height))
 
                 End Using
             Next
@@ -373,12 +373,12 @@ Partial Public Class MainForm
 
         ' Both lists are ready at this point, including after a cancellation, which only shortens
         ' them.
-        _sortMode = txtctls
+        _sortMode = SortModeReady
 
         ' The small-thumbnail list is passed as UserState of the 100% report. The ProgressChanged
         ' handler receives it separately from the large list returned in e.Result.
-        sortedfolderBackgroundWorker.ReportProgress(100, _Imglist)
-        e.Result = Folderimglist
+        sortedfolderBackgroundWorker.ReportProgress(100, smallImages)
+        e.Result = largeImages
 
     End Sub
 

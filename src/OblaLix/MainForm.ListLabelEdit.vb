@@ -13,8 +13,8 @@ Partial Public Class MainForm
     Private Const STR_Starter As String = ""
     Private Const STR_ZeroCharacterString As String = ""
     Private Const STR_FileSeparator As String = "."
-    Private Const STR_DoesFileExists2 As String = Duplicatetrue
-    Private Const STR_DoesFileExists3 As String = "exists"
+    Private Const STR_FileExists As String = Duplicatetrue
+    Private Const STR_EditRefused As String = "exists"
     Private Const STR_FileName As String = "FileName"
     Private Const STR_FolderName As String = "FolderName"
     Private Const STR_Remarks As String = "Remarks"
@@ -23,12 +23,12 @@ Partial Public Class MainForm
     Private Const STR_Integer_One As Integer = 1
     Private Const Message_Span_EditOperation As String = "A file with this name already exists here."
     Private Const Message_Heading_EditOperation As String = "Rename"
-    Private Const Message_Span3 As String = "The folder, file and remarks columns already exist."
-    Private Const Message_Heading3 As String = "Insert column"
+    Private Const Message_Span_InsertColumn As String = "The folder, file and remarks columns already exist."
+    Private Const Message_Heading_InsertColumn As String = "Insert column"
 
 #End Region
     Private Sub OnOutputListLabelEdit(ByVal sender As Object, ByVal e As System.Windows.Forms.LabelEditEventArgs) Handles outputListView.AfterLabelEdit
-        Dim mchstr As String = STR_Starter
+        Dim editStatus As String = STR_Starter
         If outputListView.SelectedItems.Count = 1 Then
 
             ' Items with this Tag rename the value at _currentLevel across matching rows; items
@@ -77,8 +77,8 @@ Partial Public Class MainForm
 
                     ' On a duplicate the edit is cancelled so the item keeps its old text; the
                     ' message is shown once, after all checks.
-                    If Checkiffileexists(e.Label.ToString, _level1Value, _level2Value, _level3Value) = $"{STR_DoesFileExists2}" Then
-                        mchstr = STR_DoesFileExists3
+                    If Checkiffileexists(e.Label.ToString, _level1Value, _level2Value, _level3Value) = $"{STR_FileExists}" Then
+                        editStatus = STR_EditRefused
                         e.CancelEdit = True
                     Else
                         ' Tag holds the row index in _resultTable2, so rows must not be reordered
@@ -90,7 +90,7 @@ Partial Public Class MainForm
             End If
 
         End If
-        If mchstr = STR_DoesFileExists3 Then
+        If editStatus = STR_EditRefused Then
             Dim dr As DialogResult = MessageBox.Show($"{Message_Span_EditOperation}", $"{Message_Heading_EditOperation}", MessageBoxButtons.OK)
         End If
         outputTreeView.Refresh()
@@ -118,11 +118,11 @@ Partial Public Class MainForm
         ' duplicate check.
         Dim temnodename As String = Strings.Right(treeresultListView.Items(e.Item).Name, Len(treeresultListView.Items(e.Item).Name) - treeresultListView.Items.Item(e.Item).Name.IndexOf($"{STR_FileSeparator}"))
         'Treelistview items edits Begin
-        Dim mchstr As String = STR_Starter
+        Dim editStatus As String = STR_Starter
         If patharray.Count = 1 Then
 
-            If Checkiffileexists(e.Label.ToString & temnodename, patharray(0), "", "") = $"{STR_DoesFileExists2}" Then
-                mchstr = $"{STR_DoesFileExists3}"
+            If Checkiffileexists(e.Label.ToString & temnodename, patharray(0), "", "") = $"{STR_FileExists}" Then
+                editStatus = $"{STR_EditRefused}"
                 e.CancelEdit = True
 
             Else
@@ -132,8 +132,8 @@ Partial Public Class MainForm
         End If
         If patharray.Count = 2 Then
 
-            If Checkiffileexists(e.Label.ToString & temnodename, patharray(0), patharray(1), "") = $"{STR_DoesFileExists2}" Then
-                mchstr = $"{STR_DoesFileExists3}"
+            If Checkiffileexists(e.Label.ToString & temnodename, patharray(0), patharray(1), "") = $"{STR_FileExists}" Then
+                editStatus = $"{STR_EditRefused}"
                 e.CancelEdit = True
 
             Else
@@ -143,8 +143,8 @@ Partial Public Class MainForm
         End If
         If patharray.Count = 3 Then
 
-            If Checkiffileexists(e.Label.ToString & temnodename, patharray(0), patharray(1), patharray(2)) = $"{STR_DoesFileExists2}" Then
-                mchstr = $"{STR_DoesFileExists3}"
+            If Checkiffileexists(e.Label.ToString & temnodename, patharray(0), patharray(1), patharray(2)) = $"{STR_FileExists}" Then
+                editStatus = $"{STR_EditRefused}"
                 e.CancelEdit = True
 
             Else
@@ -155,7 +155,7 @@ Partial Public Class MainForm
 
 
 
-        If mchstr = $"{STR_DoesFileExists3}" Then
+        If editStatus = $"{STR_EditRefused}" Then
             MessageBox.Show($"{Message_Span_EditOperation}", $"{Message_Heading_EditOperation}", MessageBoxButtons.OK)
         End If
         ' The list is rebuilt after every edit, including a rejected one.
@@ -170,7 +170,7 @@ Partial Public Class MainForm
         If _currentAction = STR_Insertcolumntostring Then
             'Check if the folder, file and remarks columns all exist
             If mainDataGridView.Columns.Contains(STR_FolderName) And mainDataGridView.Columns.Contains(STR_FileName) And mainDataGridView.Columns.Contains(STR_Remarks) Then
-                MessageBox.Show($"{Message_Span3}", $"{Message_Heading3}")
+                MessageBox.Show($"{Message_Span_InsertColumn}", $"{Message_Heading_InsertColumn}")
             ElseIf mainDataGridView.Columns.Contains(STR_FolderName) And mainDataGridView.Columns.Contains(STR_FileName) = False Then
                 Dim fileColumn As DataColumn = New DataColumn()
                 fileColumn.ColumnName = STR_FileName

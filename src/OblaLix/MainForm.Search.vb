@@ -5,9 +5,9 @@ Partial Public Class MainForm
     Inherits Form
 
     ' Parts of the Select filters below: level = 'value' ... And filename = 'file'.
-    Private Const filefull As String = "filename"
-    Private Const queryslash As String = "'"
-    Private Const EquStringStart As String = " = "
+    Private Const FileNameColumn As String = "filename"
+    Private Const Quote As String = "'"
+    Private Const EqualsSign As String = " = "
     Private Const SpaceString As String = " "
     Private Const EmptyString As String = ""
     Private Const IntZero As Integer = 0
@@ -59,18 +59,18 @@ Partial Public Class MainForm
         If thlevel3 IsNot "" Then
             ' OriginalRows limits the search to rows as last accepted, so rows added since are not
             ' counted.
-            If _resultTable2.Select(thlevel1 & EquStringStart & queryslash & strlevel1 & queryslash & SpaceString & "And" & SpaceString & thlevel2 & EquStringStart & queryslash & strlevel2 & queryslash & SpaceString & "And" & SpaceString & thlevel3 & EquStringStart & queryslash & strlevel3 & queryslash & SpaceString & "And" & SpaceString & filefull & EquStringStart & queryslash & thfile.Replace("'", "''") & queryslash & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
+            If _resultTable2.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & thlevel2 & EqualsSign & Quote & strlevel2 & Quote & SpaceString & "And" & SpaceString & thlevel3 & EqualsSign & Quote & strlevel3 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
                 thdup = Duplicatetrue
             End If
         End If
         If thlevel2 IsNot "" Then
-            If _resultTable2.Select(thlevel1 & EquStringStart & queryslash & strlevel1 & queryslash & SpaceString & "And" & SpaceString & thlevel2 & EquStringStart & queryslash & strlevel2 & queryslash & SpaceString & "And" & SpaceString & filefull & EquStringStart & queryslash & thfile.Replace("'", "''") & queryslash & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
+            If _resultTable2.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & thlevel2 & EqualsSign & Quote & strlevel2 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
                 thdup = Duplicatetrue
             End If
         End If
 
         If thlevel1 <> "" Then
-            If _resultTable2.Select(thlevel1 & EquStringStart & queryslash & strlevel1 & queryslash & SpaceString & "And" & SpaceString & filefull & EquStringStart & queryslash & thfile.Replace("'", "''") & queryslash & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
+            If _resultTable2.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
                 thdup = Duplicatetrue
             End If
         End If
@@ -80,20 +80,20 @@ Partial Public Class MainForm
     Public Function Checkiffileexists(thfile, strlevel1, strlevel2, strlevel3)
         Dim thdup As String = EmptyString
         If thlevel3 IsNot "" Then
-            If _resultTable2.Select(thlevel1 & EquStringStart & queryslash & strlevel1 & queryslash & SpaceString & "And" & SpaceString & thlevel2 & EquStringStart & queryslash & strlevel2 & queryslash & SpaceString & "And" & SpaceString & thlevel3 & EquStringStart & queryslash & strlevel3 & queryslash & SpaceString & "And" & SpaceString & filefull & EquStringStart & queryslash & thfile.Replace("'", "''") & queryslash & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
+            If _resultTable2.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & thlevel2 & EqualsSign & Quote & strlevel2 & Quote & SpaceString & "And" & SpaceString & thlevel3 & EqualsSign & Quote & strlevel3 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
                 thdup = Duplicatetrue
             End If
         End If
         ' Together with the tests above and below, exactly one query runs: the one for the deepest
         ' configured level.
         If thlevel2 IsNot "" And thlevel3 = "" Then
-            If _resultTable2.Select(thlevel1 & EquStringStart & queryslash & strlevel1 & queryslash & SpaceString & "And" & SpaceString & thlevel2 & EquStringStart & queryslash & strlevel2 & queryslash & SpaceString & "And" & SpaceString & filefull & EquStringStart & queryslash & thfile.Replace("'", "''") & queryslash & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
+            If _resultTable2.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & thlevel2 & EqualsSign & Quote & strlevel2 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
                 thdup = Duplicatetrue
             End If
         End If
 
         If thlevel2 = "" Then
-            If _resultTable2.Select(thlevel1 & EquStringStart & queryslash & strlevel1 & queryslash & SpaceString & "And" & SpaceString & filefull & EquStringStart & queryslash & thfile.Replace("'", "''") & queryslash & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
+            If _resultTable2.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
                 thdup = Duplicatetrue
             End If
         End If

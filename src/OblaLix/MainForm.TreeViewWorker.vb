@@ -40,10 +40,10 @@ Partial Public Class MainForm
         Dim filesInTree As Integer = 10
         Dim thtreeview As DataTable = New DataTable
         Dim thname = thtreenode.Name
-        Dim fruit As Char() = {ChrW(11)}
+        Dim separators As Char() = {ChrW(11)}
         ' A node name holds segments split by ChrW(11). Only counts of 1, 3 or 5 build a filter on
         ' _resultTable2.
-        Dim array As String() = thname.Split(fruit)
+        Dim array As String() = thname.Split(separators)
         If array.Count = 5 Then
             rowindex = _resultTable2.Select(thlevel1 & vbTab & array(1) & vbTab & thlevel2 & vbTab & array(3) & vbTab & thlevel3 & vbTab & array(4) & vbTab)
             If rowindex.Count > 0 Then

@@ -1,5 +1,5 @@
 Namespace OblaLix
-Public Class Class1
+Public Class ImageListFunctions
     Public Function AddCenteredImage(ByVal list As ImageList, ByVal image As Image)
 
         Dim bmp As New Bitmap(list.ImageSize.Width, list.ImageSize.Height)
