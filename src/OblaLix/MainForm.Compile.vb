@@ -136,17 +136,17 @@ Partial Public Class MainForm
             If (ticurrentresults.Rows.Count > 0) Then
                 ' Merge appends the rows, and by default it also adds any columns the result has
                 ' that this table lacks.
-                _resultTable2.Merge(ticurrentresults)
+                _resultTable.Merge(ticurrentresults)
 
             End If
         End If
-        _resultTable2.DefaultView.Sort = thlevel1
-        _resultTable2.AcceptChanges()
+        _resultTable.DefaultView.Sort = thlevel1
+        _resultTable.AcceptChanges()
         ' _checkedItems is filled at the end of this method, so the grid is bound and laid out
         ' only on the first compile. Later compiles just merge rows into the bound table.
         If (_checkedItems.Count < 1) Then
             'to be used as the source for the filecopy listbox
-            _resultBindingSource.DataSource = _resultTable2
+            _resultBindingSource.DataSource = _resultTable
             ' Columns are cleared before binding so that they are regenerated from the table's
             ' schema.
             mainDataGridView.Columns.Clear()
@@ -239,46 +239,46 @@ Partial Public Class MainForm
         mediadetailsDataGridView.Visible = True
     End Sub
     ''' <summary>
-    ''' _resultTable2 must already exist, because its column count is read before the table is
+    ''' _resultTable must already exist, because its column count is read before the table is
     ''' created. The schema is built only while it has no columns.
     ''' </summary>
     Public Sub Run_Compiler()
         ResetFilterState()
         prompt2panel.Visible = True
-        If (_resultTable2.Columns.Count = 0) Then
-            _resultTable2 = New DataTable("thtempdatatable")
+        If (_resultTable.Columns.Count = 0) Then
+            _resultTable = New DataTable("thtempdatatable")
 
             Dim thdataColumn1 As DataColumn
             'set up table of selected values
-            thdataColumn1 = _resultTable2.Columns.Add("filedid", GetType(Integer))
-            Dim col1 As DataColumn = _resultTable2.Columns("filedid")
+            thdataColumn1 = _resultTable.Columns.Add("filedid", GetType(Integer))
+            Dim col1 As DataColumn = _resultTable.Columns("filedid")
             ' filedid numbers each row added to this table automatically, in steps of 1.
             col1.AutoIncrement = True
             col1.AutoIncrementStep = 1
 
 
-            thdataColumn1 = _resultTable2.Columns.Add("Pictures", GetType(System.Drawing.Image))
+            thdataColumn1 = _resultTable.Columns.Add("Pictures", GetType(System.Drawing.Image))
 
-            thdataColumn1 = _resultTable2.Columns.Add("filename", GetType(String))
-            thdataColumn1 = _resultTable2.Columns.Add("filepath", GetType(String))
-            thdataColumn1 = _resultTable2.Columns.Add("filetype", GetType(String))
+            thdataColumn1 = _resultTable.Columns.Add("filename", GetType(String))
+            thdataColumn1 = _resultTable.Columns.Add("filepath", GetType(String))
+            thdataColumn1 = _resultTable.Columns.Add("filetype", GetType(String))
 
-            thdataColumn1 = _resultTable2.Columns.Add("filegroup", GetType(String))
+            thdataColumn1 = _resultTable.Columns.Add("filegroup", GetType(String))
 
-            thdataColumn1 = _resultTable2.Columns.Add("filenamecopy", GetType(String))
+            thdataColumn1 = _resultTable.Columns.Add("filenamecopy", GetType(String))
 
-            thdataColumn1 = _resultTable2.Columns.Add("groupitems", GetType(Long))
+            thdataColumn1 = _resultTable.Columns.Add("groupitems", GetType(Long))
 
 
-            thdataColumn1 = _resultTable2.Columns.Add("mediacategory", GetType(String))
+            thdataColumn1 = _resultTable.Columns.Add("mediacategory", GetType(String))
 
-            thdataColumn1 = _resultTable2.Columns.Add("City", GetType(String))
+            thdataColumn1 = _resultTable.Columns.Add("City", GetType(String))
 
-            thdataColumn1 = _resultTable2.Columns.Add("Country", GetType(String))
+            thdataColumn1 = _resultTable.Columns.Add("Country", GetType(String))
 
-            thdataColumn1 = _resultTable2.Columns.Add("Datetaken", GetType(String))
+            thdataColumn1 = _resultTable.Columns.Add("Datetaken", GetType(String))
 
-            thdataColumn1 = _resultTable2.Columns.Add("foldergroup", GetType(String))
+            thdataColumn1 = _resultTable.Columns.Add("foldergroup", GetType(String))
 
 
         End If

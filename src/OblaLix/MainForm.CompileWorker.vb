@@ -64,18 +64,18 @@ Partial Public Class MainForm
         ' ToList makes a copy, so removing entries from arr leaves _availableFilePaths untouched.
         arr = _availableFilePaths.ToList
         If _checkedItems.Count > EmbeddedPayload.ReadInt32(6320) Then
-            i = _resultTable2.Rows.Count - EmbeddedPayload.ReadInt32(6324)
-            ' Rows whose path is no longer in _availableFilePaths are dropped from _resultTable2;
+            i = _resultTable.Rows.Count - EmbeddedPayload.ReadInt32(6324)
+            ' Rows whose path is no longer in _availableFilePaths are dropped from _resultTable;
             ' rows still present take their path out of arr, so the loop below only processes new
             ' paths.
             While i >= EmbeddedPayload.ReadInt32(6332)
-                If _availableFilePaths.Contains(_resultTable2(i)(ResourceStrings.ReadString(10198))) Then
+                If _availableFilePaths.Contains(_resultTable(i)(ResourceStrings.ReadString(10198))) Then
                     ' Remove drops only the first match, so a path listed twice in arr is still
                     ' processed once.
-                    Dim outcome As Boolean = arr.Remove(_resultTable2(i)(ResourceStrings.ReadString(10198)))
+                    Dim outcome As Boolean = arr.Remove(_resultTable(i)(ResourceStrings.ReadString(10198)))
                 Else
 
-                    _resultTable2.Rows.RemoveAt(i)
+                    _resultTable.Rows.RemoveAt(i)
                 End If
                 i = i + EmbeddedPayload.ReadInt32(6328)
             End While

@@ -14,13 +14,13 @@ Partial Public Class MainForm
                 Dim result As DialogResult = MessageBox.Show(ResourceStrings.ReadString(15608), ResourceStrings.ReadString(15715), MessageBoxButtons.YesNo)
                 If result = DialogResult.Yes Then
                     For Each itm As Object In treeresultListView.SelectedItems
-                        For I As Integer = _resultTable2.Rows.Count - EmbeddedPayload.ReadInt32(10628) To EmbeddedPayload.ReadInt32(10644) Step EmbeddedPayload.ReadInt32(10640)
+                        For I As Integer = _resultTable.Rows.Count - EmbeddedPayload.ReadInt32(10628) To EmbeddedPayload.ReadInt32(10644) Step EmbeddedPayload.ReadInt32(10640)
                             ' Every matching row is removed, because the loop never exits on a
                             ' match. Its size comes off _runningTotal, as in the other branches.
-                            If _resultTable2.Rows(I)(ResourceStrings.ReadString(10089)) = CallByName(itm, ResourceStrings.ReadString(11048), CallType.Get, New Object(EmbeddedPayload.ReadInt32(10632) - 1) {}) Then
-                                _runningTotal -= _resultTable2.Rows(I)(ResourceStrings.ReadString(10425))
-                                _resultTable2.Rows.RemoveAt(I)
-                                _resultTable2.AcceptChanges()
+                            If _resultTable.Rows(I)(ResourceStrings.ReadString(10089)) = CallByName(itm, ResourceStrings.ReadString(11048), CallType.Get, New Object(EmbeddedPayload.ReadInt32(10632) - 1) {}) Then
+                                _runningTotal -= _resultTable.Rows(I)(ResourceStrings.ReadString(10425))
+                                _resultTable.Rows.RemoveAt(I)
+                                _resultTable.AcceptChanges()
                             End If
                         Next I
                     Next
@@ -41,23 +41,23 @@ Partial Public Class MainForm
                         ' rows. Other items are matched against a single fixed column.
                         If CallByName(itm, ResourceStrings.ReadString(11048), CallType.Get, New Object(EmbeddedPayload.ReadInt32(10668) - 1) {}) = ResourceStrings.ReadString(9963) Then
                             ' Only the rows under the folders opened above this one are matched.
-                            For I As Integer = _resultTable2.Rows.Count - EmbeddedPayload.ReadInt32(10676) To EmbeddedPayload.ReadInt32(10692) Step EmbeddedPayload.ReadInt32(10688)
-                                If _resultTable2.Rows(I)(_currentLevel) = CallByName(itm, ResourceStrings.ReadString(11106), CallType.Get, New Object(EmbeddedPayload.ReadInt32(10680) - 1) {}) _
-                                    And (_currentLevel = thlevel1 OrElse _resultTable2.Rows(I)(thlevel1) = _level1Value) _
-                                    And (_currentLevel <> thlevel3 OrElse _resultTable2.Rows(I)(thlevel2) = _level2Value) Then
-                                    _runningTotal -= _resultTable2.Rows(I)(ResourceStrings.ReadString(10425))
-                                    _resultTable2.Rows.RemoveAt(I)
+                            For I As Integer = _resultTable.Rows.Count - EmbeddedPayload.ReadInt32(10676) To EmbeddedPayload.ReadInt32(10692) Step EmbeddedPayload.ReadInt32(10688)
+                                If _resultTable.Rows(I)(_currentLevel) = CallByName(itm, ResourceStrings.ReadString(11106), CallType.Get, New Object(EmbeddedPayload.ReadInt32(10680) - 1) {}) _
+                                    And (_currentLevel = thlevel1 OrElse _resultTable.Rows(I)(thlevel1) = _level1Value) _
+                                    And (_currentLevel <> thlevel3 OrElse _resultTable.Rows(I)(thlevel2) = _level2Value) Then
+                                    _runningTotal -= _resultTable.Rows(I)(ResourceStrings.ReadString(10425))
+                                    _resultTable.Rows.RemoveAt(I)
                                 End If
                             Next
                         Else
-                            For I As Integer = _resultTable2.Rows.Count - EmbeddedPayload.ReadInt32(10696) To EmbeddedPayload.ReadInt32(10712) Step EmbeddedPayload.ReadInt32(10708)
-                                If _resultTable2.Rows(I)(ResourceStrings.ReadString(10089)) = CallByName(itm, ResourceStrings.ReadString(11048), CallType.Get, New Object(EmbeddedPayload.ReadInt32(10700) - 1) {}) Then
-                                    _runningTotal -= _resultTable2.Rows(I)(ResourceStrings.ReadString(10425))
-                                    _resultTable2.Rows.RemoveAt(I)
+                            For I As Integer = _resultTable.Rows.Count - EmbeddedPayload.ReadInt32(10696) To EmbeddedPayload.ReadInt32(10712) Step EmbeddedPayload.ReadInt32(10708)
+                                If _resultTable.Rows(I)(ResourceStrings.ReadString(10089)) = CallByName(itm, ResourceStrings.ReadString(11048), CallType.Get, New Object(EmbeddedPayload.ReadInt32(10700) - 1) {}) Then
+                                    _runningTotal -= _resultTable.Rows(I)(ResourceStrings.ReadString(10425))
+                                    _resultTable.Rows.RemoveAt(I)
                                 End If
                             Next
                         End If
-                        _resultTable2.AcceptChanges()
+                        _resultTable.AcceptChanges()
                     Next
                 ElseIf result = DialogResult.No Then
                     Exit Sub
@@ -70,7 +70,7 @@ Partial Public Class MainForm
                 If result = DialogResult.Yes Then
                     For Each oitm As Object In mainDataGridView.SelectedRows
                         mainDataGridView.Rows.Remove(oitm)
-                        _resultTable2.AcceptChanges()
+                        _resultTable.AcceptChanges()
                     Next
                     ' The tree is rebuilt once after all removals. The tree result list is cleared
                     ' because its items were built from the rows before they were removed.
@@ -87,7 +87,7 @@ Partial Public Class MainForm
                 If result = DialogResult.Yes Then
                     For Each orw As Object In duplicatesDataGridView.SelectedRows
                         duplicatesDataGridView.Rows.Remove(orw)
-                        _resultTable2.AcceptChanges()
+                        _resultTable.AcceptChanges()
                     Next
                     BuildTreeNodes()
                     treeresultListView.Items.Clear()
@@ -103,7 +103,7 @@ Partial Public Class MainForm
                 If result = DialogResult.Yes Then
                     ' Removes the table column at the grid column's index, so grid and table
                     ' column order must match.
-                    _resultTable2.Columns.RemoveAt(_selectedColumnIndex)
+                    _resultTable.Columns.RemoveAt(_selectedColumnIndex)
                 End If
             End If
         End If
@@ -118,8 +118,8 @@ Partial Public Class MainForm
         ' Label is Nothing when the user cancels the edit, and the row is then left unchanged.
         If e.Label IsNot Nothing Then
             ' The list item's index is used as the table row index, so list item order must match
-            ' _resultTable2 row order.
-            _resultTable2.Rows(e.Item)(ResourceStrings.ReadString(9906)) = e.Label.ToString
+            ' _resultTable row order.
+            _resultTable.Rows(e.Item)(ResourceStrings.ReadString(9906)) = e.Label.ToString
         End If
     End Sub
 
@@ -181,10 +181,10 @@ Partial Public Class MainForm
             Dim result As DialogResult = MessageBox.Show(ResourceStrings.ReadString(15845), ResourceStrings.ReadString(15715), MessageBoxButtons.YesNo)
             If result = DialogResult.Yes Then
                 For Each itm As Object In treeresultListView.SelectedItems
-                    For I As Integer = _resultTable2.Rows.Count - EmbeddedPayload.ReadInt32(10856) To EmbeddedPayload.ReadInt32(10872) Step EmbeddedPayload.ReadInt32(10868)
-                        If _resultTable2.Rows(I)(ResourceStrings.ReadString(10089)) = CallByName(itm, ResourceStrings.ReadString(11048), CallType.Get, New Object(EmbeddedPayload.ReadInt32(10860) - 1) {}) Then
-                            _runningTotal -= _resultTable2.Rows(I)(ResourceStrings.ReadString(10425))
-                            _resultTable2.Rows.RemoveAt(I)
+                    For I As Integer = _resultTable.Rows.Count - EmbeddedPayload.ReadInt32(10856) To EmbeddedPayload.ReadInt32(10872) Step EmbeddedPayload.ReadInt32(10868)
+                        If _resultTable.Rows(I)(ResourceStrings.ReadString(10089)) = CallByName(itm, ResourceStrings.ReadString(11048), CallType.Get, New Object(EmbeddedPayload.ReadInt32(10860) - 1) {}) Then
+                            _runningTotal -= _resultTable.Rows(I)(ResourceStrings.ReadString(10425))
+                            _resultTable.Rows.RemoveAt(I)
                         End If
                     Next I
                 Next

@@ -17,7 +17,7 @@ Partial Public Class MainForm
             Dim row As DataRow()
             ' Looks up the first selected item's Tag in FileName and takes the first row in
             ' ReverseSort order. At least one row must match, or row(0) fails.
-            row = _resultTable2.Select("FileName=" & _activeListView.SelectedItems(0).Tag, "ReverseSort", DataViewRowState.CurrentRows)
+            row = _resultTable.Select("FileName=" & _activeListView.SelectedItems(0).Tag, "ReverseSort", DataViewRowState.CurrentRows)
             _genFunctions.Showfileproperties(row(0)("FilePath").ToString)
         End If
     End Sub
@@ -90,10 +90,10 @@ Partial Public Class MainForm
 
                             ' Each selected item gets the new name plus a running number, so
                             ' "Size" on three items gives "Size(1)", "Size(2)" and "Size(3)". Each
-                            ' Tag is a row index into _resultTable2, whose Property column is kept
+                            ' Tag is a row index into _resultTable, whose Property column is kept
                             ' in step.
                             selectedItem.Text = newColumn & "(" & idx & ")"
-                            _resultTable2.Rows(selectedItem.Tag).Item("Property") = selectedItem.Text
+                            _resultTable.Rows(selectedItem.Tag).Item("Property") = selectedItem.Text
                             idx += 1
                         Next selectedItem
 
@@ -123,7 +123,7 @@ Partial Public Class MainForm
 
 
                         selectedItem.Text = newColumn & "(" & idx & ")"
-                        _resultTable2.Rows(selectedItem.Tag).Item("Property") = selectedItem.Text
+                        _resultTable.Rows(selectedItem.Tag).Item("Property") = selectedItem.Text
                         idx += 1
                     Next selectedItem
 
@@ -164,7 +164,7 @@ Partial Public Class MainForm
             If Not (newColumn Is System.DBNull.Value OrElse newColumn = "") Then
                 ' Finds the table column by the grid header, so the header text must equal the
                 ' column name.
-                _resultTable2.Columns(mainDataGridView.Columns(_selectedColumnIndex).HeaderText).ColumnName = newColumn
+                _resultTable.Columns(mainDataGridView.Columns(_selectedColumnIndex).HeaderText).ColumnName = newColumn
                 mainDataGridView.Columns(_selectedColumnIndex).DisplayIndex = _selectedColumnIndex
 
                 level1ComboBox.Items.Add(newColumn)

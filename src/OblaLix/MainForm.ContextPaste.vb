@@ -42,7 +42,7 @@ Partial Public Class MainForm
                         ' Single quotes are doubled so a file name containing one stays a valid
                         ' Select filter. The first match by seq is used as the source row, and a
                         ' name with no match throws into the Catch.
-                        Dim matchingRows() As DataRow = _resultTable2.Select("fname" & " = '" & f.Replace("'", "''") & "'",
+                        Dim matchingRows() As DataRow = _resultTable.Select("fname" & " = '" & f.Replace("'", "''") & "'",
                                                                                  "seq", DataViewRowState.CurrentRows)
 
                         If levelValues.Count = 1 Then
@@ -70,10 +70,10 @@ Partial Public Class MainForm
                             End If
                         End If
 
-                        Dim row As DataRow = _resultTable2.NewRow()
+                        Dim row As DataRow = _resultTable.NewRow()
                         ' The new row takes the number after the largest seq, for example a largest
                         ' seq of 10 gives 11, even after rows were deleted.
-                        row!seq = Val(_resultTable2.Compute("Max(seq)", "").ToString) + 1
+                        row!seq = Val(_resultTable.Compute("Max(seq)", "").ToString) + 1
 
                         row!num = matchingRows(0)!num
                         row!loc = matchingRows(0)!loc
@@ -116,7 +116,7 @@ Partial Public Class MainForm
                         If row!docreator Is DBNull.Value Then _
                             row!docreator = matchingRows(0)!docreator
                         row!Itemtype = matchingRows(0)!Itemtype
-                        _resultTable2.Rows.Add(row)
+                        _resultTable.Rows.Add(row)
                     End If
                 Next
             End If
@@ -129,7 +129,7 @@ Partial Public Class MainForm
 
                 For Each f As String In foldertoBecopiedArray
                     If Not f = "" Then
-                        For Each x In _resultTable2.Rows
+                        For Each x In _resultTable.Rows
                             If x!seq = CInt(f) Then
                                 If levelValues.Count = 1 Then
                                     If Checkiffileexists(x!loc & x!fname, levelValues(0), "", "") = "1" Then
@@ -184,7 +184,7 @@ Partial Public Class MainForm
             If pasteStatus = "Special Error" Then _
                 MessageBox.Show(PasteSkippedMessage, PasteCaption, MessageBoxButtons.OK)
 
-            _resultTable2.AcceptChanges()
+            _resultTable.AcceptChanges()
             ' Only the move list is cleared, so copied files can be pasted again but moved rows
             ' are not moved twice.
             _cutBuffer = ""

@@ -65,7 +65,7 @@ Partial Public Class MainForm
       ' This is reached only when no deletion was started. The tables are cleared and the form
       ' reloads for a new run.
       _copyReportTable.Clear()
-      _resultTable2.Clear()
+      _resultTable.Clear()
       OnFormLoad(e, e)
     End If
   End Sub
@@ -160,7 +160,7 @@ Partial Public Class MainForm
 
 
       _copyReportTable.Clear()
-      _resultTable2.Clear()
+      _resultTable.Clear()
       OnFormLoad(e, e)
     End If
 

@@ -28,7 +28,7 @@ Namespace OblaLix
             Dim locationcolumn As DataColumn = _copyReportTable.Columns.Add("Location", GetType([String]))
             Dim statuscolumn As DataColumn = _copyReportTable.Columns.Add("Status", GetType([String]))
             Dim copyerrorcolumn As DataColumn = _copyReportTable.Columns.Add("Error", GetType([String]))
-            For Each row In _resultTable2.Rows
+            For Each row In _resultTable.Rows
                 ' A limit of zero or less means no limit. Failed rows count towards the limit.
                 If thfilelimit > 0 Then
                     If itemcount = thfilelimit Then
@@ -99,7 +99,7 @@ Namespace OblaLix
                 ' Percent counts rows handled so far, failed ones included. For example, 3 of 4
                 ' rows gives 75. With a file limit below the row count, progress stops short of
                 ' 100.
-                copyfilesBackgroundWorker.ReportProgress(CInt(itemcount / _resultTable2.Rows.Count * 100), row("sourcefile"))
+                copyfilesBackgroundWorker.ReportProgress(CInt(itemcount / _resultTable.Rows.Count * 100), row("sourcefile"))
             Next
             ' One failed row makes the whole run report fail.
             If hasfileerror = True Then

@@ -3,53 +3,53 @@ Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
     ''' <summary>
-    ''' Runs on the duplicate-check worker thread and touches only _resultTable2, never controls. A
+    ''' Runs on the duplicate-check worker thread and touches only _resultTable, never controls. A
     ''' duplicate is marked by setting statuscolumn and appending "bytes" to the row's level-1
     ''' value, which UpdateReport later counts.
     ''' </summary>
     Private Sub MarkDuplicateRows(ByVal sender As System.Object, ByVal e As System.ComponentModel.DoWorkEventArgs) Handles checkduplicatesBackgroundWorker.DoWork
         ' Every row's status is reset before any flagging, so a repeated check starts with no rows
         ' flagged.
-        For ri = _resultTable2.Rows.Count - 1 To 0 Step -1
+        For ri = _resultTable.Rows.Count - 1 To 0 Step -1
             'clear any columns status irrespective of what it is
-            _resultTable2.Rows(ri)("statuscolumn") = ""
-            _resultTable2.Rows(ri).Item("sizecolumn") = _resultTable2.Rows(ri).Item("sizecolumn").ToString().Replace("bytes", "")
-            _resultTable2.Rows(ri).Item("sourcecolumn") = _resultTable2.Rows(ri).Item("sourcecolumn").ToString().Replace("bytes", "")
-            _resultTable2.Rows(ri).Item(thlevel1) = _resultTable2.Rows(ri).Item(thlevel1).ToString().Replace("bytes", "")
+            _resultTable.Rows(ri)("statuscolumn") = ""
+            _resultTable.Rows(ri).Item("sizecolumn") = _resultTable.Rows(ri).Item("sizecolumn").ToString().Replace("bytes", "")
+            _resultTable.Rows(ri).Item("sourcecolumn") = _resultTable.Rows(ri).Item("sourcecolumn").ToString().Replace("bytes", "")
+            _resultTable.Rows(ri).Item(thlevel1) = _resultTable.Rows(ri).Item(thlevel1).ToString().Replace("bytes", "")
         Next
         ' Commits the resets so all rows count as current rows for the Select calls below.
-        _resultTable2.AcceptChanges()
+        _resultTable.AcceptChanges()
         ' if level 3 is filled
         If thlevel3 IsNot "" Then
-            For ri = _resultTable2.Rows.Count - 1 To 0 Step -1
+            For ri = _resultTable.Rows.Count - 1 To 0 Step -1
                 ' A row is flagged when Select returns more than one row for the key built from
                 ' its level values, name and checksum, that is, the row itself plus at least one
                 ' other.
-                If _resultTable2.Select(thlevel1 & " = '" & Replace(_resultTable2.Rows(ri).Item(thlevel1) & "", "'", "''") & "' AND " & thlevel2 & " = '" & Replace(_resultTable2.Rows(ri).Item(thlevel2) & "", "'", "''") & "' AND " & thlevel3 & " = '" & Replace(_resultTable2.Rows(ri).Item(thlevel3) & "", "'", "''") & "' AND namecolumn = '" & Replace(_resultTable2.Rows(ri).Item("namecolumn") & "", "'", "''") & "' AND checksumcolumn = '" & Replace(_resultTable2.Rows(ri).Item("checksumcolumn") & "", "'", "''") & "'", "", DataViewRowState.CurrentRows).Count > 1 Then
+                If _resultTable.Select(thlevel1 & " = '" & Replace(_resultTable.Rows(ri).Item(thlevel1) & "", "'", "''") & "' AND " & thlevel2 & " = '" & Replace(_resultTable.Rows(ri).Item(thlevel2) & "", "'", "''") & "' AND " & thlevel3 & " = '" & Replace(_resultTable.Rows(ri).Item(thlevel3) & "", "'", "''") & "' AND namecolumn = '" & Replace(_resultTable.Rows(ri).Item("namecolumn") & "", "'", "''") & "' AND checksumcolumn = '" & Replace(_resultTable.Rows(ri).Item("checksumcolumn") & "", "'", "''") & "'", "", DataViewRowState.CurrentRows).Count > 1 Then
                     ' flag as duplicate
-                    _resultTable2.Rows(ri)("statuscolumn") = "duplicate"
+                    _resultTable.Rows(ri)("statuscolumn") = "duplicate"
 
                     ' "bytes" is appended only once, so a row flagged again never ends up with
                     ' "bytesbytes".
-                    If _resultTable2.Rows(ri).Item(thlevel1).ToString.Contains("bytes") = True Then
-                        _resultTable2.Rows(ri).Item(thlevel1) = _resultTable2.Rows(ri).Item(thlevel1)
+                    If _resultTable.Rows(ri).Item(thlevel1).ToString.Contains("bytes") = True Then
+                        _resultTable.Rows(ri).Item(thlevel1) = _resultTable.Rows(ri).Item(thlevel1)
                     Else
-                        _resultTable2.Rows(ri).Item(thlevel1) = _resultTable2.Rows(ri).Item(thlevel1) & "bytes"
+                        _resultTable.Rows(ri).Item(thlevel1) = _resultTable.Rows(ri).Item(thlevel1) & "bytes"
                     End If
                 End If
             Next
         End If
         ' if level3 empty but level2 filled
         If thlevel2 Is "" = False And thlevel3 = "" = True = True Then
-            For ri = _resultTable2.Rows.Count - 1 To 0 Step -1
-                If _resultTable2.Select(thlevel1 & " = '" & Replace(_resultTable2.Rows(ri).Item(thlevel1) & "", "'", "''") & "' AND " & thlevel2 & " = '" & Replace(_resultTable2.Rows(ri).Item(thlevel2) & "", "'", "''") & "' AND namecolumn = '" & Replace(_resultTable2.Rows(ri).Item("namecolumn") & "", "'", "''") & "' AND checksumcolumn = '" & Replace(_resultTable2.Rows(ri).Item("checksumcolumn") & "", "'", "''") & "'", "", DataViewRowState.CurrentRows).Count > 1 Then
+            For ri = _resultTable.Rows.Count - 1 To 0 Step -1
+                If _resultTable.Select(thlevel1 & " = '" & Replace(_resultTable.Rows(ri).Item(thlevel1) & "", "'", "''") & "' AND " & thlevel2 & " = '" & Replace(_resultTable.Rows(ri).Item(thlevel2) & "", "'", "''") & "' AND namecolumn = '" & Replace(_resultTable.Rows(ri).Item("namecolumn") & "", "'", "''") & "' AND checksumcolumn = '" & Replace(_resultTable.Rows(ri).Item("checksumcolumn") & "", "'", "''") & "'", "", DataViewRowState.CurrentRows).Count > 1 Then
                     ' flag as duplicate
-                    _resultTable2.Rows(ri)("statuscolumn") = "duplicate"
+                    _resultTable.Rows(ri)("statuscolumn") = "duplicate"
 
-                    If _resultTable2.Rows(ri).Item(thlevel1).ToString.Contains("bytes") = True Then
-                        _resultTable2.Rows(ri).Item(thlevel1) = _resultTable2.Rows(ri).Item(thlevel1)
+                    If _resultTable.Rows(ri).Item(thlevel1).ToString.Contains("bytes") = True Then
+                        _resultTable.Rows(ri).Item(thlevel1) = _resultTable.Rows(ri).Item(thlevel1)
                     Else
-                        _resultTable2.Rows(ri).Item(thlevel1) = _resultTable2.Rows(ri).Item(thlevel1) & "bytes"
+                        _resultTable.Rows(ri).Item(thlevel1) = _resultTable.Rows(ri).Item(thlevel1) & "bytes"
                     End If
                 End If
 
@@ -57,15 +57,15 @@ Partial Public Class MainForm
         End If
         ' if level 2 is empty
         If thlevel2 = "" Then
-            For ri = _resultTable2.Rows.Count - 1 To 0 Step -1
-                If _resultTable2.Select(thlevel1 & " = '" & Replace(_resultTable2.Rows(ri).Item(thlevel1) & "", "'", "''") & "' AND namecolumn = '" & Replace(_resultTable2.Rows(ri).Item("namecolumn") & "", "'", "''") & "' AND checksumcolumn = '" & Replace(_resultTable2.Rows(ri).Item("checksumcolumn") & "", "'", "''") & "'", "", DataViewRowState.CurrentRows).Count > 1 Then
+            For ri = _resultTable.Rows.Count - 1 To 0 Step -1
+                If _resultTable.Select(thlevel1 & " = '" & Replace(_resultTable.Rows(ri).Item(thlevel1) & "", "'", "''") & "' AND namecolumn = '" & Replace(_resultTable.Rows(ri).Item("namecolumn") & "", "'", "''") & "' AND checksumcolumn = '" & Replace(_resultTable.Rows(ri).Item("checksumcolumn") & "", "'", "''") & "'", "", DataViewRowState.CurrentRows).Count > 1 Then
                     ' flag as duplicate
-                    _resultTable2.Rows(ri)("statuscolumn") = "duplicate"
+                    _resultTable.Rows(ri)("statuscolumn") = "duplicate"
 
-                    If _resultTable2.Rows(ri).Item(thlevel1).ToString.Contains("bytes") = True Then
-                        _resultTable2.Rows(ri).Item(thlevel1) = _resultTable2.Rows(ri).Item(thlevel1)
+                    If _resultTable.Rows(ri).Item(thlevel1).ToString.Contains("bytes") = True Then
+                        _resultTable.Rows(ri).Item(thlevel1) = _resultTable.Rows(ri).Item(thlevel1)
                     Else
-                        _resultTable2.Rows(ri).Item(thlevel1) = _resultTable2.Rows(ri).Item(thlevel1) & "bytes"
+                        _resultTable.Rows(ri).Item(thlevel1) = _resultTable.Rows(ri).Item(thlevel1) & "bytes"
                     End If
                 End If
             Next
@@ -99,8 +99,8 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub UpdateReport()
         'report number of files pending to be copied
-        Dim sourceview = _resultTable2.AsDataView()
-        reporttotalfilesLabel.Text = _resultTable2.Rows.Count
+        Dim sourceview = _resultTable.AsDataView()
+        reporttotalfilesLabel.Text = _resultTable.Rows.Count
         reporttotaldirectoriesLabel.Text = outputTreeView.GetNodeCount(True)
         'get number of duplicates
         sourceview.RowFilter = thlevel1 & " like '%bytes%'"
@@ -116,7 +116,7 @@ Partial Public Class MainForm
             Me.duplicatefreeLabel.Visible = False
         End If
         ' MarkDuplicateRows strips the "bytes" text from sizecolumn before this sum is taken.
-        totalsizeLabel.Text = _genFunctions.SetBytes(_resultTable2.Compute("Sum(sizecolumn)", Nothing))
+        totalsizeLabel.Text = _genFunctions.SetBytes(_resultTable.Compute("Sum(sizecolumn)", Nothing))
     End Sub
     Private Sub CopyFilesClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles copyfilesButton.Click
         ' Copying is blocked while a duplicate check is running or was requested during one.

@@ -21,7 +21,7 @@ Partial Public Class MainForm
                         treeitem.Text = newName & "(" & runningnumber & ")"
                         ' The item's row is found by its Tag, as in DeleteSelectedItems, because the
                         ' list may show only part of the table.
-                        For Each namedrow As DataRow In _resultTable2.Rows
+                        For Each namedrow As DataRow In _resultTable.Rows
                             If namedrow.Item(3) = treeitem.Tag Then namedrow.Item(3) = treeitem.Text
                         Next
                         runningnumber += 1
@@ -41,7 +41,7 @@ Partial Public Class MainForm
                         Dim runningnumber As Integer = 0
                         For Each fileitem In outputListView.SelectedItems
                             fileitem.Text = newName & "(" & runningnumber & ")"
-                            For Each namedrow As DataRow In _resultTable2.Rows
+                            For Each namedrow As DataRow In _resultTable.Rows
                                 If namedrow.Item(3) = fileitem.Tag Then namedrow.Item(3) = fileitem.Text
                             Next
                             runningnumber += 1
@@ -72,12 +72,12 @@ Partial Public Class MainForm
                     For Each treeitem In treeresultListView.SelectedItems
                         ' Walk the rows backwards so that RemoveAt does not shift the rows still
                         ' to be checked.
-                        For i As Integer = _resultTable2.Rows.Count - 1 To 0 Step -1
-                            If _resultTable2.Rows(i).Item(3) = treeitem.Tag Then
+                        For i As Integer = _resultTable.Rows.Count - 1 To 0 Step -1
+                            If _resultTable.Rows(i).Item(3) = treeitem.Tag Then
                                 ' Subtract the row's column 2 before removing it, so the running
                                 ' total stays in step with the table.
-                                _runningTotal = _runningTotal - _resultTable2.Rows(i).Item(2)
-                                _resultTable2.Rows.RemoveAt(i)
+                                _runningTotal = _runningTotal - _resultTable.Rows(i).Item(2)
+                                _resultTable.Rows.RemoveAt(i)
                             End If
                         Next
                     Next
@@ -93,24 +93,24 @@ Partial Public Class MainForm
                 If Msgresult = DialogResult.Yes Then
                     For Each fileitem In outputListView.SelectedItems
                         If fileitem.Tag = My.Resources.Str_Folder Then
-                            For i As Integer = _resultTable2.Rows.Count - 1 To 0 Step -1
+                            For i As Integer = _resultTable.Rows.Count - 1 To 0 Step -1
                                 ' A folder entry removes every row whose current-level column
                                 ' matches its text, which is the whole group.
-                                If _resultTable2.Rows(i).Item(_currentLevel) = fileitem.Text Then
-                                    _runningTotal = _runningTotal - _resultTable2.Rows(i).Item(2)
-                                    _resultTable2.Rows.RemoveAt(i)
+                                If _resultTable.Rows(i).Item(_currentLevel) = fileitem.Text Then
+                                    _runningTotal = _runningTotal - _resultTable.Rows(i).Item(2)
+                                    _resultTable.Rows.RemoveAt(i)
                                 End If
                             Next
                         Else
-                            For i As Integer = _resultTable2.Rows.Count - 1 To 0 Step -1
-                                If _resultTable2.Rows(i).Item(3) = fileitem.Tag Then
-                                    _runningTotal = _runningTotal - _resultTable2.Rows(i).Item(2)
-                                    _resultTable2.Rows.RemoveAt(i)
+                            For i As Integer = _resultTable.Rows.Count - 1 To 0 Step -1
+                                If _resultTable.Rows(i).Item(3) = fileitem.Tag Then
+                                    _runningTotal = _runningTotal - _resultTable.Rows(i).Item(2)
+                                    _resultTable.Rows.RemoveAt(i)
                                 End If
                             Next
                         End If
                         ' Commit the removals so the table holds no rows marked as deleted.
-                        _resultTable2.AcceptChanges()
+                        _resultTable.AcceptChanges()
                     Next
                 End If
             End If

@@ -56,7 +56,7 @@ Partial Public Class MainForm
                     If item Is "" = False Then
                         ' Single quotes are doubled so that a name containing an apostrophe does
                         ' not break the filter expression.
-                        Dim nameonly As DataRow() = _resultTable2.Select("name = '" & item.Replace("'", "''") & "'", Nothing, DataViewRowState.CurrentRows)
+                        Dim nameonly As DataRow() = _resultTable.Select("name = '" & item.Replace("'", "''") & "'", Nothing, DataViewRowState.CurrentRows)
                         If thpaste.Count = 6 Then
                             ' Any result other than "Awaiting Permission" skips this item and
                             ' raises the "cannot move to itself" message.
@@ -86,10 +86,10 @@ Partial Public Class MainForm
                         End If
 
 
-                        Dim myRow As DataRow = _resultTable2.NewRow()
+                        Dim myRow As DataRow = _resultTable.NewRow()
                         ' The new ID is one past the current row count. For example, 40 rows give
                         ' ID "41".
-                        myRow("ID") = CStr(_resultTable2.Rows.Count + 1)
+                        myRow("ID") = CStr(_resultTable.Rows.Count + 1)
                         myRow("name") = nameonly(0)("name")
                         myRow("type") = nameonly(0)("type")
                         myRow("info") = nameonly(0)("info")
@@ -137,7 +137,7 @@ Partial Public Class MainForm
                         End If
 
                         myRow("thistype") = nameonly(0)("thistype")
-                        _resultTable2.Rows.Add(myRow)
+                        _resultTable.Rows.Add(myRow)
                     End If
 
                 Next
@@ -146,7 +146,7 @@ Partial Public Class MainForm
                 Dim myArray As String() = Split(_cutBuffer, vbNewLine)
                 For Each item In myArray
                     If item Is "" = False Then
-                        For Each row As Object In _resultTable2.Rows
+                        For Each row As Object In _resultTable.Rows
 
                             If row("ID") = item Then
 
@@ -182,7 +182,7 @@ Partial Public Class MainForm
                 MessageBox.Show("YOU CANNOT MOVE A FILE(S) TO ITSELF", "elrafen", MessageBoxButtons.OK)
             End If
             ' Committing marks every row as unchanged, including rows added or edited here.
-            _resultTable2.AcceptChanges()
+            _resultTable.AcceptChanges()
             ' The cut list is cleared so that a second paste cannot move the same rows again. The
             ' copy list is kept, so it can be pasted repeatedly.
             _cutBuffer = ""
@@ -196,7 +196,7 @@ Partial Public Class MainForm
 
         Catch ex As Exception
             ' A paste that stops part-way is undone, so no rows stay half added or moved.
-            _resultTable2.RejectChanges()
+            _resultTable.RejectChanges()
             MessageBox.Show(ex.Message)
         End Try
     End Sub

@@ -59,7 +59,7 @@ Partial Public Class MainForm
 
 
         If _currentLevel = thlevel1 Then
-            Dim view = _resultTable2.AsDataView()
+            Dim view = _resultTable.AsDataView()
 
             ' The True argument makes the copy keep only distinct values of the level column, so
             ' each group value yields a single folder row.
@@ -138,7 +138,7 @@ Partial Public Class MainForm
 
 
         If thlevel2 IsNot "" And _currentLevel = thlevel2 Then
-            Dim view = _resultTable2.AsDataView()
+            Dim view = _resultTable.AsDataView()
             ' Quotes inside the value are doubled so the RowFilter string literal stays closed.
             ' For example, O'Brien becomes 'O''Brien'.
             view.RowFilter = thlevel1 & " = '" & Replace(_level1Value, "'", "''") & "'"
@@ -201,7 +201,7 @@ Partial Public Class MainForm
 
             ' With no second grouping column, the second level lists the files under the chosen
             ' first-level value directly.
-            Dim view = _resultTable2.AsDataView()
+            Dim view = _resultTable.AsDataView()
 
             view.RowFilter = thlevel1 & " = '" & Replace(_level1Value, "'", "''") & "'"
 
@@ -236,7 +236,7 @@ Partial Public Class MainForm
         If thlevel3 IsNot "" And _currentLevel = thlevel3 Then
 
             If _currentLevel = thlevel3 Then
-                Dim view = _resultTable2.AsDataView()
+                Dim view = _resultTable.AsDataView()
 
 
                 ' Both earlier values are filtered, so only the branch the user opened is grouped
@@ -304,7 +304,7 @@ Partial Public Class MainForm
         ElseIf thlevel3 = "" And thlevel2 IsNot "" And _currentLevel = thlevel3 Then
             ' With no third grouping column, the third level lists the files matching the first
             ' two chosen values.
-            Dim view = _resultTable2.AsDataView()
+            Dim view = _resultTable.AsDataView()
 
 
             view.RowFilter = thlevel2 & " = '" & Replace(_level2Value, "'", "''") & "' AND " & thlevel1 & " = " & "'" & Replace(_level1Value, "'", "''") & "'"
@@ -339,7 +339,7 @@ Partial Public Class MainForm
 
 
         If _currentLevel = txtEmpty And thlevel3 IsNot "" Then
-            Dim view = _resultTable2.AsDataView()
+            Dim view = _resultTable.AsDataView()
             ' At the leaf, all three chosen values must match, and the matching rows become file
             ' entries.
             view.RowFilter = thlevel2 & " = '" & Replace(_level2Value, "'", "''") & "' AND " & thlevel1 & " = " & "'" & Replace(_level1Value, "'", "''") & "' AND " & thlevel3 & " = " & "'" & Replace(_level3Value, "'", "''") & "'"

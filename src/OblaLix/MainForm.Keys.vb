@@ -29,7 +29,7 @@ Partial Public Class MainForm
                         element.text = textvaltoAssign & "(" & indexer & ")"
                         ' The table row at the item's index is updated, so list order must match
                         ' table row order.
-                        _resultTable2.Rows(element.index)(treeresultListView.Columns(1).Text) = element.text
+                        _resultTable.Rows(element.index)(treeresultListView.Columns(1).Text) = element.text
                         indexer += 1
                     Next
                 End If
@@ -57,7 +57,7 @@ Partial Public Class MainForm
                         Dim indexer As Integer = 1
                         For Each element In outputListView.SelectedItems
                             element.text = textvaltoAssign & "(" & indexer & ")"
-                            _resultTable2.Rows(element.index)(outputListView.Columns(1).Text) = element.text
+                            _resultTable.Rows(element.index)(outputListView.Columns(1).Text) = element.text
                             indexer += 1
                         Next
                     End If
@@ -80,26 +80,26 @@ Partial Public Class MainForm
                     If item.Tag = "fileN" Then
                         ' Count down because RemoveAt shifts every later row up one; counting up
                         ' would skip the row after each removal.
-                        For i = _resultTable2.Rows.Count - 1 To 0 Step -1
-                            If _resultTable2.Rows(i)(_currentLevel) = item.name Then
+                        For i = _resultTable.Rows.Count - 1 To 0 Step -1
+                            If _resultTable.Rows(i)(_currentLevel) = item.name Then
                                 ' Take the size off the running total before RemoveAt, while the
                                 ' row can still be read.
-                                _runningTotal = _runningTotal - _resultTable2.Rows(i)(indexcolumnheaderMAin)
-                                _resultTable2.Rows.RemoveAt(i)
+                                _runningTotal = _runningTotal - _resultTable.Rows(i)(indexcolumnheaderMAin)
+                                _resultTable.Rows.RemoveAt(i)
 
                             End If
                         Next
                     Else
-                        For i = _resultTable2.Rows.Count - 1 To 0 Step -1
-                            If _resultTable2.Rows(i)(selectedindex) = item.Tag Then
-                                _runningTotal = _runningTotal - _resultTable2.Rows(i)(indexcolumnheaderMAin)
-                                _resultTable2.Rows.RemoveAt(i)
+                        For i = _resultTable.Rows.Count - 1 To 0 Step -1
+                            If _resultTable.Rows(i)(selectedindex) = item.Tag Then
+                                _runningTotal = _runningTotal - _resultTable.Rows(i)(indexcolumnheaderMAin)
+                                _resultTable.Rows.RemoveAt(i)
 
                             End If
                         Next
                     End If
                     ' Commits the table after each selected item, before the next item is matched.
-                    _resultTable2.AcceptChanges()
+                    _resultTable.AcceptChanges()
                 Next
                 ' The duplicate check and both views are rebuilt from the table after all the
                 ' removals.
@@ -118,7 +118,7 @@ Partial Public Class MainForm
                     For Each row In mainDataGridView.SelectedRows
                         ' Subtracts the first current row whose indexcolumnheaderMAin value equals
                         ' cell 5; if no row matches, indexing (0) throws.
-                        _runningTotal = _runningTotal - _resultTable2.Select(indexcolumnheaderMAin & " = " & row.Cells(5).Value.ToString, "", DataViewRowState.CurrentRows)(0)(indexcolumnheaderMAin)
+                        _runningTotal = _runningTotal - _resultTable.Select(indexcolumnheaderMAin & " = " & row.Cells(5).Value.ToString, "", DataViewRowState.CurrentRows)(0)(indexcolumnheaderMAin)
                         mainDataGridView.Rows.Remove(row)
                     Next
                     checkforDuplicates()

@@ -36,7 +36,7 @@ Partial Public Class MainForm
             If outputListView.SelectedItems.Item(0).Tag.ToString() = $"{STR_ZeroCharacterString}" Then
 
                 If _currentLevel = thlevel1 Then
-                    For Each row In _resultTable2.Rows
+                    For Each row In _resultTable.Rows
                         ' A level-one rename rewrites that value in every row holding it, so all
                         ' of its files move with it.
                         If e.Label IsNot Nothing And row(thlevel1) = outputListView.SelectedItems.Item(0).Name Then
@@ -45,7 +45,7 @@ Partial Public Class MainForm
                     Next
                 End If
                 If _currentLevel = thlevel2 Then
-                    For Each row In _resultTable2.Rows
+                    For Each row In _resultTable.Rows
                         ' Only rows under the current level-one value are renamed, so a level-two
                         ' name shared with another parent keeps its old value there.
                         If e.Label IsNot Nothing And row(thlevel1) = _level1Value And row(thlevel2) = outputListView.SelectedItems.Item(0).Name Then
@@ -55,7 +55,7 @@ Partial Public Class MainForm
                 End If
 
                 If _currentLevel = thlevel3 Then
-                    For Each row In _resultTable2.Rows
+                    For Each row In _resultTable.Rows
                         ' Both parent values must match, so the rename stays inside one level-one
                         ' and level-two branch.
                         If e.Label IsNot Nothing And row(thlevel1) = _level1Value And row(thlevel2) = _level2Value And row(thlevel3) = outputListView.SelectedItems.Item(0).Name Then
@@ -81,9 +81,9 @@ Partial Public Class MainForm
                         editStatus = STR_EditRefused
                         e.CancelEdit = True
                     Else
-                        ' Tag holds the row index in _resultTable2, so rows must not be reordered
+                        ' Tag holds the row index in _resultTable, so rows must not be reordered
                         ' or removed after the list is filled.
-                        _resultTable2.Rows(CInt(outputListView.SelectedItems.Item(0).Tag)).Item($"{STR_FileName}") = e.Label.ToString
+                        _resultTable.Rows(CInt(outputListView.SelectedItems.Item(0).Tag)).Item($"{STR_FileName}") = e.Label.ToString
                     End If
 
                 End If
@@ -126,7 +126,7 @@ Partial Public Class MainForm
                 e.CancelEdit = True
 
             Else
-                _resultTable2.Rows(CInt(treeresultListView.Items(e.Item).Tag)).Item($"{STR_FileName}") = e.Label
+                _resultTable.Rows(CInt(treeresultListView.Items(e.Item).Tag)).Item($"{STR_FileName}") = e.Label
             End If
 
         End If
@@ -137,7 +137,7 @@ Partial Public Class MainForm
                 e.CancelEdit = True
 
             Else
-                _resultTable2.Rows(CInt(treeresultListView.Items(e.Item).Tag)).Item($"{STR_FileName}") = e.Label
+                _resultTable.Rows(CInt(treeresultListView.Items(e.Item).Tag)).Item($"{STR_FileName}") = e.Label
             End If
 
         End If
@@ -148,7 +148,7 @@ Partial Public Class MainForm
                 e.CancelEdit = True
 
             Else
-                _resultTable2.Rows(CInt(treeresultListView.Items(e.Item).Tag)).Item($"{STR_FileName}") = e.Label
+                _resultTable.Rows(CInt(treeresultListView.Items(e.Item).Tag)).Item($"{STR_FileName}") = e.Label
             End If
 
         End If
@@ -176,12 +176,12 @@ Partial Public Class MainForm
                 fileColumn.ColumnName = STR_FileName
                 fileColumn.DefaultValue = STR_ZeroCharacterString
 
-                _resultTable2.Columns.Add(fileColumn)
+                _resultTable.Columns.Add(fileColumn)
                 ' SetOrdinal throws if the position falls outside the table's columns.
                 fileColumn.SetOrdinal(_selectedColumnIndex - STR_Integer_Zero)
 
                 ' This lookup relies on the grid already having a column for the one just added to
-                ' _resultTable2.
+                ' _resultTable.
                 mainDataGridView.Columns(STR_FileName).DisplayIndex = _selectedColumnIndex - STR_Integer_One
 
                 ' The column is added to all three level lists so it can be chosen at any category
@@ -193,14 +193,14 @@ Partial Public Class MainForm
 
                 ' This also commits any earlier pending row edits, so RejectChanges can no longer
                 ' undo them.
-                _resultTable2.AcceptChanges()
+                _resultTable.AcceptChanges()
                 mainDataGridView.Refresh()
             ElseIf mainDataGridView.Columns.Contains(STR_FileName) And mainDataGridView.Columns.Contains(STR_Remarks) = False Then
                 Dim RemarksColumn As DataColumn = New DataColumn()
                 RemarksColumn.ColumnName = STR_Remarks
                 RemarksColumn.DefaultValue = STR_ZeroCharacterString
 
-                _resultTable2.Columns.Add(RemarksColumn)
+                _resultTable.Columns.Add(RemarksColumn)
                 RemarksColumn.SetOrdinal(_selectedColumnIndex - STR_Integer_Zero)
                 mainDataGridView.Columns(STR_Remarks).DisplayIndex = _selectedColumnIndex - STR_Integer_One
 
@@ -208,7 +208,7 @@ Partial Public Class MainForm
                 Dim ct2 As Integer = level2ComboBox.Items.Add(STR_Remarks)
                 Dim ct3 As Integer = level3ComboBox.Items.Add(STR_Remarks)
 
-                _resultTable2.AcceptChanges()
+                _resultTable.AcceptChanges()
                 mainDataGridView.Refresh()
 
             Else
@@ -216,7 +216,7 @@ Partial Public Class MainForm
                 folderColumn.ColumnName = STR_FolderName
                 folderColumn.DefaultValue = STR_ZeroCharacterString
 
-                _resultTable2.Columns.Add(folderColumn)
+                _resultTable.Columns.Add(folderColumn)
                 folderColumn.SetOrdinal(_selectedColumnIndex - STR_Integer_Zero)
                 mainDataGridView.Columns(STR_FolderName).DisplayIndex = _selectedColumnIndex - STR_Integer_One
 
@@ -225,7 +225,7 @@ Partial Public Class MainForm
                 Dim ct3 As Integer = level3ComboBox.Items.Add(STR_FolderName)
 
 
-                _resultTable2.AcceptChanges()
+                _resultTable.AcceptChanges()
                 mainDataGridView.Refresh()
             End If
 

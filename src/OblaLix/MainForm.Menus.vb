@@ -128,9 +128,9 @@ Partial Public Class MainForm
     End Sub
 
     Private Sub UpdateSaveMenuState(sender As Object, e As EventArgs) Handles FileToolStripMenuItem.MouseHover
-        ' _resultTable2 must be assigned before the File menu is hovered; Rows is read without a
+        ' _resultTable must be assigned before the File menu is hovered; Rows is read without a
         ' null check.
-        If _resultTable2.Rows.Count > EmbeddedPayload.ReadInt32(12156) Then
+        If _resultTable.Rows.Count > EmbeddedPayload.ReadInt32(12156) Then
             SaveToolStripMenuItem.Enabled = EmbeddedPayload.ReadInt32(12160) <> 0
         Else
             SaveToolStripMenuItem.Enabled = EmbeddedPayload.ReadInt32(12164) <> 0
@@ -167,7 +167,7 @@ Partial Public Class MainForm
 
     Private Sub ExportResultsToXml(sender As Object, e As EventArgs) Handles SaveToolStripMenuItem.Click
         ' An empty result table exits without opening the dialog.
-        If _resultTable2.Rows.Count <> 0 Then
+        If _resultTable.Rows.Count <> 0 Then
             Dim saveDialog As New SaveFileDialog()
             saveDialog.Filter = ResourceStrings.ReadString(16003)
             saveDialog.FilterIndex = EmbeddedPayload.ReadInt32(12188)
@@ -175,7 +175,7 @@ Partial Public Class MainForm
                 Dim resultCopy As New Data.DataTable()
                 ' Copy gives a separate table, so removing a column below leaves the displayed
                 ' results unchanged.
-                resultCopy = _resultTable2.Copy()
+                resultCopy = _resultTable.Copy()
                 ' Columns.Remove throws if the table has no column with this name.
                 resultCopy.Columns.Remove(ResourceStrings.ReadString(10094))
                 Dim levelTable As New Data.DataTable(ResourceStrings.ReadString(16030))

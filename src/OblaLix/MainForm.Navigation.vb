@@ -28,7 +28,7 @@ Partial Public Class MainForm
                     ' the block for the newly set level would run again on the same selection.
                     Exit Sub
                 Else
-                    Dim story As Process = Process.Start(_resultTable2.Select(ResourceStrings.ReadString(11217) & outputListView.SelectedItems(0).Tag, ResourceStrings.ReadString(10089), CType(EmbeddedPayload.ReadInt32(7572), DataViewRowState))(1)(ResourceStrings.ReadString(10198)).ToString())
+                    Dim story As Process = Process.Start(_resultTable.Select(ResourceStrings.ReadString(11217) & outputListView.SelectedItems(0).Tag, ResourceStrings.ReadString(10089), CType(EmbeddedPayload.ReadInt32(7572), DataViewRowState))(1)(ResourceStrings.ReadString(10198)).ToString())
                 End If
 
             End If
@@ -41,7 +41,7 @@ Partial Public Class MainForm
                     Call LoadFolderListView(ResourceStrings.ReadString(11224))
                     Exit Sub
                 Else
-                    Process.Start(_resultTable2.Select(ResourceStrings.ReadString(11217) & outputListView.SelectedItems(0).Tag, ResourceStrings.ReadString(10089), CType(EmbeddedPayload.ReadInt32(7600), DataViewRowState))(1)(ResourceStrings.ReadString(10198)).ToString())
+                    Process.Start(_resultTable.Select(ResourceStrings.ReadString(11217) & outputListView.SelectedItems(0).Tag, ResourceStrings.ReadString(10089), CType(EmbeddedPayload.ReadInt32(7600), DataViewRowState))(1)(ResourceStrings.ReadString(10198)).ToString())
                 End If
             End If
 
@@ -53,7 +53,7 @@ Partial Public Class MainForm
                     Call LoadFolderListView(ResourceStrings.ReadString(11237))
                     Exit Sub
                 Else
-                    Process.Start(_resultTable2.Select(ResourceStrings.ReadString(11217) & outputListView.SelectedItems(0).Tag, ResourceStrings.ReadString(10089), CType(EmbeddedPayload.ReadInt32(7628), DataViewRowState))(1)(ResourceStrings.ReadString(10198)).ToString())
+                    Process.Start(_resultTable.Select(ResourceStrings.ReadString(11217) & outputListView.SelectedItems(0).Tag, ResourceStrings.ReadString(10089), CType(EmbeddedPayload.ReadInt32(7628), DataViewRowState))(1)(ResourceStrings.ReadString(10198)).ToString())
                 End If
             End If
 
@@ -66,12 +66,12 @@ Partial Public Class MainForm
                     Call LoadFolderListView(outputListView.SelectedItems(0).Name)
                     Exit Sub
                 Else
-                    Process.Start(_resultTable2.Select(ResourceStrings.ReadString(11217) & outputListView.SelectedItems(0).Tag, ResourceStrings.ReadString(10089), CType(EmbeddedPayload.ReadInt32(7656), DataViewRowState))(1)(ResourceStrings.ReadString(10198)).ToString())
+                    Process.Start(_resultTable.Select(ResourceStrings.ReadString(11217) & outputListView.SelectedItems(0).Tag, ResourceStrings.ReadString(10089), CType(EmbeddedPayload.ReadInt32(7656), DataViewRowState))(1)(ResourceStrings.ReadString(10198)).ToString())
                 End If
             End If
             ' The last level has no deeper step, so every double-click here starts the item.
             If _currentLevel = ResourceStrings.ReadString(10055) Then
-                Process.Start(_resultTable2.Select(ResourceStrings.ReadString(11217) & outputListView.SelectedItems(0).Tag, ResourceStrings.ReadString(10089), CType(EmbeddedPayload.ReadInt32(7672), DataViewRowState))(1)(ResourceStrings.ReadString(10198)).ToString())
+                Process.Start(_resultTable.Select(ResourceStrings.ReadString(11217) & outputListView.SelectedItems(0).Tag, ResourceStrings.ReadString(10089), CType(EmbeddedPayload.ReadInt32(7672), DataViewRowState))(1)(ResourceStrings.ReadString(10198)).ToString())
             End If
         Catch
         End Try
@@ -115,7 +115,7 @@ Partial Public Class MainForm
     Private Sub OpenTreeResult(ByVal sender As Object, ByVal e As EventArgs) Handles treeresultListView.MouseDoubleClick
 
         Try
-            Dim story As Process = Process.Start(_resultTable2.Select(ResourceStrings.ReadString(11217) & treeresultListView.SelectedItems(0).Tag, ResourceStrings.ReadString(10089), CType(EmbeddedPayload.ReadInt32(7736), DataViewRowState))(1)(ResourceStrings.ReadString(10198)).ToString())
+            Dim story As Process = Process.Start(_resultTable.Select(ResourceStrings.ReadString(11217) & treeresultListView.SelectedItems(0).Tag, ResourceStrings.ReadString(10089), CType(EmbeddedPayload.ReadInt32(7736), DataViewRowState))(1)(ResourceStrings.ReadString(10198)).ToString())
         Catch
         End Try
     End Sub

@@ -83,7 +83,7 @@ Partial Public Class MainForm
                 ' Old results are cleared before the saved ones load, so rows, checked items and
                 ' paths from the earlier session are not mixed in.
                 ResetFilterState()
-                _resultTable2.Clear()
+                _resultTable.Clear()
                 ' The grids are unbound before Rows.Clear, because clearing rows on a data-bound
                 ' DataGridView throws.
                 mainDataGridView.DataSource = Nothing
@@ -94,14 +94,14 @@ Partial Public Class MainForm
                 _availableFilePaths.Clear()
 
                 If NewSave.Tables.Contains("OutputTable") Then
-                    _resultTable2 = NewSave.Tables("OutputTable")
+                    _resultTable = NewSave.Tables("OutputTable")
                     ' A saved file may lack the image column. It is inserted at position 11, which
                     ' needs at least 11 other columns to exist.
-                    If Not _resultTable2.Columns.Contains("ImageColumn") Then
-                        Dim imagecolumn As DataColumn = _resultTable2.Columns.Add("ImageColumn", GetType(System.Drawing.Image))
+                    If Not _resultTable.Columns.Contains("ImageColumn") Then
+                        Dim imagecolumn As DataColumn = _resultTable.Columns.Add("ImageColumn", GetType(System.Drawing.Image))
                         imagecolumn.SetOrdinal(11)
                     End If
-                    For Each row In _resultTable2.Rows
+                    For Each row In _resultTable.Rows
                         ' A listed file that was moved or deleted since the save is left out of
                         ' the files to copy, so FileLen and the thumbnail never read it.
                         If Not IO.File.Exists(CStr(row("FilePath"))) Then Continue For
@@ -113,10 +113,10 @@ Partial Public Class MainForm
                         End Using
 
                     Next
-                    ApplyCompileResult(_resultTable2, "duplicates = @Stay")
+                    ApplyCompileResult(_resultTable, "duplicates = @Stay")
                     prompt1panel.Visible = True
                 End If
-                ' Removing the tables from NewSave does not free them; _resultTable2 still refers
+                ' Removing the tables from NewSave does not free them; _resultTable still refers
                 ' to the loaded OutputTable.
                 NewSave.Tables.Clear()
 
@@ -222,7 +222,7 @@ Partial Public Class MainForm
 
     Private Sub DisposeControls(sender As Object, e As FormClosingEventArgs) Handles Me.FormClosing
 
-        _resultTable2.Dispose()
+        _resultTable.Dispose()
         mainDataGridView.Dispose()
         outputTreeView.Dispose()
         mydirectoriesTreeView.Dispose()

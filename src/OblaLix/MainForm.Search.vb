@@ -40,9 +40,9 @@ Partial Public Class MainForm
         If Microsoft.VisualBasic.Right(thgridsearchstring, 5) = " AND " Then
             thgridsearchstring = Microsoft.VisualBasic.Left(thgridsearchstring, Len(thgridsearchstring) - 5)
         End If
-        Dim thdv As DataView = _resultTable2.AsDataView()
+        Dim thdv As DataView = _resultTable.AsDataView()
         thdv.RowFilter = thgridsearchstring
-        ' ToTable copies the filtered rows, so the grid shows a snapshot and _resultTable2 itself
+        ' ToTable copies the filtered rows, so the grid shows a snapshot and _resultTable itself
         ' is left unfiltered.
         mainDataGridView.DataSource = thdv.ToTable()
     End Sub
@@ -59,18 +59,18 @@ Partial Public Class MainForm
         If thlevel3 IsNot "" Then
             ' OriginalRows limits the search to rows as last accepted, so rows added since are not
             ' counted.
-            If _resultTable2.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & thlevel2 & EqualsSign & Quote & strlevel2 & Quote & SpaceString & "And" & SpaceString & thlevel3 & EqualsSign & Quote & strlevel3 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
+            If _resultTable.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & thlevel2 & EqualsSign & Quote & strlevel2 & Quote & SpaceString & "And" & SpaceString & thlevel3 & EqualsSign & Quote & strlevel3 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
                 thdup = Duplicatetrue
             End If
         End If
         If thlevel2 IsNot "" Then
-            If _resultTable2.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & thlevel2 & EqualsSign & Quote & strlevel2 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
+            If _resultTable.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & thlevel2 & EqualsSign & Quote & strlevel2 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
                 thdup = Duplicatetrue
             End If
         End If
 
         If thlevel1 <> "" Then
-            If _resultTable2.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
+            If _resultTable.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
                 thdup = Duplicatetrue
             End If
         End If
@@ -80,20 +80,20 @@ Partial Public Class MainForm
     Public Function Checkiffileexists(thfile, strlevel1, strlevel2, strlevel3)
         Dim thdup As String = EmptyString
         If thlevel3 IsNot "" Then
-            If _resultTable2.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & thlevel2 & EqualsSign & Quote & strlevel2 & Quote & SpaceString & "And" & SpaceString & thlevel3 & EqualsSign & Quote & strlevel3 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
+            If _resultTable.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & thlevel2 & EqualsSign & Quote & strlevel2 & Quote & SpaceString & "And" & SpaceString & thlevel3 & EqualsSign & Quote & strlevel3 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
                 thdup = Duplicatetrue
             End If
         End If
         ' Together with the tests above and below, exactly one query runs: the one for the deepest
         ' configured level.
         If thlevel2 IsNot "" And thlevel3 = "" Then
-            If _resultTable2.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & thlevel2 & EqualsSign & Quote & strlevel2 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
+            If _resultTable.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & thlevel2 & EqualsSign & Quote & strlevel2 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
                 thdup = Duplicatetrue
             End If
         End If
 
         If thlevel2 = "" Then
-            If _resultTable2.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
+            If _resultTable.Select(thlevel1 & EqualsSign & Quote & strlevel1 & Quote & SpaceString & "And" & SpaceString & FileNameColumn & EqualsSign & Quote & thfile.Replace("'", "''") & Quote & EmptyString, "", DataViewRowState.OriginalRows).Count > IntZero Then
                 thdup = Duplicatetrue
             End If
         End If

@@ -16,7 +16,7 @@ Partial Public Class MainForm
         If nameparts.Count = 3 Then
             ' Doubling single quotes keeps DataTable.Select filter literals intact: O'Neil becomes
             ' 'O''Neil'. CurrentRows leaves out deleted rows.
-            rowitem = _resultTable2.Select(thlevel1 & "='" & nameparts(0).Replace("'", "''") & "' AND " & thlevel2 & "='" & nameparts(1).Replace("'", "''") & "' AND " & thlevel3 & "='" & nameparts(2).Replace("'", "''") & "'", "", DataViewRowState.CurrentRows)
+            rowitem = _resultTable.Select(thlevel1 & "='" & nameparts(0).Replace("'", "''") & "' AND " & thlevel2 & "='" & nameparts(1).Replace("'", "''") & "' AND " & thlevel3 & "='" & nameparts(2).Replace("'", "''") & "'", "", DataViewRowState.CurrentRows)
 
             If rowitem.Count > 0 Then
                 For Each matchingRow As DataRow In rowitem
@@ -38,7 +38,7 @@ Partial Public Class MainForm
 
         If nameparts.Count = 2 Then
 
-            rowitem = _resultTable2.Select(thlevel1 & "='" & nameparts(0).Replace("'", "''") & "' AND " & thlevel2 & "='" & nameparts(1).Replace("'", "''") & "'", "", DataViewRowState.CurrentRows)
+            rowitem = _resultTable.Select(thlevel1 & "='" & nameparts(0).Replace("'", "''") & "' AND " & thlevel2 & "='" & nameparts(1).Replace("'", "''") & "'", "", DataViewRowState.CurrentRows)
             If rowitem.Count > 0 Then
 
                 For Each matchingRow As DataRow In rowitem
@@ -65,7 +65,7 @@ Partial Public Class MainForm
         End If
         If nameparts.Count = 1 Then
 
-            rowitem = _resultTable2.Select(thlevel1 & "='" & nameparts(0).Replace("'", "''") & "'", "", DataViewRowState.CurrentRows)
+            rowitem = _resultTable.Select(thlevel1 & "='" & nameparts(0).Replace("'", "''") & "'", "", DataViewRowState.CurrentRows)
 
             If rowitem.Count > 0 Then
 

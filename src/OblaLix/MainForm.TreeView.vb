@@ -6,7 +6,7 @@ Partial Public Class MainForm
         outputTreeView.Nodes.Clear()
         Dim row As DataRow
         Dim anodetext As String = ""
-        Dim filterData As DataView = _resultTable2.AsDataView
+        Dim filterData As DataView = _resultTable.AsDataView
         ' Passing True to ToTable keeps only distinct values, so each first-level category becomes
         ' one root node however many files share it.
         Dim uniquelevelonecat As DataTable = filterData.ToTable(True, thlevel1)
@@ -19,7 +19,7 @@ Partial Public Class MainForm
             ' An empty second-level column means the tree stays one level deep.
             If (thlevel2 = "") = False Then
                 Dim tsubnode As TreeNode = New TreeNode
-                Dim filtersubData As DataView = _resultTable2.AsDataView
+                Dim filtersubData As DataView = _resultTable.AsDataView
                 ' Doubling single quotes keeps a category value containing an apostrophe from
                 ' ending the RowFilter string literal early.
                 filtersubData.RowFilter = thlevel1 & " = '" & Replace(row(thlevel1) & "", "'", "''") & "'"
@@ -34,7 +34,7 @@ Partial Public Class MainForm
 
                     If (thlevel3 = "") = False Then
                         Dim tsubsubnode As TreeNode = New TreeNode
-                        Dim filtersubsubData As DataView = _resultTable2.AsDataView
+                        Dim filtersubsubData As DataView = _resultTable.AsDataView
                         ' Both parent values are quoted the same way, so a third-level node only
                         ' lists values that occur under this exact first and second level pair.
                         filtersubsubData.RowFilter = thlevel1 & " = '" & Replace(row(thlevel1) & "", "'", "''") & "'" & " and " & thlevel2 & " = '" & Replace(row2(thlevel2) & "", "'", "''") & "'" 'should seperate level one cat and level two cat then get all level 3 available for those level cats

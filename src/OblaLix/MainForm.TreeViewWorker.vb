@@ -42,24 +42,24 @@ Partial Public Class MainForm
         Dim thname = thtreenode.Name
         Dim separators As Char() = {ChrW(11)}
         ' A node name holds segments split by ChrW(11). Only counts of 1, 3 or 5 build a filter on
-        ' _resultTable2.
+        ' _resultTable.
         Dim array As String() = thname.Split(separators)
         If array.Count = 5 Then
-            rowindex = _resultTable2.Select(thlevel1 & vbTab & array(1) & vbTab & thlevel2 & vbTab & array(3) & vbTab & thlevel3 & vbTab & array(4) & vbTab)
+            rowindex = _resultTable.Select(thlevel1 & vbTab & array(1) & vbTab & thlevel2 & vbTab & array(3) & vbTab & thlevel3 & vbTab & array(4) & vbTab)
             If rowindex.Count > 0 Then
                 thtreeview = rowindex.CopyToDataTable
             End If
         End If
 
         If array.Count = 3 Then
-            rowindex = _resultTable2.Select(thlevel1 & vbTab & array(1) & vbTab & thlevel2 & vbTab & array(2) & vbTab)
+            rowindex = _resultTable.Select(thlevel1 & vbTab & array(1) & vbTab & thlevel2 & vbTab & array(2) & vbTab)
             If rowindex.Count > 0 Then
                 thtreeview = rowindex.CopyToDataTable
             End If
         End If
         If array.Count = 1 Then
 
-            rowindex = _resultTable2.Select(thlevel1 & vbTab & array(0) & vbTab)
+            rowindex = _resultTable.Select(thlevel1 & vbTab & array(0) & vbTab)
 
             If rowindex.Count > 0 Then
                 thtreeview = rowindex.CopyToDataTable

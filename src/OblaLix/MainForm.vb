@@ -16,7 +16,7 @@ Partial Public Class MainForm
     Dim _selectedDirectoryPaths As New List(Of String)
 
     Public NewSave As New DataSet("Stats")
-    Private _resultTable2 As New DataTable
+    Private _resultTable As New DataTable
     Private _resultBindingSource As New BindingSource
     Private _copyReportTable As New DataTable
     Public thlevel1 As String = ""
