@@ -76,8 +76,7 @@ Partial Public Class MainForm
             e.Result = thnewimages
 
         Catch ex As Exception
-            Dim dr As DialogResult
-            dr = MessageBox.Show(ex.Message)
+            MessageBox.Show(ex.Message)
             e.Cancel = True
         End Try
     End Sub
@@ -86,7 +85,7 @@ Partial Public Class MainForm
         ' Only items tagged "File" are opened. The item's Name is started as a process, so the
         ' shell opens it with its associated program.
         If (availablefilesListView.SelectedItems(0).Tag = "File") Then
-            Dim p As Process = System.Diagnostics.Process.Start(availablefilesListView.SelectedItems(0).Name.ToString)
+            System.Diagnostics.Process.Start(availablefilesListView.SelectedItems(0).Name.ToString)
 
         End If
 
@@ -101,8 +100,7 @@ Partial Public Class MainForm
 
 
         If (e.Error IsNot Nothing) Then
-            Dim dr As DialogResult
-            dr = MessageBox.Show(e.Error.Message)
+            MessageBox.Show(e.Error.Message)
             My.Forms.ProgressForm.Close()
 
             Enabled = True
@@ -209,12 +207,12 @@ Partial Public Class MainForm
         ' With no destination, the select button turns light red; otherwise copying is enabled and
         ' shown in green.
         If (destinationTextBox.Text = "") Then
-            selectdestnationButton.BackColor = Color.FromArgb(CType(CType(255, Byte), Integer), CType(CType(128, Byte), Integer), CType(CType(128, Byte), Integer))
+            selectdestnationButton.BackColor = Color.FromArgb(255, 128, 128)
 
         Else
 
             copyfilesButton.Enabled = True
-            copyfilesButton.BackColor = Color.FromArgb(CType(CType(192, Byte), Integer), CType(CType(255, Byte), Integer), CType(CType(192, Byte), Integer))
+            copyfilesButton.BackColor = Color.FromArgb(192, 255, 192)
 
         End If
 
@@ -248,37 +246,36 @@ Partial Public Class MainForm
         If (_resultTable.Columns.Count = 0) Then
             _resultTable = New DataTable("thtempdatatable")
 
-            Dim thdataColumn1 As DataColumn
             'set up table of selected values
-            thdataColumn1 = _resultTable.Columns.Add("filedid", GetType(Integer))
+            _resultTable.Columns.Add("filedid", GetType(Integer))
             Dim col1 As DataColumn = _resultTable.Columns("filedid")
             ' filedid numbers each row added to this table automatically, in steps of 1.
             col1.AutoIncrement = True
             col1.AutoIncrementStep = 1
 
 
-            thdataColumn1 = _resultTable.Columns.Add("Pictures", GetType(System.Drawing.Image))
+            _resultTable.Columns.Add("Pictures", GetType(System.Drawing.Image))
 
-            thdataColumn1 = _resultTable.Columns.Add("filename", GetType(String))
-            thdataColumn1 = _resultTable.Columns.Add("filepath", GetType(String))
-            thdataColumn1 = _resultTable.Columns.Add("filetype", GetType(String))
+            _resultTable.Columns.Add("filename", GetType(String))
+            _resultTable.Columns.Add("filepath", GetType(String))
+            _resultTable.Columns.Add("filetype", GetType(String))
 
-            thdataColumn1 = _resultTable.Columns.Add("filegroup", GetType(String))
+            _resultTable.Columns.Add("filegroup", GetType(String))
 
-            thdataColumn1 = _resultTable.Columns.Add("filenamecopy", GetType(String))
+            _resultTable.Columns.Add("filenamecopy", GetType(String))
 
-            thdataColumn1 = _resultTable.Columns.Add("groupitems", GetType(Long))
+            _resultTable.Columns.Add("groupitems", GetType(Long))
 
 
-            thdataColumn1 = _resultTable.Columns.Add("mediacategory", GetType(String))
+            _resultTable.Columns.Add("mediacategory", GetType(String))
 
-            thdataColumn1 = _resultTable.Columns.Add("City", GetType(String))
+            _resultTable.Columns.Add("City", GetType(String))
 
-            thdataColumn1 = _resultTable.Columns.Add("Country", GetType(String))
+            _resultTable.Columns.Add("Country", GetType(String))
 
-            thdataColumn1 = _resultTable.Columns.Add("Datetaken", GetType(String))
+            _resultTable.Columns.Add("Datetaken", GetType(String))
 
-            thdataColumn1 = _resultTable.Columns.Add("foldergroup", GetType(String))
+            _resultTable.Columns.Add("foldergroup", GetType(String))
 
 
         End If
@@ -301,8 +298,7 @@ Partial Public Class MainForm
             Run_Compiler()
         Else
 
-            Dim dr As DialogResult
-            dr = MessageBox.Show("Please select files. Press ok to continue.", My.Settings.ApplicationName + " - file validation", MessageBoxButtons.OK, MessageBoxIcon.Warning)
+            MessageBox.Show("Please select files. Press ok to continue.", My.Settings.ApplicationName + " - file validation", MessageBoxButtons.OK, MessageBoxIcon.Warning)
 
 
         End If

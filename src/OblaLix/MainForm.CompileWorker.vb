@@ -72,7 +72,7 @@ Partial Public Class MainForm
                 If _availableFilePaths.Contains(_resultTable(i)(ResourceStrings.ReadString(10198))) Then
                     ' Remove drops only the first match, so a path listed twice in arr is still
                     ' processed once.
-                    Dim outcome As Boolean = arr.Remove(_resultTable(i)(ResourceStrings.ReadString(10198)))
+                    arr.Remove(_resultTable(i)(ResourceStrings.ReadString(10198)))
                 Else
 
                     _resultTable.Rows.RemoveAt(i)
@@ -221,7 +221,7 @@ Partial Public Class MainForm
     Private Sub SortedFolderCompleted(ByVal sender As Object, ByVal e As System.ComponentModel.RunWorkerCompletedEventArgs) Handles sortedfolderBackgroundWorker.RunWorkerCompleted
         'check the result
         If e.Error IsNot Nothing Then
-            Dim mdResult As DialogResult = MessageBox.Show(e.Error.Message)
+            MessageBox.Show(e.Error.Message)
             loadfolderlistviewProgressBar.Visible = False
             folderloadinggifPictureBox.Visible = False
             Return

@@ -1,5 +1,4 @@
 Namespace OblaLix
-' This file contains the following partial class(es): MainForm
 Partial Public Class MainForm
     Inherits System.Windows.Forms.Form
 
@@ -141,13 +140,13 @@ Partial Public Class MainForm
             ' cell. This needs a selected row.
             mainDataGridView.CurrentCell = mainDataGridView.Rows(mainDataGridView.SelectedRows(0).Index).Cells("Property")
 
-            Dim doIt As Boolean = mainDataGridView.BeginEdit(True)
+            mainDataGridView.BeginEdit(True)
         End If
 
         If _currentAction = "duplicatesDataGridView" Then
             duplicatesDataGridView.CurrentCell = duplicatesDataGridView.Rows(duplicatesDataGridView.SelectedRows(0).Index).Cells("Property")
 
-            Dim doIt As Boolean = duplicatesDataGridView.BeginEdit(True)
+            duplicatesDataGridView.BeginEdit(True)
         End If
         If _currentAction = "level1ComboBox" Then
 
@@ -168,8 +167,8 @@ Partial Public Class MainForm
                 mainDataGridView.Columns(_selectedColumnIndex).DisplayIndex = _selectedColumnIndex
 
                 level1ComboBox.Items.Add(newColumn)
-                Dim idx = level2ComboBox.Items.Add(newColumn)
-                idx = level3ComboBox.Items.Add(newColumn)
+                level2ComboBox.Items.Add(newColumn)
+                level3ComboBox.Items.Add(newColumn)
             Else
                 ' A cancelled or empty name puts the old header back in all three lists.
                 level1ComboBox.Items.Add(mainDataGridView.Columns(_selectedColumnIndex).HeaderText)

@@ -195,8 +195,7 @@ Partial Public Class MainForm
 
         Catch ex As Exception
 
-            Dim result As DialogResult = _
-                MessageBox.Show(ex.Message)
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub

@@ -12,7 +12,7 @@ Partial Public Class MainForm
 
 
     If Not (e.Error Is Nothing) Then
-      Dim errormessage = MessageBox.Show(e.Error.Message)
+      MessageBox.Show(e.Error.Message)
       ProgressForm.Close()
       Me.Enabled = True
     ElseIf e.Cancelled Then
@@ -143,7 +143,7 @@ Partial Public Class MainForm
 
   Private Sub DeleteFilesCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles deletefilesBackgroundWorker.RunWorkerCompleted
     If Not (e.Error Is Nothing) Then
-      Dim errormessage = MessageBox.Show(e.Error.Message)
+      MessageBox.Show(e.Error.Message)
       ProgressForm.Close()
       Me.Enabled = True
     ElseIf e.Cancelled Then

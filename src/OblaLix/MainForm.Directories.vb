@@ -30,7 +30,7 @@ Partial Public Class MainForm
                     End If
                     ' Added only after its own subtree is complete, so a cancel part-way keeps
                     ' only finished branches.
-                    Dim i = node.Nodes.Add(subnode)
+                    node.Nodes.Add(subnode)
                 Catch
                 End Try
             End If
@@ -50,7 +50,7 @@ Partial Public Class MainForm
         changedirectoryButton.BackColor = SystemColors.ControlLight
         mydirectoriesTreeView.Visible = True
         Call _options.setdirectoryfiles()
-        Dim i = mydirectoriesTreeView.Nodes.Add(_rootDirectoryNode)
+        mydirectoriesTreeView.Nodes.Add(_rootDirectoryNode)
     End Sub
     Private Sub OnDirectoriesWorkerDoWork(sender As Object, e As DoWorkEventArgs) Handles directoriesBackgroundWorker.DoWork
 
@@ -255,8 +255,7 @@ Partial Public Class MainForm
     ''' </summary>
     Private Sub OnAvailableFilesWorkerCompleted(sender As Object, e As RunWorkerCompletedEventArgs) Handles availablefileBackgroundWorker.RunWorkerCompleted
         If e.Error IsNot Nothing Then
-            Dim thresult As DialogResult
-            thresult = MessageBox.Show(e.Error.Message)
+            MessageBox.Show(e.Error.Message)
         ElseIf e.Cancelled Then
             loadavialableimagesProgressBar.Visible = False
         Else

@@ -122,7 +122,7 @@ Partial Public Class MainForm
         ' Copying is blocked while a duplicate check is running or was requested during one.
         If _currentTaskName = "busy" = True Or checkduplicatesBackgroundWorker.IsBusy = True Then
             checkforDuplicates()
-            Dim answer As DialogResult = MessageBox.Show("Checking for duplicates I pray.Please try once checking your Drive settings is completed. Thank you for using our software", "Message", MessageBoxButtons.OK)
+            MessageBox.Show("Checking for duplicates I pray.Please try once checking your Drive settings is completed. Thank you for using our software", "Message", MessageBoxButtons.OK)
             Exit Sub
         End If
         If String.Compare(My.Settings.Myunlock, CStr(_genFunctions.Decode(Reg, DecodeKey)), False) <> 0 Then

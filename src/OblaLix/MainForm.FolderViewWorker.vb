@@ -37,9 +37,9 @@ Partial Public Class MainForm
         ' The table is rebuilt on every run, so no rows from an earlier level carry over.
         _folderViewTable = New DataTable("files")
         _folderViewTable.Columns.Add(KeyColumn, GetType(String))
-        Dim dcResult As DataColumn = _folderViewTable.Columns.Add("filename", GetType(String))
-        Dim dccol1 As DataColumn = _folderViewTable.Columns.Add("filepath", GetType(String))
-        Dim dcLimit As DataColumn = _folderViewTable.Columns.Add(datecreated, GetType(String))
+        _folderViewTable.Columns.Add("filename", GetType(String))
+        _folderViewTable.Columns.Add("filepath", GetType(String))
+        _folderViewTable.Columns.Add(datecreated, GetType(String))
         _folderViewTable.Columns.Add(imgoriginalFilepath, GetType(String))
         smallImages.ImageSize = New Size(200, 200)
         largeImages.ImageSize = New Size(256, 200)

@@ -33,7 +33,7 @@ Partial Public Class MainForm
 
             ' Items with this Tag rename the value at _currentLevel across matching rows; items
             ' with a numeric Tag rename one row's file name below.
-            If outputListView.SelectedItems.Item(0).Tag.ToString() = $"{STR_ZeroCharacterString}" Then
+            If outputListView.SelectedItems.Item(0).Tag.ToString() = STR_ZeroCharacterString Then
 
                 If _currentLevel = thlevel1 Then
                     For Each row In _resultTable.Rows
@@ -72,18 +72,18 @@ Partial Public Class MainForm
                 If e.Label IsNot Nothing Then
 
 
-                    Dim tempname As String = Strings.Right(outputListView.SelectedItems.Item(0).Name, Len(outputListView.SelectedItems.Item(0).Name) - outputListView.SelectedItems.Item(0).Name.IndexOf($"{STR_FileSeparator}"))
+                    Dim tempname As String = Strings.Right(outputListView.SelectedItems.Item(0).Name, Len(outputListView.SelectedItems.Item(0).Name) - outputListView.SelectedItems.Item(0).Name.IndexOf(STR_FileSeparator))
 
 
                     ' On a duplicate the edit is cancelled so the item keeps its old text; the
                     ' message is shown once, after all checks.
-                    If Checkiffileexists(e.Label.ToString, _level1Value, _level2Value, _level3Value) = $"{STR_FileExists}" Then
+                    If Checkiffileexists(e.Label.ToString, _level1Value, _level2Value, _level3Value) = STR_FileExists Then
                         editStatus = STR_EditRefused
                         e.CancelEdit = True
                     Else
                         ' Tag holds the row index in _resultTable, so rows must not be reordered
                         ' or removed after the list is filled.
-                        _resultTable.Rows(CInt(outputListView.SelectedItems.Item(0).Tag)).Item($"{STR_FileName}") = e.Label.ToString
+                        _resultTable.Rows(CInt(outputListView.SelectedItems.Item(0).Tag)).Item(STR_FileName) = e.Label.ToString
                     End If
 
                 End If
@@ -91,7 +91,7 @@ Partial Public Class MainForm
 
         End If
         If editStatus = STR_EditRefused Then
-            Dim dr As DialogResult = MessageBox.Show($"{Message_Span_EditOperation}", $"{Message_Heading_EditOperation}", MessageBoxButtons.OK)
+            MessageBox.Show(Message_Span_EditOperation, Message_Heading_EditOperation, MessageBoxButtons.OK)
         End If
         outputTreeView.Refresh()
         If outputTreeView.SelectedNode IsNot Nothing Then
@@ -116,47 +116,47 @@ Partial Public Class MainForm
         ' with the separator at index 3 gives its last 4 characters; with no separator IndexOf is
         ' -1 and the whole name is kept. This suffix is added to the new label before the
         ' duplicate check.
-        Dim temnodename As String = Strings.Right(treeresultListView.Items(e.Item).Name, Len(treeresultListView.Items(e.Item).Name) - treeresultListView.Items.Item(e.Item).Name.IndexOf($"{STR_FileSeparator}"))
+        Dim temnodename As String = Strings.Right(treeresultListView.Items(e.Item).Name, Len(treeresultListView.Items(e.Item).Name) - treeresultListView.Items.Item(e.Item).Name.IndexOf(STR_FileSeparator))
         'Treelistview items edits Begin
         Dim editStatus As String = STR_Starter
         If patharray.Count = 1 Then
 
-            If Checkiffileexists(e.Label.ToString & temnodename, patharray(0), "", "") = $"{STR_FileExists}" Then
-                editStatus = $"{STR_EditRefused}"
+            If Checkiffileexists(e.Label.ToString & temnodename, patharray(0), "", "") = STR_FileExists Then
+                editStatus = STR_EditRefused
                 e.CancelEdit = True
 
             Else
-                _resultTable.Rows(CInt(treeresultListView.Items(e.Item).Tag)).Item($"{STR_FileName}") = e.Label
+                _resultTable.Rows(CInt(treeresultListView.Items(e.Item).Tag)).Item(STR_FileName) = e.Label
             End If
 
         End If
         If patharray.Count = 2 Then
 
-            If Checkiffileexists(e.Label.ToString & temnodename, patharray(0), patharray(1), "") = $"{STR_FileExists}" Then
-                editStatus = $"{STR_EditRefused}"
+            If Checkiffileexists(e.Label.ToString & temnodename, patharray(0), patharray(1), "") = STR_FileExists Then
+                editStatus = STR_EditRefused
                 e.CancelEdit = True
 
             Else
-                _resultTable.Rows(CInt(treeresultListView.Items(e.Item).Tag)).Item($"{STR_FileName}") = e.Label
+                _resultTable.Rows(CInt(treeresultListView.Items(e.Item).Tag)).Item(STR_FileName) = e.Label
             End If
 
         End If
         If patharray.Count = 3 Then
 
-            If Checkiffileexists(e.Label.ToString & temnodename, patharray(0), patharray(1), patharray(2)) = $"{STR_FileExists}" Then
-                editStatus = $"{STR_EditRefused}"
+            If Checkiffileexists(e.Label.ToString & temnodename, patharray(0), patharray(1), patharray(2)) = STR_FileExists Then
+                editStatus = STR_EditRefused
                 e.CancelEdit = True
 
             Else
-                _resultTable.Rows(CInt(treeresultListView.Items(e.Item).Tag)).Item($"{STR_FileName}") = e.Label
+                _resultTable.Rows(CInt(treeresultListView.Items(e.Item).Tag)).Item(STR_FileName) = e.Label
             End If
 
         End If
 
 
 
-        If editStatus = $"{STR_EditRefused}" Then
-            MessageBox.Show($"{Message_Span_EditOperation}", $"{Message_Heading_EditOperation}", MessageBoxButtons.OK)
+        If editStatus = STR_EditRefused Then
+            MessageBox.Show(Message_Span_EditOperation, Message_Heading_EditOperation, MessageBoxButtons.OK)
         End If
         ' The list is rebuilt after every edit, including a rejected one.
         LoadFolderListView("")
@@ -170,7 +170,7 @@ Partial Public Class MainForm
         If _currentAction = STR_Insertcolumntostring Then
             'Check if the folder, file and remarks columns all exist
             If mainDataGridView.Columns.Contains(STR_FolderName) And mainDataGridView.Columns.Contains(STR_FileName) And mainDataGridView.Columns.Contains(STR_Remarks) Then
-                MessageBox.Show($"{Message_Span_InsertColumn}", $"{Message_Heading_InsertColumn}")
+                MessageBox.Show(Message_Span_InsertColumn, Message_Heading_InsertColumn)
             ElseIf mainDataGridView.Columns.Contains(STR_FolderName) And mainDataGridView.Columns.Contains(STR_FileName) = False Then
                 Dim fileColumn As DataColumn = New DataColumn()
                 fileColumn.ColumnName = STR_FileName
@@ -186,9 +186,9 @@ Partial Public Class MainForm
 
                 ' The column is added to all three level lists so it can be chosen at any category
                 ' level.
-                Dim ct1 As Integer = level1ComboBox.Items.Add(STR_FileName)
-                Dim ct2 As Integer = level2ComboBox.Items.Add(STR_FileName)
-                Dim ct3 As Integer = level3ComboBox.Items.Add(STR_FileName)
+                level1ComboBox.Items.Add(STR_FileName)
+                level2ComboBox.Items.Add(STR_FileName)
+                level3ComboBox.Items.Add(STR_FileName)
 
 
                 ' This also commits any earlier pending row edits, so RejectChanges can no longer
@@ -204,9 +204,9 @@ Partial Public Class MainForm
                 RemarksColumn.SetOrdinal(_selectedColumnIndex - STR_Integer_Zero)
                 mainDataGridView.Columns(STR_Remarks).DisplayIndex = _selectedColumnIndex - STR_Integer_One
 
-                Dim ct1 As Integer = level1ComboBox.Items.Add(STR_Remarks)
-                Dim ct2 As Integer = level2ComboBox.Items.Add(STR_Remarks)
-                Dim ct3 As Integer = level3ComboBox.Items.Add(STR_Remarks)
+                level1ComboBox.Items.Add(STR_Remarks)
+                level2ComboBox.Items.Add(STR_Remarks)
+                level3ComboBox.Items.Add(STR_Remarks)
 
                 _resultTable.AcceptChanges()
                 mainDataGridView.Refresh()
@@ -221,8 +221,8 @@ Partial Public Class MainForm
                 mainDataGridView.Columns(STR_FolderName).DisplayIndex = _selectedColumnIndex - STR_Integer_One
 
                 level1ComboBox.Items.Add(STR_FolderName)
-                Dim ct2 As Integer = level2ComboBox.Items.Add(STR_FolderName)
-                Dim ct3 As Integer = level3ComboBox.Items.Add(STR_FolderName)
+                level2ComboBox.Items.Add(STR_FolderName)
+                level3ComboBox.Items.Add(STR_FolderName)
 
 
                 _resultTable.AcceptChanges()

@@ -172,10 +172,9 @@ Partial Public Class MainForm
             saveDialog.Filter = ResourceStrings.ReadString(16003)
             saveDialog.FilterIndex = EmbeddedPayload.ReadInt32(12188)
             If saveDialog.ShowDialog() = EmbeddedPayload.ReadInt32(12192) Then
-                Dim resultCopy As New Data.DataTable()
                 ' Copy gives a separate table, so removing a column below leaves the displayed
                 ' results unchanged.
-                resultCopy = _resultTable.Copy()
+                Dim resultCopy As Data.DataTable = _resultTable.Copy()
                 ' Columns.Remove throws if the table has no column with this name.
                 resultCopy.Columns.Remove(ResourceStrings.ReadString(10094))
                 Dim levelTable As New Data.DataTable(ResourceStrings.ReadString(16030))
@@ -189,7 +188,7 @@ Partial Public Class MainForm
                 levelValues(EmbeddedPayload.ReadInt32(12200)) = thlevel1
                 levelValues(EmbeddedPayload.ReadInt32(12204)) = thlevel2
                 levelValues(EmbeddedPayload.ReadInt32(12208)) = thlevel3
-                Dim levelRow As Data.DataRow = levelRows.Add(levelValues)
+                levelRows.Add(levelValues)
                 levelTable.AcceptChanges()
                 ' NewSave must already exist. It must not hold tables with these names, because
                 ' DataSet.Tables.Add rejects a duplicate table name.

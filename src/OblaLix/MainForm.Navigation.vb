@@ -28,7 +28,7 @@ Partial Public Class MainForm
                     ' the block for the newly set level would run again on the same selection.
                     Exit Sub
                 Else
-                    Dim story As Process = Process.Start(_resultTable.Select(ResourceStrings.ReadString(11217) & outputListView.SelectedItems(0).Tag, ResourceStrings.ReadString(10089), CType(EmbeddedPayload.ReadInt32(7572), DataViewRowState))(1)(ResourceStrings.ReadString(10198)).ToString())
+                    Process.Start(_resultTable.Select(ResourceStrings.ReadString(11217) & outputListView.SelectedItems(0).Tag, ResourceStrings.ReadString(10089), CType(EmbeddedPayload.ReadInt32(7572), DataViewRowState))(1)(ResourceStrings.ReadString(10198)).ToString())
                 End If
 
             End If
@@ -115,7 +115,7 @@ Partial Public Class MainForm
     Private Sub OpenTreeResult(ByVal sender As Object, ByVal e As EventArgs) Handles treeresultListView.MouseDoubleClick
 
         Try
-            Dim story As Process = Process.Start(_resultTable.Select(ResourceStrings.ReadString(11217) & treeresultListView.SelectedItems(0).Tag, ResourceStrings.ReadString(10089), CType(EmbeddedPayload.ReadInt32(7736), DataViewRowState))(1)(ResourceStrings.ReadString(10198)).ToString())
+            Process.Start(_resultTable.Select(ResourceStrings.ReadString(11217) & treeresultListView.SelectedItems(0).Tag, ResourceStrings.ReadString(10089), CType(EmbeddedPayload.ReadInt32(7736), DataViewRowState))(1)(ResourceStrings.ReadString(10198)).ToString())
         Catch
         End Try
     End Sub

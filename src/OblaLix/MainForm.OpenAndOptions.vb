@@ -55,7 +55,7 @@ Partial Public Class MainForm
                 ' ReadSchema takes table and column types from the schema inside the file, and the
                 ' tables are merged into NewSave. Clearing NewSave at the end keeps the next
                 ' import from colliding with these tables.
-                Dim erdt = NewSave.ReadXml(OpenFileDialog1.FileName, XmlReadMode.ReadSchema)
+                NewSave.ReadXml(OpenFileDialog1.FileName, XmlReadMode.ReadSchema)
 
                 Dim currentTable = New DataTable
 

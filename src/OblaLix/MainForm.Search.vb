@@ -48,7 +48,7 @@ Partial Public Class MainForm
     End Sub
     Private Sub OpenMainPicture(sender As Object, e As EventArgs) Handles mainPictureBox.DoubleClick
         ' Tag must hold the path of the previewed file; if Tag is Nothing, ToString throws.
-        Dim boootitunesprocess As Process = Process.Start(mainPictureBox.Tag.ToString)
+        Process.Start(mainPictureBox.Tag.ToString)
     End Sub
     ''' <summary>
     ''' Tests the file at each configured level; any match sets the result to Duplicatetrue,

@@ -26,15 +26,13 @@ Partial Public Class MainForm
         ' Create a DataTable to hold sItems
         _treeResultTable = New DataTable("Directory")
         _treeResultTable.Columns.Add("icon", GetType(String))
-        Dim colindex As DataColumn = _treeResultTable.Columns.Add("Name", GetType(String))
-        Dim colname As DataColumn = _treeResultTable.Columns.Add("Path", GetType(String))
+        _treeResultTable.Columns.Add("Name", GetType(String))
+        _treeResultTable.Columns.Add("Path", GetType(String))
 
         thimagelist.ImageSize = New Size(_thumbnailWidth, _thumbnailHeight)
 
         thimagelist.ColorDepth = Windows.Forms.ColorDepth.Depth24Bit
         thimagelist.Images.Add("Folder", My.Resources.Folder)
-
-        Dim lvlitem As ListViewItem = New ListViewItem
 
         Dim rowindex As DataRow()
         Dim filesInTree As Integer = 10
@@ -98,7 +96,7 @@ Partial Public Class MainForm
 
                         Dim cbtreeRow As DataRow
                         cbtreeRow = _treeResultTable.NewRow()
-                        cbtreeRow("icon") = CStr(row("icon").ToString())
+                        cbtreeRow("icon") = row("icon").ToString()
 
                         cbtreeRow("Name") = row("Name").ToString()
                         cbtreeRow("Path") = row("Path")
