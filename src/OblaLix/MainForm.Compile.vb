@@ -19,12 +19,10 @@ Partial Public Class MainForm
         ' A new table replaces the field on every scan, so rows from an earlier folder are never
         ' kept.
         _filesTable = New DataTable("thtempmediadetailsdatatable")
-        Dim thdataColumn1 As DataColumn
-        Dim thdatarow As DataRow
-        thdataColumn1 = _filesTable.Columns.Add("Name", GetType(String))
-        thdataColumn1 = _filesTable.Columns.Add("Fullname", GetType(String))
-        thdataColumn1 = _filesTable.Columns.Add("filetype", GetType(String))
-        thdataColumn1 = _filesTable.Columns.Add("filesize", GetType(String))
+        _filesTable.Columns.Add("Name", GetType(String))
+        _filesTable.Columns.Add("Fullname", GetType(String))
+        _filesTable.Columns.Add("filetype", GetType(String))
+        _filesTable.Columns.Add("filesize", GetType(String))
         Try
             Dim di As DirectoryInfo = directoryNode.Tag
             Dim diar1 As DirectoryInfo() = di.GetDirectories
@@ -41,7 +39,7 @@ Partial Public Class MainForm
                     Exit For
                 Else
 
-                    thdatarow = _filesTable.Rows.Add(dra.Name, "", "Folder", "")
+                    _filesTable.Rows.Add(dra.Name, "", "Folder", "")
 
                 End If
             Next
@@ -59,7 +57,7 @@ Partial Public Class MainForm
                     idx = idx + 1
                     If Not _genFunctions.FileTypeCheck(fi.FullName, scanArgs) = False Then
 
-                        thdatarow = _filesTable.Rows.Add(fi.Name, fi.FullName, "File", fi.Name)
+                        _filesTable.Rows.Add(fi.Name, fi.FullName, "File", fi.Name)
 
                         Using shell As Microsoft.WindowsAPICodePack.Shell.ShellFile = Microsoft.WindowsAPICodePack.Shell.ShellFile.FromFilePath(fi.FullName)
                             thnewimages.Images.Add(fi.Name, shell.Thumbnail.SmallBitmap)
